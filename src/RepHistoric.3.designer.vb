@@ -1,0 +1,4 @@
+Partial Class RepHistoric
+    Inherits System.Windows.Forms.Form
+
+End Class
