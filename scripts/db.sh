@@ -1,0 +1,13 @@
+#!/usr/bin/env bash
+# Starts the local MariaDB when it is not answering and creates the program's database
+# (D3GYM_DBASE) and user (gymdbuser, as ModMain.vb names them).
+set -eu
+cd "$(dirname "$0")/.."
+if ! mariadb -e 'select 1' >/dev/null 2>&1; then
+  (mysqld_safe --user=mysql >/dev/null 2>&1 &)
+  for i in $(seq 1 60); do mariadb -e 'select 1' >/dev/null 2>&1 && break; sleep 1; done
+fi
+mariadb -e "CREATE DATABASE IF NOT EXISTS D3GYM_DBASE;
+CREATE USER IF NOT EXISTS 'gymdbuser'@'localhost' IDENTIFIED BY 'CHANGE_ME';
+GRANT ALL PRIVILEGES ON *.* TO 'gymdbuser'@'localhost' WITH GRANT OPTION;
+FLUSH PRIVILEGES;"

@@ -1,0 +1,21 @@
+#!/usr/bin/env bash
+# Installs what the build and the tests need, starts the local MariaDB with the program's
+# database, builds the program and runs the tests under Mono and Xvfb.
+set -eu
+cd "$(dirname "$0")/.."
+need=""
+command -v mono >/dev/null || need="$need mono-complete"
+command -v xvfb-run >/dev/null || need="$need xvfb"
+command -v mysqld_safe >/dev/null || need="$need mariadb-server"
+if [ -n "$need" ]; then
+  apt-get update -qq
+  DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $need >/dev/null
+fi
+bash scripts/db.sh
+export MONO_IOMAP=all
+dotnet restore tests/Gym.Tests/Gym.Tests.vbproj
+xvfb-run -a dotnet test tests/Gym.Tests/Gym.Tests.vbproj --no-restore 2>&1 | tee /tmp/gym-test.log
+status=${PIPESTATUS[0]}
+# the plain summary line: N passed, N failed
+sed -n 's/.*Failed: *\([0-9]*\), Passed: *\([0-9]*\).*/\2 passed, \1 failed/p' /tmp/gym-test.log | tail -1
+exit "$status"
