@@ -42,7 +42,7 @@ Partial Public Class Clientes
             guardado = CrearClienteNuevo(0, txtrif.Text, txtnombre.Text, txtdir.Text, txtsocial.Text, txttel.Text, txtemail.Text, chkstatus.CheckState, chkagente.CheckState, Main.LblFecaja.Text, 0, 0, 0, Val(txtidgrupo.Text), Val(chkvencidas.CheckState), 0, DevIdentificaINT(cmbidentifica.Text), DevjuridicoINT(cmbjuridica.Text), txtlimite.Text, "", Mtime1.Text, Mtime2.Text)
             If guardado Then
                 MsgBox("¡Cliente Almacenado satisfactoriamente!", vbInformation + vbOKOnly, "Clientes")
-                If SucurYes = 1 Then EntornoSucursalPrepara(6, Replace(txtrif.Text, "'", "´"), "")
+                If SucurYes = 1 Then EntornoSucursalPrepara(6, Replace(txtrif.Text, "'", "´"), "", 0, False)
                 ' A new client is looked up again by ID number with mode 1, while the update path
                 ' looks it up by cid with mode 0.
                 FindCliente(txtrif.Text, 1)
@@ -59,7 +59,7 @@ Partial Public Class Clientes
                 MsgBox("¡Cliente Modificado satisfactoriamente!", vbInformation + vbOKOnly, "Clientes")
                 ' The branch copy receives the same UPDATE text, so any change to the statement
                 ' above also changes what is replayed there.
-                If SucurYes = 1 Then EntornoSucursalPrepara(3, lblidcl.Text, Dato)
+                If SucurYes = 1 Then EntornoSucursalPrepara(3, lblidcl.Text, Dato, 0, False)
                 FindCliente(lblidcl.Text, 0)
             Else
                 MsgBox("¡No se pudo modificar el Cliente!", vbExclamation + vbOKOnly, "proceso fallido")
@@ -261,7 +261,7 @@ Partial Public Class Clientes
         lblpagadoinf.Text = 0
         lblsaldoinf.Text = 0
         Dim Sumadores(2) As Double
-        For X = 0 To DbFact.RowCount - 1
+        For X As Integer = 0 To DbFact.RowCount - 1
             If IsNumeric(DbFact.Item(6, X).Value) Then Sumadores(0) += DbFact.Item(6, X).Value
             If IsNumeric(DbFact.Item(8, X).Value) Then Sumadores(1) += DbFact.Item(8, X).Value
             If IsNumeric(DbFact.Item(17, X).Value) Then Sumadores(2) += DbFact.Item(17, X).Value ''moneda del documento

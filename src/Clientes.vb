@@ -94,9 +94,8 @@ Partial Public Class Clientes
     Dim modiavanced As Boolean
     Dim MultiplesVendedores As Boolean
     ''' <summary>
-    ''' Esther is Nothing until an instance of Prod_listados is assigned, so any member access
-    ''' before that throws NullReferenceException.
+    ''' Esther gives the country, legal-type and ID-type lists that the load reads.
     ''' </summary>
-    Dim Esther As Prod_listados
+    Dim Esther As New Prod_listados
 
 End Class

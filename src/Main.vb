@@ -72,7 +72,7 @@ Partial Public Class Main
         Check_()
         ' This only applies when the path ends exactly in "\MySQL\" (7 characters). The version
         ' folder is then appended, so the backup menu can find mysqldump.exe under it.
-        If Right(RutaMysqlS.ToString, 7) = "\MySQL\" Then RutaMysqlS.Append(ApropiateMysqlVersions(RutaMysqlS.ToString))
+        If Microsoft.VisualBasic.Right(RutaMysqlS.ToString, 7) = "\MySQL\" Then RutaMysqlS.Append(ApropiateMysqlVersions(RutaMysqlS.ToString))
         splash.Close()
         splash.Dispose()
         HideLMenus(False)
@@ -89,7 +89,7 @@ Partial Public Class Main
 
         ' A fiscal printer is assumed only when the printer name starts with these 16 characters.
         ' Pfiscal then makes the close handler release its ports.
-        If Left(ImpFact.ToString, 16) = "Impresora Fiscal" Then
+        If Microsoft.VisualBasic.Left(ImpFact.ToString, 16) = "Impresora Fiscal" Then
             '-----------------------------------------------------------------
             'parámetros necesarios para el correcto funcionamiento de las impresoras fiscales
             '-----------------------------------------------------------------
@@ -134,7 +134,7 @@ Partial Public Class Main
         tmr1 = " Ver. 1.0.10"
         DisplayLCD(tmr1, "Sistemas DordaBex - Gym ")
         ' The company name is cut to 70 characters to keep the title bar readable.
-        Me.Text = "Sistemas DordaBex - Gym  Ver.  1.0.10  " & Left(NombreEmpresa.ToString, 70) & ".. Usuario: (" & OperadorDiariodeTurno & ").."
+        Me.Text = "Sistemas DordaBex - Gym  Ver.  1.0.10  " & Microsoft.VisualBasic.Left(NombreEmpresa.ToString, 70) & ".. Usuario: (" & OperadorDiariodeTurno & ").."
 
         ' Either condition alone is enough to show the notices.
         If NotAliniciar = True Or Ltrue = False Then
@@ -158,7 +158,7 @@ Partial Public Class Main
     ''' </summary>
     Friend Sub IniciaFlagData()
         TMRENVOCA.Tag = 150
-        lblconfiguration.Text = "Empresa Actual: " & Left(Fantasia.ToString, 80)
+        lblconfiguration.Text = "Empresa Actual: " & Microsoft.VisualBasic.Left(Fantasia.ToString, 80)
         TMRENVOCA.Interval = 100
         TMRENVOCA.Enabled = True
     End Sub

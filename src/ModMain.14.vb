@@ -361,10 +361,4 @@ derecho1:   Return True
 
     End Function
 
-    Private Function EscaparTextoSql(valor As String) As String
-        ' Nothing becomes an empty string, so the concatenated SQL still gets ''.
-        If valor Is Nothing Then Return ""
-        Return MySqlHelper.EscapeString(valor)
-    End Function
-
 End Module

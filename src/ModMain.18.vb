@@ -6,12 +6,25 @@ Imports System.Reflection
 Imports ZXing
 
 
-Module ModMain
+Partial Module ModMain
 
-    Friend Ser_localHost As String
-    Friend UserD3xDRoot As String
-    Friend PassD3xDRoot As String
-    Friend DBGlobal As String
+    ' The same credentials as UserDordaBexRoot/PassDordaBexRoot, which LeerInicio sets.
+    Friend Property UserD3xDRoot As String
+        Get
+            Return UserDordaBexRoot
+        End Get
+        Set(value As String)
+            UserDordaBexRoot = value
+        End Set
+    End Property
+    Friend Property PassD3xDRoot As String
+        Get
+            Return PassDordaBexRoot
+        End Get
+        Set(value As String)
+            PassDordaBexRoot = value
+        End Set
+    End Property
 
     ''' <summary>
     ''' Maps a colour name, in Spanish plus a few English or Portuguese spellings, to a VB RGB

@@ -7,12 +7,7 @@ Imports System.Security.Cryptography
 Imports System.Web
 Imports Microsoft.VisualBasic
 
-Module ModMain
-
-    Friend Ser_localHost As String
-    Friend UserD3xDRoot As String
-    Friend PassD3xDRoot As String
-    Friend DBGlobal As String
+Partial Module ModMain
 
 
 

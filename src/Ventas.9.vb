@@ -28,7 +28,7 @@ Partial Public Class ventas
     Private Sub quitar_Cierra_Conf()
         Try
             'esto me crea o abre un archivo
-            FileOpen(1, RutaLocal & "COVLOCAL.DAT", OpenMode.Output)
+            FileOpen(1, RutaLocal.ToString & "COVLOCAL.DAT", OpenMode.Output)
             ' esto me guarda en el archivo las variables declaradas
             PrintLine(1, "x" & 0)
             ' Line index 1. Index 0 and index 3 hold a fixed 0 so the later lines keep their
@@ -77,26 +77,26 @@ Partial Public Class ventas
     ''' </summary>
     Private Sub quitar_inicia_Conf()
 
-        If My.Computer.FileSystem.FileExists(RutaLocal & "COVLOCAL.DAT") Then
+        If My.Computer.FileSystem.FileExists(RutaLocal.ToString & "COVLOCAL.DAT") Then
             ' Holds 15 lines (indices 0 to 14). A longer file overflows the array and goes to
             ' Catch before any value is applied, so the defaults stay.
             Dim lista(14) As String ' una array para quitar lista
 
 
             ' Defaults first, so a short or unreadable file leaves a known state.
-            EscogerCantidadToolStripMenuItem.CheckState = vbUnchecked
-            SelecionarPreciosToolStripMenuItem.CheckState = vbUnchecked
+            EscogerCantidadToolStripMenuItem.CheckState = CheckState.Unchecked
+            SelecionarPreciosToolStripMenuItem.CheckState = CheckState.Unchecked
 
-            PredefinirBusquedaPorReferenciaToolStripMenuItem.CheckState = vbUnchecked
-            predefinirPrServicio.CheckState = vbUnchecked
-            PredefinirPagosMultiplesToolStripMenuItem.CheckState = vbUnchecked
+            PredefinirBusquedaPorReferenciaToolStripMenuItem.CheckState = CheckState.Unchecked
+            predefinirPrServicio.CheckState = CheckState.Unchecked
+            PredefinirPagosMultiplesToolStripMenuItem.CheckState = CheckState.Unchecked
 
             lblubica.Text = 0
-            mnushowmsgothers.CheckState = vbUnchecked
+            mnushowmsgothers.CheckState = CheckState.Unchecked
             Dim a As Integer
 
             Try
-                FileOpen(1, RutaLocal & "COVLOCAL.DAT", OpenMode.Input)
+                FileOpen(1, RutaLocal.ToString & "COVLOCAL.DAT", OpenMode.Input)
                 ' esto lee el archivo
                 Do Until EOF(1)
                     lista(a) = LineInput(1)
@@ -157,11 +157,11 @@ Partial Public Class ventas
                 ' These two flags override what was saved, so a stored checked state does not
                 ' survive when they are False.
                 If SiNoF2Ventas = False Then
-                    EscogerCantidadToolStripMenuItem.CheckState = vbUnchecked
+                    EscogerCantidadToolStripMenuItem.CheckState = CheckState.Unchecked
                 End If
 
                 If yesF7 = False Then
-                    SelecionarPreciosToolStripMenuItem.CheckState = vbUnchecked
+                    SelecionarPreciosToolStripMenuItem.CheckState = CheckState.Unchecked
                 End If
                 ' Runs only after every option is restored, using the final location value.
                 Locldepositos(Val(lblubica.Text), True)
@@ -417,7 +417,7 @@ Partial Public Class ventas
     Private Sub LocalSaveConf()
         Try
             'esto me crea o abre un archivo
-            FileOpen(1, RutaLocal & "COVLOCAL.DAT", OpenMode.Output)
+            FileOpen(1, RutaLocal.ToString & "COVLOCAL.DAT", OpenMode.Output)
             ' esto me guarda en el archivo las variables declaradas
             PrintLine(1, "x" & 0)
             PrintLine(1, "x" & EscogerCantidadToolStripMenuItem.CheckState)

@@ -323,7 +323,7 @@ Partial Public Class ventas
         End If
         If Val(lblelcolor.Text) > 0 Then
             Try
-                cspresentacion = cspresentacion & " Color (" & Left(DevColorName(Val(lblelcolor.Text)), 10) & ")"
+                cspresentacion = cspresentacion & " Color (" & Microsoft.VisualBasic.Left(DevColorName(Val(lblelcolor.Text)), 10) & ")"
             Catch ex2 As Exception
                 cspresentacion = cspresentacion & ""
             End Try

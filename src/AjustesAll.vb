@@ -1,0 +1,3 @@
+Public Class AjustesAll
+
+End Class

@@ -1,0 +1,3 @@
+Public Class AuditoriaFiscal
+
+End Class

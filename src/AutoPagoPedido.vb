@@ -1,0 +1,3 @@
+Public Class AutoPagoPedido
+
+End Class

@@ -1,0 +1,3 @@
+Public Class AvancedDB
+
+End Class

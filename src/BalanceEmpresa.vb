@@ -1,0 +1,3 @@
+Public Class BalanceEmpresa
+
+End Class

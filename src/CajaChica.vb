@@ -1,0 +1,3 @@
+Public Class CajaChica
+
+End Class

@@ -1,0 +1,3 @@
+Public Class CajaInfp
+
+End Class

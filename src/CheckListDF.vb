@@ -1,0 +1,3 @@
+Public Class CheckListDF
+
+End Class

@@ -1,0 +1,3 @@
+Public Class ComparaPriceList
+
+End Class

@@ -1,0 +1,3 @@
+Public Class CostosFijos
+
+End Class

@@ -1,0 +1,3 @@
+Public Class CuponOferta
+
+End Class

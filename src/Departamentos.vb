@@ -1,0 +1,7 @@
+Public Class Departamentos
+
+    Friend Sub IniciaLocal(ByVal nllamada As Integer)
+        lblllamada.Text = nllamada
+    End Sub
+
+End Class

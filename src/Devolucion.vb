@@ -1,0 +1,3 @@
+Public Class Devolucion
+
+End Class

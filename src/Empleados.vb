@@ -1,0 +1,3 @@
+Public Class Empleados
+
+End Class

@@ -1,0 +1,3 @@
+Public Class EmpresasFilialesMain
+
+End Class

@@ -1,0 +1,3 @@
+Public Class Etiquet
+
+End Class

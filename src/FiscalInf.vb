@@ -1,0 +1,3 @@
+Public Class FiscalInf
+
+End Class

@@ -1,0 +1,3 @@
+Public Class FrmProveedor
+
+End Class

@@ -1,0 +1,3 @@
+Public Class Gastos
+
+End Class

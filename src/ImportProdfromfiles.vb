@@ -1,0 +1,3 @@
+Public Class ImportProdfromfiles
+
+End Class

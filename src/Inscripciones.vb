@@ -1,0 +1,3 @@
+Public Class Inscripciones
+
+End Class

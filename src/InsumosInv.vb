@@ -1,0 +1,3 @@
+Public Class InsumosInv
+
+End Class

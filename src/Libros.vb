@@ -1,0 +1,3 @@
+Public Class Libros
+
+End Class

@@ -1,0 +1,3 @@
+Public Class MerchantOtp
+
+End Class

@@ -1,0 +1,3 @@
+Public Class OrdenC
+
+End Class

@@ -1,0 +1,3 @@
+Public Class OrderServices
+
+End Class

@@ -1,0 +1,3 @@
+Public Class PagoProveedores
+
+End Class

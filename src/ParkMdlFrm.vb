@@ -1,0 +1,3 @@
+Public Class ParkMdlFrm
+
+End Class

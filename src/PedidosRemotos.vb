@@ -1,0 +1,3 @@
+Public Class PedidosRemotos
+
+End Class

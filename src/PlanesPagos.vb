@@ -1,0 +1,3 @@
+Public Class PlanesPagos
+
+End Class

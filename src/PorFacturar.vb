@@ -1,0 +1,3 @@
+Public Class PorFacturar
+
+End Class

@@ -1,0 +1,3 @@
+Public Class Presupuestos
+
+End Class

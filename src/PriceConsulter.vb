@@ -1,0 +1,3 @@
+Public Class PriceConsulter
+
+End Class

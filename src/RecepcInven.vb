@@ -1,0 +1,3 @@
+Public Class RecepcInven
+
+End Class

@@ -1,0 +1,3 @@
+Public Class RepCempresas
+
+End Class

@@ -1,0 +1,42 @@
+Imports MySql.Data.MySqlClient
+' Prepares the report lists shown by the Lreports form.
+Public Class ReportsAll
+    ' Lista: 0 all clients, 1 with debt, 2 with credit in favour, 3 with both. False when there is nothing to show.
+    Friend Function Rep_ClientesAll_List(ByVal Lista As Integer) As Boolean
+        Dim Filtro As String = ""
+        Select Case Lista
+            Case 1 : Filtro = " WHERE cdeuda>0"
+            Case 2 : Filtro = " WHERE ciafavor>0"
+            Case 3 : Filtro = " WHERE cdeuda>0 AND ciafavor>0"
+        End Select
+        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return False
+        Dim Dt As New DataTable
+        Try
+            Dim Ad As New MySqlDataAdapter(New MySqlCommand("SELECT cid,crif,cnombre,ctelefono,ccorreo,cdeuda,ciafavor FROM clientes" & Filtro & " ORDER BY cnombre", CoN))
+            Ad.Fill(Dt)
+        Catch ex As Exception
+        End Try
+        CN_Close(CoN)
+        If Dt.Rows.Count = 0 Then Return False
+        Dim Mon As String = DevMonedaSTR(CuentasEnDivisasShort)
+        ReportPreparing.Show()
+        ReportPreparing.PreparaEntornoBar(Dt.Rows.Count, "Listado de Clientes")
+        With Lreports.dbhResult
+            .Rows.Clear()
+            .Columns.Clear()
+            For Each t As String In {"ID", IDpais.ToString, "Nombre", "Teléfono", "Correo", "Deuda " & Mon, "Saldo a Favor " & Mon}
+                .Columns.Add("c" & .Columns.Count, t)
+            Next
+            .Columns(5).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            .Columns(6).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+            For i As Integer = 0 To Dt.Rows.Count - 1
+                Dim r As DataRow = Dt.Rows(i)
+                .Rows.Add(r("cid").ToString, r("crif").ToString, r("cnombre").ToString, r("ctelefono").ToString, r("ccorreo").ToString,
+                          My_Formati(Reemplazardecimales(r("cdeuda").ToString), DecTot, 1), My_Formati(Reemplazardecimales(r("ciafavor").ToString), DecTot, 1))
+                ReportPreparing.ProgresoBar(i + 1)
+            Next
+        End With
+        ReportPreparing.Terminar()
+        Return True
+    End Function
+End Class

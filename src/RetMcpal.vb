@@ -1,0 +1,3 @@
+Public Class RetMcpal
+
+End Class

@@ -1,0 +1,3 @@
+Public Class RetMcpalEmite
+
+End Class

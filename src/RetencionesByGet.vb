@@ -1,0 +1,3 @@
+Public Class RetencionesByGet
+
+End Class

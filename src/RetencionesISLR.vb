@@ -1,0 +1,3 @@
+Public Class RetencionesISLR
+
+End Class

@@ -1,0 +1,3 @@
+Public Class RetencionesIVA
+
+End Class

@@ -1,0 +1,3 @@
+Public Class RetenidoISLR
+
+End Class

@@ -1,0 +1,3 @@
+Public Class RetenidoIVA
+
+End Class

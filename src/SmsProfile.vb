@@ -1,0 +1,3 @@
+Public Class SmsProfile
+
+End Class

@@ -1,0 +1,3 @@
+Public Class SucursalesMain
+
+End Class

@@ -1,0 +1,3 @@
+Public Class Traslados
+
+End Class

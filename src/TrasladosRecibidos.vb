@@ -1,0 +1,3 @@
+Public Class TrasladosRecibidos
+
+End Class

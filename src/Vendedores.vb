@@ -1,0 +1,3 @@
+Public Class Vendedores
+
+End Class

@@ -1,0 +1,3 @@
+Public Class bPaid
+
+End Class

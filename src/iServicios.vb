@@ -1,0 +1,3 @@
+Public Class iServicios
+
+End Class

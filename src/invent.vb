@@ -1,0 +1,3 @@
+Public Class invent
+
+End Class

@@ -1,0 +1,3 @@
+Public Class muebles
+
+End Class

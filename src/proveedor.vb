@@ -1,0 +1,3 @@
+Public Class proveedor
+
+End Class

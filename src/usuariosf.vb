@@ -1,0 +1,3 @@
+Public Class usuariosf
+
+End Class
