@@ -15,3 +15,9 @@ FLUSH PRIVILEGES;"
 if [ "$(mariadb -N -e "select count(*) from information_schema.tables where table_schema='D3GYM_DBASE' and table_name='fijos'")" = 0 ]; then
   mariadb D3GYM_DBASE < src/Database/D3GYM_DBASE.sql
 fi
+# The backup runs mysqldump.exe/mysql.exe from PATH3 as root with Module1.vb's password: links to
+# the MariaDB client, and root let in with that password as well as through its socket.
+mkdir -p /usr/local/lib/gym-mysql
+ln -sf /usr/bin/mariadb-dump /usr/local/lib/gym-mysql/mysqldump.exe
+ln -sf /usr/bin/mariadb /usr/local/lib/gym-mysql/mysql.exe
+mariadb -e "ALTER USER 'root'@'localhost' IDENTIFIED VIA unix_socket OR mysql_native_password USING PASSWORD('<ROOT_PASSWORD>')"

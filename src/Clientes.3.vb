@@ -261,9 +261,9 @@ Partial Public Class Clientes
         If My.Computer.FileSystem.FileExists(rcod) Then
             Try
                 ' The box is checked before loading, so it stays checked even if the file cannot
-                ' be read. Image.FromFile keeps the file open while the image is in use.
+                ' be read.
                 chkimagencap.CheckState = CheckState.Checked
-                PbPicture.Image = Image.FromFile(rcod)
+                PbPicture.Image = ReturnImage(Nid, RutaMain.ToString & EmpFolder & "Clientes\", ".jpg")
             Catch ex As Exception
 
             End Try
@@ -271,7 +271,7 @@ Partial Public Class Clientes
         Else
 
             rcod = RutaMain.ToString & EmpFolder & "Servicios\mainguest.jpg"
-            If My.Computer.FileSystem.FileExists(rcod) Then PbPicture.Image = Image.FromFile(rcod)
+            If My.Computer.FileSystem.FileExists(rcod) Then PbPicture.Image = ReturnImage("mainguest", RutaMain.ToString & EmpFolder & "Servicios\", ".jpg")
         End If
     End Sub
     ''' <summary>

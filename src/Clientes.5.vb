@@ -301,7 +301,7 @@ Partial Public Class Clientes
         Dim condi As String
         ' Visits always use fecha1 to fecha2 as given. Month and year choices are not widened
         ' here, so MES ACTUAL covers only the one day set by the combo.
-        condi = " and cdatein BETWEEN '" & FechaFormatedYMD(fecha1) & "' and '" & FechaFormatedYMD(fecha2) & "'"
+        condi = " and cdatein BETWEEN '" & FechaFormatedYMD(fecha1) & "' and '" & FechaFormatedYMD(fecha2) & " 23:59:59'"
         MyCommand.CommandText = "select * from clientevisit WHERE cvid=" & pid & condi & " Order By cdatein DESC;"
         MyAdapter.SelectCommand = MyCommand
         Try

@@ -217,6 +217,10 @@ Partial Public Class Clientes
         End If
     End Sub
 
+    Private Sub tlmonea_Click(sender As Object, e As EventArgs) Handles tlmonea.Click, tlmoneb.Click, tlmonec.Click
+        If Not Historico_Clientes(Val(lblidcl.Text), date1.Text, date2.Text, sender.Text) Then SumarHistoricos()
+    End Sub
+
     Private Sub EnviarCorreoAClienteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EnviarCorreoAClienteToolStripMenuItem.Click
         If Cmdsalvar.Enabled = True Then Exit Sub
         If Val(lblidcl.Text) = 0 Then Exit Sub

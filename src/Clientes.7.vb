@@ -78,7 +78,7 @@ Partial Public Class Clientes
     Private Shared Function TextoSql(ByVal valor As String) As String
         ' Apostrophes become ´ before escaping, so stored text never holds a straight apostrophe.
         ' The branch sync on the create path applies the same replacement to the ID.
-        Return MySqlHelper.EscapeString(Replace(valor, "'", "´"))
+        Return MySqlHelper.EscapeString(Replace(valor, "'", "´") & "")
     End Function
     Private Sub cmdcancel_Click(sender As Object, e As EventArgs) Handles Cmdcancel.Click
         Clientes_block(True)
@@ -355,7 +355,7 @@ Partial Public Class Clientes
         If Val(lblsele.Text) > 1.0 Then Exit Sub
         If Not CBool(DbFact.Item(0, Slrow).Value) Then Exit Sub
         Dim rtipo As String
-        rtipo = DevTipoDocsOficialSTR(Val(DbFact.Item(5, Slrow).Value))
+        rtipo = DbFact.Item(5, Slrow).Value & ""
         Dim PuedeVer As Boolean = False
         ' Only these four document types can be displayed.
         If rtipo = "FCT" Or rtipo = "NCD" Or rtipo = "NDB" Or rtipo = "NTE" Then PuedeVer = True

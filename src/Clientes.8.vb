@@ -279,7 +279,7 @@ Partial Public Class Clientes
     End Sub
 
     Private Function BuscarHistorialPagos(ByVal clinteRif As String, ByVal Optiones As Byte, ByVal Elnpedido As Integer, ByVal Noborrar As Boolean, ByVal LaMoneda As String) As Boolean
-        TlExporthis.Enabled = False
+        TlExporthis.Enabled = False : btnexporthis.Enabled = False
         TlPrintHis.Enabled = False
 
         ' Dashes and dots are stripped on both sides of the comparison, so "J-123.45" and "J12345"
@@ -394,7 +394,7 @@ Partial Public Class Clientes
                 ' Export and print follow the grid, which can keep earlier rows when Noborrar is
                 ' set, while the return value reports only this query.
                 If Dbpagohis.RowCount > 0 Then
-                    TlExporthis.Enabled = True
+                    TlExporthis.Enabled = True : btnexporthis.Enabled = True
                     TlPrintHis.Enabled = True
                 End If
                 Return locok

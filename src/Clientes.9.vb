@@ -432,7 +432,7 @@ ToolStripButton8.Click
         Page1 = 1
         ItemsImpresos = 0
         maximoTotal = DbVisit.Rows.Count - 1
-        ImprimirOrdenes(2)
+        ImprimirAlla(0, True)
     End Sub
     Private Sub Tlconsultv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tlconsultv.Click
         If txtrif.Text = "" Then Exit Sub

@@ -25,7 +25,7 @@ Public Class ConfRut
             Dim cr As New Correo
             Dim nuevas As String = "SERVER=" & txtserver.Text.Trim & vbCrLf & "DBASE=" & txtdbase.Text.Trim & vbCrLf &
                 "UDBMN=" & cr.EncriptarCadena(txtuser.Text.Trim) & vbCrLf & "PSDBM=" & cr.EncriptarCadena(txtpass.Text) & vbCrLf
-            Dim contenido As String = nuevas & "[/EMP]" & vbCrLf
+            Dim contenido As String = nuevas & RutasFaltan("") & "[/EMP]" & vbCrLf
             If File.Exists(ruta) Then
                 Dim bloques() As String = File.ReadAllText(ruta, Encoding.Default).Split(New String() {"[/EMP]", "[/emp]"}, StringSplitOptions.RemoveEmptyEntries)
                 If bloques.Length > 0 Then
@@ -37,7 +37,7 @@ Public Class ConfRut
                             If k.IndexOf("="c) > 0 Then k = k.Substring(0, k.IndexOf("="c)).Trim.ToUpper
                             Return Not {"SERVER", "DBASE", "PATH4", "UDBMN", "PSDBM"}.Contains(k)
                         End Function)
-                    bloques(idx) = If(idx > 0, vbCrLf, "") & nuevas & String.Join(vbCrLf, quedan).TrimStart(ChrW(13), ChrW(10))
+                    bloques(idx) = If(idx > 0, vbCrLf, "") & nuevas & RutasFaltan(bloques(idx)) & String.Join(vbCrLf, quedan).TrimStart(ChrW(13), ChrW(10))
                     contenido = String.Join("[/EMP]", bloques)
                 End If
             End If
@@ -48,10 +48,17 @@ Public Class ConfRut
             Exit Sub
         End Try
         If LeerInicio() Then
+            If Not Directory.Exists(RutaMain.ToString & EmpFolder & "Data") Then MakeFoldersVersion(RutaMain.ToString & EmpFolder.TrimEnd("\"c))
             MsgBox("¡Datos del servidor guardados satisfactoriamente!", MsgBoxStyle.Information, "Datos del Servidor")
             Me.Close()
         End If
     End Sub
+
+    ' A block without PATH1 (RutaMain) gets the program folder; without PATH3, the MySQL client folder when found.
+    Private Function RutasFaltan(bloque As String) As String
+        Dim claves = bloque.Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None).Select(Function(l) l.Trim.TrimStart("#"c).Split("="c)(0).Trim.ToUpper)
+        Return If(claves.Contains("PATH1"), "", "PATH1=" & RutaLocal.ToString & vbCrLf) & If(claves.Contains("PATH3") Or RutaMysqlS.Length = 0, "", "PATH3=" & RutaMysqlS.ToString & vbCrLf)
+    End Function
 
     Private Sub btnexit_Click(sender As Object, e As EventArgs) Handles btnexit.Click
         If btnexit.Text = "Salir" Then End

@@ -21,9 +21,9 @@ Public Class Espreports
         Return My_Formati(Reemplazardecimales(o.ToString), DecTot, 1)
     End Function
 
-    ' The digits of ParamEmailSends pick the parts: 1st sales by document type, 2nd client visits, 3rd overdue receivables.
+    ' The digits of ParamEmailSends (fijos.hmil, the setup boxes) pick the parts: 1st the day's sales, 4th products out of stock, 6th overdue receivables.
     Friend Function PrepararElCorreoaEnviar(ByVal Mostrar As Boolean) As Boolean
-        Dim P As String = ParamEmailSends.ToString
+        Dim P As String = ParamEmailSends.ToString.PadLeft(10, "0"c)
         Dim C As New Text.StringBuilder
         C.AppendLine(NombreEmpresa.ToString & "  " & IDpais.ToString & " " & RifEmpresa.ToString)
         C.AppendLine("Resumen del día " & Format(Today, "dd/MM/yyyy") & vbNewLine)
@@ -33,10 +33,10 @@ Public Class Espreports
                 C.AppendLine("  " & r("ftipo").ToString & ": " & r("n").ToString & " documentos, total " & M(r("t")) & " " & Mone.ToString)
             Next
         End If
-        If Mid(P, 2, 1) = "1" Then
-            C.AppendLine("Visitas de clientes: " & Tabla("SELECT COUNT(*) AS n FROM clientevisit WHERE DATE(cdatein)=@p0", Today.Date).Rows(0)("n").ToString)
+        If Mid(P, 4, 1) = "1" Then
+            C.AppendLine("Productos agotados: " & Tabla("SELECT COUNT(*) AS n FROM productos WHERE pexiste<=0").Rows(0)("n").ToString)
         End If
-        If Mid(P, 3, 1) = "1" Then
+        If Mid(P, 6, 1) = "1" Then
             Dim D As DataTable = Tabla("SELECT COUNT(*) AS n,IFNULL(SUM(ltotaldeuda-ltotalpagado),0) AS t FROM deudacustomerlist WHERE lfechavence<@p0 AND ltotaldeuda>ltotalpagado", Today.Date)
             If D.Rows.Count > 0 Then C.AppendLine("Cuentas por cobrar vencidas: " & D.Rows(0)("n").ToString & ", por " & M(D.Rows(0)("t")))
         End If

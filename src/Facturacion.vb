@@ -138,6 +138,21 @@ Public Class Facturacion
         ev.HasMorePages = False
     End Sub
 
+    ' Mono's printer graphics place text in points but lines in hundredths of an inch, and drop clipped text: there a page is drawn on a bitmap and printed as an image.
+    Friend Shared Sub PaginaImpresa(ByVal ev As PrintPageEventArgs, ByVal Dibujo As PrintPageEventHandler)
+        If Type.GetType("Mono.Runtime") Is Nothing Then Dibujo(Nothing, ev) : Return
+        Using b As New Bitmap(ev.PageBounds.Width * 3, ev.PageBounds.Height * 3)
+            b.SetResolution(100, 100)
+            Using g As Graphics = Graphics.FromImage(b)
+                g.Clear(Color.White) : g.ScaleTransform(3, 3)
+                Dim e2 As New PrintPageEventArgs(g, ev.MarginBounds, ev.PageBounds, ev.PageSettings)
+                Dibujo(Nothing, e2)
+                ev.HasMorePages = e2.HasMorePages
+            End Using
+            ev.Graphics.DrawImage(b, ev.PageBounds)
+        End Using
+    End Sub
+
     Private Function Imprimir(ByVal model As String, ByVal Impresora As String, ByVal Ver As Boolean, ByVal Copias As Integer) As Boolean
         Ticket = Left(model, 5) = "Ticke" Or Left(Impresora, 5) = "Ticke"
         Dim pd As New PrintDocument
@@ -148,7 +163,7 @@ Public Class Facturacion
             AddHandler pd.BeginPrint, Sub(s, e)
                                           Indice = 0 : Pagina = 1
                                       End Sub
-            AddHandler pd.PrintPage, AddressOf Dibujar
+            AddHandler pd.PrintPage, Sub(s, e) PaginaImpresa(e, AddressOf Dibujar)
             If Ver Then
                 Dim Dlg As New PrintPreviewDialog With {.Document = pd}
                 Dlg.ShowDialog()

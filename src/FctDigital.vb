@@ -27,7 +27,7 @@ Public Class FctDigital
         Dim g As DataGridView = TryCast(Obji, DataGridView)
         If g IsNot Nothing Then
             For Each r As DataGridViewRow In g.Rows
-                If Not r.IsNewRow Then D.AppendLine(Join({"ITEM", r.Cells(0).Value & "", r.Cells(1).Value & "", r.Cells(2).Value & "", r.Cells(3).Value & "", r.Cells(4).Value & "", r.Cells(25).Value & ""}, "|"))
+                If Not r.IsNewRow Then D.AppendLine(Join({"ITEM", r.Cells(0).Value & "", r.Cells(1).Value & "", r.Cells(2).Value & "", r.Cells(3).Value & "", r.Cells(4).Value & "", CStr(DevTaxNowValorDbl(r.Cells(5).Value))}, "|"))
             Next
         End If
         D.AppendLine(Join({"TOTALES", M(SubTotal), M(prdes), M(Tot_Desc), M(prRec), M(Tot_Recargo), Lista(BasesImpo), Lista(TaxAmount), M(retIva), M(retIslr), M(IGTF), M(total)}, "|"))

@@ -6,7 +6,7 @@ Public Class Fiscales
     Private Const MaxTotal As Double = 9999999999.99
 
     Private Function Conectar(ByVal model As String) As FiscalPrinterStandIn
-        If Abierta IsNot Nothing AndAlso Abierta.Abierto AndAlso Abierta.Modelo = model Then Return Abierta
+        If Abierta IsNot Nothing AndAlso Abierta.Abierto AndAlso Abierta.Modelo = model Then SerialMaquinaN.Length = 0 : SerialMaquinaN.Append(Abierta.Serial) : Return Abierta
         Dim Alterna As Boolean = model <> "" And model = ImpFactAlternative.ToString And model <> ImpFact.ToString
         Dim Pto As String = If(Alterna, NdataPrintIPFollowAlterna.ToString, NdataPrintIPFollow.ToString)
         If Pto = "" Then Pto = If(Alterna, PFpuertoAlterno.ToString, PFpuerto.ToString)
@@ -104,7 +104,7 @@ Public Class Fiscales
         If g IsNot Nothing Then
             For Each r As DataGridViewRow In g.Rows
                 If r.IsNewRow Then Continue For
-                L.Add(Format(N(r.Cells(0).Value), "0.000") & " x " & M(N(r.Cells(3).Value)) & "  " & r.Cells(2).Value & "  (" & N(r.Cells(25).Value) & "%)  " & M(N(r.Cells(4).Value)))
+                L.Add(Format(N(r.Cells(0).Value), "0.000") & " x " & M(N(r.Cells(3).Value)) & "  " & r.Cells(2).Value & "  (" & DevTaxNowValorDbl(r.Cells(5).Value) & "%)  " & M(N(r.Cells(4).Value)))
             Next
         End If
         If Tot_Desc <> 0 Then L.Add("DESCUENTO " & prdes & "%  -" & M(Tot_Desc))

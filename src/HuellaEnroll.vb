@@ -247,14 +247,14 @@ Public Class HuellaEnroll
         DetenerCaptura()
         If ProcederSalvar() Then
             Captura.Dispose()
+            MessageBox.Show("¡Registro de huella almacenado satisfactoriamente!", "Proceso completado", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Me.Close()
             Me.Dispose()
-            MessageBox.Show("¡Registro de huella almacenado satisfactoriamente!", "Proceso completado", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         Else
+            MessageBox.Show("¡No es posible almacenar el perfil de huella!", "Surgieronn algunos errores", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Me.Close()
             Me.Dispose()
-            MessageBox.Show("¡No es posible almacenar el perfil de huella!", "Surgieronn algunos errores", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
 

@@ -153,7 +153,7 @@ Public Class Instructores
             Dbclases.Rows.Clear()
             If MyData.Rows.Count > 0 Then
                 For i = 0 To MyData.Rows.Count - 1
-                    Dbclases.Rows.Add(MyData.Rows(i).Item("insid").ToString, MyData.Rows(i).Item("insnombre").ToString.ToUpper, MyData.Rows(i).Item("insci").ToString, MyData.Rows(i).Item("inshabilities").ToString, MyData.Rows(i).Item("instel").ToString, MyData.Rows(i).Item("insemail").ToString, MyData.Rows(i).Item("insobserva").ToString)
+                    Dbclases.Rows.Add(MyData.Rows(i).Item("icid").ToString, FechaFormatedCustomFromYMD(MyData.Rows(i).Item("icdate").ToString), MyData.Rows(i).Item("icdetalle").ToString, My_Formati(Reemplazardecimales(MyData.Rows(i).Item("iccosto").ToString), DecTot, 1), FechaFormatedCustomFromYMD(MyData.Rows(i).Item("icdatepago").ToString), MyData.Rows(i).Item("icidinstr").ToString)
                 Next
             End If
             Call CN_Close(CoN)
@@ -467,7 +467,7 @@ Public Class Instructores
         Dim rpt As New OpcionPrint()
 
         If i = 2 Then
-            ColMostrar = {0, 1, 2, 3, 4, 5, 6, 7}
+            ColMostrar = {0, 1, 2, 3, 4, 5, 6}
             AnchoCol = {40, 150, 80, 80, 90, 90, 90, 90}
             AlinCol = {20, 20, 150, 80, 100, 100, 100, 100}
             TipoCol = {0, 0, 0, 1, 1, 1, 1, 1}
@@ -475,7 +475,7 @@ Public Class Instructores
             AnchoCols = {20, 20, 50, 60, 70, 60, 40, 200}
             rpt.MadeReportPrinted(iNorma, Db1, Db1.RowCount - 1, "Listado de Instructores", "", 7, 8, True, ColMostrar, AnchoCol, AlinCol, TipoCol, Mensaje1, AnchoCols, 0, False)
 
-        ElseIf i = 2 Then
+        ElseIf i = 3 Then
             ColMostrar = {0, 1, 2, 3, 4, 5}
             AnchoCol = {40, 200, 100, 120, 100, 100}
             AlinCol = {20, 40, 210, 120, 100, 100}
@@ -509,7 +509,7 @@ Public Class Instructores
             ' A new record starts with insclasesold, insdeudaaold, inssaldoactual and insfill all
             ' at 0.
             qry = "INSERT INTO instructores(insnombre,insci,insdir,instel,insemail,inshabilities,insobserva,insclasesold,
-        insdeudaaold,inssaldoactual,insfill) VALUES ('" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtNombre.Text.ToUpper, 100), "'", "")) & "','" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtCedula.Text.ToUpper, 22), "'", "")) & "','" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtDireccion.Text, 100), "'", "")) & "','" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtTelefono.Text.ToUpper, 70), "'", "")) & "','" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(Txtcorreo.Text.ToLower, 100), "'", "")) & "','" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtHablidades.Text.ToUpper, 100), "'", "")) & "','" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtObservaciones.Text.ToUpper, 100), "'", "")) & "',0,0,0,0);"
+        insdeudaaold,inssaldoactual,insfill) VALUES ('" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtNombre.Text.ToUpper, 100), "'", "") & "") & "','" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtCedula.Text.ToUpper, 22), "'", "") & "") & "','" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtDireccion.Text, 100), "'", "") & "") & "','" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtTelefono.Text.ToUpper, 70), "'", "") & "") & "','" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(Txtcorreo.Text.ToLower, 100), "'", "") & "") & "','" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtHablidades.Text.ToUpper, 100), "'", "") & "") & "','" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtObservaciones.Text.ToUpper, 100), "'", "") & "") & "',0,0,0,0);"
             If CrearVarios(qry, 0) = True Then
                 MsgBox("Instructor creado satisfactoriamente", MsgBoxStyle.Information, "Instructores")
                 ' LblId must hold the new id before the reload below, because FindInstructor reads
@@ -523,9 +523,9 @@ Public Class Instructores
             End If
             Esnuevo = 0
         ElseIf Esnuevo = 1 Then
-            qry = "UPDATE instructores SET insnombre='" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtNombre.Text.ToUpper, 100), "'", "")) & "',insci='" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtCedula.Text.ToUpper, 22), "'", "")) & "',
-insdir='" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtDireccion.Text, 100), "'", "")) & "',instel='" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtTelefono.Text.ToUpper, 70), "'", "")) & "',insemail='" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(Txtcorreo.Text.ToLower, 100), "'", "")) & "',
-inshabilities='" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtHablidades.Text.ToUpper, 100), "'", "")) & "',insobserva='" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtObservaciones.Text.ToUpper, 100), "'", "")) & "' where insid=" & Val(LblId.Text) & ";"
+            qry = "UPDATE instructores SET insnombre='" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtNombre.Text.ToUpper, 100), "'", "") & "") & "',insci='" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtCedula.Text.ToUpper, 22), "'", "") & "") & "',
+insdir='" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtDireccion.Text, 100), "'", "") & "") & "',instel='" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtTelefono.Text.ToUpper, 70), "'", "") & "") & "',insemail='" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(Txtcorreo.Text.ToLower, 100), "'", "") & "") & "',
+inshabilities='" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtHablidades.Text.ToUpper, 100), "'", "") & "") & "',insobserva='" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(TxtObservaciones.Text.ToUpper, 100), "'", "") & "") & "' where insid=" & Val(LblId.Text) & ";"
 
             If CrearVarios(qry, 0) = True Then
                 MsgBox("Instructor Modificado satisfactoriamente", MsgBoxStyle.Information, "Instructores")
@@ -587,7 +587,7 @@ inshabilities='" & MySqlHelper.EscapeString(Replace(Microsoft.VisualBasic.Left(T
     Private Sub ImprimirToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImprimirToolStripMenuItem.Click
         If Tlsalvar.Enabled Then Exit Sub
         If Db1.Rows.Count < 1 Then Exit Sub
-        Call Imprimirtodos(2, True)
+        Call Imprimirtodos(If(TabControl1.SelectedIndex = 1 And TabInstructor.SelectedIndex = 1, 3, 2), True)
 
     End Sub
 

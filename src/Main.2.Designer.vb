@@ -142,7 +142,7 @@ Partial Class Main
         Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator()
         Me.mnuactivarSofware = New System.Windows.Forms.ToolStripMenuItem()
         Me.tmrtime = New System.Windows.Forms.Timer(Me.components)
-        Me.VFreePort = New System.IO.Ports.SerialPort(Me.components)
+        Me.VFreePort = New PuertoTorniquete(Me.components)
         Me.PrTBalanza = New System.IO.Ports.SerialPort(Me.components)
         Me.TMRENVOCA = New System.Windows.Forms.Timer(Me.components)
         Me.PrGaveta = New System.IO.Ports.SerialPort(Me.components)

@@ -18,7 +18,7 @@ Partial Class Main
     Friend WithEvents PorPagarToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ImportarBaseDeDatosAPartirDeArchivosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnubuscarservicios As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents VFreePort As System.IO.Ports.SerialPort
+    Friend WithEvents VFreePort As PuertoTorniquete
     Friend WithEvents SucursalesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ListarSucursalesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator

@@ -285,7 +285,9 @@ Partial Module ModMain
             Dim nuevaImg As New Bitmap(copy)
             copy.Dispose()
             ' The file is always written as JPEG, whatever extension UBICACIONsAVED has.
-            nuevaImg.Save(UBICACIONsAVED, System.Drawing.Imaging.ImageFormat.Jpeg)
+            Using Archivo As New IO.FileStream(UBICACIONsAVED, IO.FileMode.Create)
+                nuevaImg.Save(Archivo, System.Drawing.Imaging.ImageFormat.Jpeg)
+            End Using
             '' Por ultimo, limpiamos memoria de las instancias de la clase
 
             nuevaImg.Dispose()

@@ -325,7 +325,7 @@ derecho1:   Return True
     End Function
     ''' <summary>
     ''' Looks on the grid for a line equal in code, type, price, serials, location, discount, lot,
-    ''' size, color and third party, and returns that line's item sign from column 37. An empty
+    ''' size, color and third party, and returns that line's item sign from column 36. An empty
     ''' result means there was no code or no match.
     ''' </summary>
     Function EvaluarItemsInlcudeYet(enquelugar As Object, ecod As String, eprecio As Double, etipol As Int16, eseriales As String,
@@ -353,7 +353,7 @@ derecho1:   Return True
                     Val(LeGrid.Item(20, i).Value) = etalla And
                     Val(LeGrid.Item(21, i).Value) = ecolor And
                     Val(LeGrid.Item(27, i).Value) = ethirds Then
-                existe = LeGrid.Item(37, i).Value
+                existe = LeGrid.Item(36, i).Value
                 Exit For
             End If
         Next

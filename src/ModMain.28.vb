@@ -6,6 +6,9 @@ Partial Module ModMain
 
     ' Tipo de negocio que MakeFoldersVersion usa para crear carpetas: 1 = GYM
     Friend Const Entfic As Byte = 1
+    ' Servidor de correo (SMTP) por el que enviarcorreo envia; claves ServidorCorreo y PuertoCorreo de Local.ini
+    Friend ServidorCorreo As New StringBuilder("localhost")
+    Friend PuertoCorreo As Double = 25
 
 #Region "Acceso a datos con parametros"
     Private Function LocB_Cnx() As MySqlConnection
@@ -186,7 +189,7 @@ Partial Module ModMain
             {"PFpuerto", PFpuerto}, {"PFpuertoAlterno", PFpuertoAlterno}, {"NdataPrintIPFollow", NdataPrintIPFollow}, {"NdataPrintIPFollowAlterna", NdataPrintIPFollowAlterna},
             {"ImpFactAlternative", ImpFactAlternative}, {"tipoFactAlternative", tipoFactAlternative}, {"GavPuerto", GavPuerto}, {"GavTipo", GavTipo},
             {"DisPuerto", DisPuerto}, {"DisTipo", DisTipo}, {"HuellasTipo", HuellasTipo}, {"TorniqueteTipo", TorniqueteTipo}, {"TorniquetePuerto", TorniquetePuerto},
-            {"Torniquetecodes", Torniquetecodes}, {"LTipoFactuRemoto", LTipoFactuRemoto}, {"Limpreremota", Limpreremota}, {"EstacionLocalPredefinida", EstacionLocalPredefinida}}
+            {"Torniquetecodes", Torniquetecodes}, {"ServidorCorreo", ServidorCorreo}, {"LTipoFactuRemoto", LTipoFactuRemoto}, {"Limpreremota", Limpreremota}, {"EstacionLocalPredefinida", EstacionLocalPredefinida}}
         For Each K As String In Textos.Keys
             If D.ContainsKey(K) Then Textos(K).Clear().Append(D(K))
         Next
@@ -222,6 +225,7 @@ Partial Module ModMain
         YesVpos = LocB_N(D, "YesVpos", YesVpos)
         maximodia_afact = LocB_N(D, "maximodia_afact", maximodia_afact)
         NBackTimeComp = LocB_N(D, "NBackTimeComp", NBackTimeComp)
+        PuertoCorreo = LocB_N(D, "PuertoCorreo", PuertoCorreo)
 
         If D.ContainsKey("SerieNroUniqueA") Then SerieNroUniqueA = D("SerieNroUniqueA")
         If D.ContainsKey("SerieNroUniqueB") Then SerieNroUniqueB = D("SerieNroUniqueB")

@@ -407,7 +407,7 @@ Partial Module Module1
 
 	End Function
 
-	Private WithEvents ProcesoSegundoPlano As System.ComponentModel.BackgroundWorker
+	Private WithEvents ProcesoSegundoPlano As New System.ComponentModel.BackgroundWorker
 	Dim Varx1 As String
 	Dim Varx2 As String
 	Dim RespaldoA As String

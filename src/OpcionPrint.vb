@@ -23,7 +23,7 @@ Public Class OpcionPrint
         AddHandler pd.BeginPrint, Sub(s, e)
                                       Fila = Primera : Pagina = 1 : ReDim Sumas(UBound(Cols))
                                   End Sub
-        AddHandler pd.PrintPage, AddressOf Dibujar
+        AddHandler pd.PrintPage, Sub(s, e) Facturacion.PaginaImpresa(e, AddressOf Dibujar)
         Try
             If AImpresora Then
                 Dim Dlg As New PrintDialog With {.UseEXDialog = True, .Document = pd}

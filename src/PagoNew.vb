@@ -90,6 +90,11 @@ Public Class PagoNew
                             b(0), b(1), b(2), b(3), b(4), Iva1, Iva2, Iva3, t(0), t(1), t(2), 0, 0, 0, 0, 0, 0, Num(lbldesc1.Text), Num(.lblrecarga.Text), credito, tasa,
                             If(credito > 0, "Credito", "Contado"), fecha, "", Val(lblidvende.Text), vendedor, "", "FCT", SerialMaquinaN.ToString, cobrado, 1, 0, "", 0, Mone.ToString, fecha, 0, 0, 0, EstacionDiarioTurno, OperadorDiariodeTurno, 0)
             GuardaVenta_New(.db1, pedido, "FCT", fecha, Num(lblprd.Text), tasa)
+            ' The reserved stock of each line is booked as sold (column 13 type, 23 units per pack, 16 item discount %).
+            Dim Vendido As New Stock
+            For i As Integer = 0 To .db1.Rows.Count - 1
+                Vendido.Set_VentaConfirmada(.db1.Item(1, i).Value & "", Val(.db1.Item(13, i).Value), Num(.db1.Item(0, i).Value) * Math.Max(Num(.db1.Item(23, i).Value), 1), Num(.db1.Item(4, i).Value) * (1 - Num(.db1.Item(16, i).Value) / 100))
+            Next
             PagoCtrlNew.GuardarPagos(dbpagos, pedido, DevTipoDocumentoSoloPagosByte("FCT"), cid, True, fecha, hora, OperadorDiariodeTurno)
             If credito > 0 Then
                 Inst_CrearEditarDeudaClientexDocs(0, 0, cid, pedido, DevTipoDocsOficialByte("FCT"), ndoc, fecha, fecha, 0, total, cobrado, tasa, 0, Val(lblidvende.Text), fecha, 0, OperadorDiariodeTurno, 0, "Factura " & ndoc)

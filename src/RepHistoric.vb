@@ -6,7 +6,7 @@ Partial Public Class RepHistoric
 
     End Sub
 
-    Private Sub RepHoteleria_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub RepHoteleria_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.Dispose()
     End Sub
 
@@ -160,7 +160,7 @@ Partial Public Class RepHistoric
         End Select
     End Sub
 
-    Private Sub RepHoteleria_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RepHoteleria_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' An empty Tag means the form was opened directly, so dates, currency and the grid are
         ' reset. PreparaEntorno sets a Tag to keep the dates it supplied.
         If Me.Tag = "" Then

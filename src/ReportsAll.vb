@@ -2,17 +2,18 @@ Imports MySql.Data.MySqlClient
 ' Prepares the report lists shown by the Lreports form.
 Public Class ReportsAll
     ' Lista: 0 all clients, 1 with debt, 2 with credit in favour, 3 with both. False when there is nothing to show.
+    ' The debt is what the client's receivables (deudacustomerlist) still owe, in Mone.
     Friend Function Rep_ClientesAll_List(ByVal Lista As Integer) As Boolean
         Dim Filtro As String = ""
         Select Case Lista
-            Case 1 : Filtro = " WHERE cdeuda>0"
-            Case 2 : Filtro = " WHERE ciafavor>0"
-            Case 3 : Filtro = " WHERE cdeuda>0 AND ciafavor>0"
+            Case 1 : Filtro = " HAVING cdeuda>0"
+            Case 2 : Filtro = " HAVING ciafavor>0"
+            Case 3 : Filtro = " HAVING cdeuda>0 AND ciafavor>0"
         End Select
         If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return False
         Dim Dt As New DataTable
         Try
-            Dim Ad As New MySqlDataAdapter(New MySqlCommand("SELECT cid,crif,cnombre,ctelefono,ccorreo,cdeuda,ciafavor FROM clientes" & Filtro & " ORDER BY cnombre", CoN))
+            Dim Ad As New MySqlDataAdapter(New MySqlCommand("SELECT cid,crif,cnombre,ctelefono,ccorreo,(SELECT IFNULL(SUM(IF(lmonedeuda=0,1,ltasacambio)*(ltotaldeuda-ltotalpagado)),0) FROM deudacustomerlist WHERE lidcliente=cid AND lidtipodeuda=0 AND lstatus=0) AS cdeuda,ciafavor FROM clientes" & Filtro & " ORDER BY cnombre", CoN))
             Ad.Fill(Dt)
         Catch ex As Exception
         End Try

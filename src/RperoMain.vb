@@ -108,6 +108,10 @@ Public Class RperoMain
         SuperCheck()
     End Sub
 
+    Private Sub Salir_Click(sender As Object, e As EventArgs) Handles Command3.Click, Button2.Click
+        Me.Close()
+    End Sub
+
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles BtnBack.Click
         Pread.Visible = True
         PActivai.Visible = False

@@ -108,14 +108,14 @@ Public Class StationCheck
 
         If My.Computer.FileSystem.FileExists(RutaFotoRead) Then
             Try
-                Pb1.Image = Image.FromFile(RutaFotoRead)
+                Pb1.Image = ReturnImage(Nid, RutaMain.ToString + EmpFolder + "Clientes\", ".jpg")
             Catch ex As Exception
 
             End Try
         Else
             RutaFotoRead = RutaMain.ToString + EmpFolder + "Servicios\mainguest.jpg"
             If My.Computer.FileSystem.FileExists(RutaFotoRead) Then
-                Pb1.Image = Image.FromFile(RutaFotoRead)
+                Pb1.Image = ReturnImage("mainguest", RutaMain.ToString + EmpFolder + "Servicios\", ".jpg")
             End If
 
         End If
@@ -283,9 +283,8 @@ Public Class StationCheck
         Try
 
 
-            ' Only the first five characters of the clock text (HH:mm) are used; seconds are
-            ' dropped.
-            Dim Hnow As Date = Trim(Strings.Left(Main.LblHora.Text, 5)) & ":00"
+            ' The clock text ("hh:mm tt") is read on the 24-hour clock.
+            Dim Hnow As Date = PrepararFormatoTimeFree(Main.LblHora.Text)
             Dim hini As Date = nhora1 & ":00"
             Dim hfin As Date = nhora2 & ":00"
 

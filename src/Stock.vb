@@ -6,21 +6,14 @@ Imports MySql.Data.MySqlClient
 ''' (0 = pexiste, 1-10 = pdeposito1-10) to pcomprometido; releasing moves it back. Combos (pden 1)
 ''' act on their parts in combosS (ccode1 combo, ccode2 part, cporc1 quantity per combo).
 ''' Results: 1 done, 2 not enough stock, 3 impossible, 4 a combo part short.
-''' Lots and size/colour stock live in lotesprod and tallacolorprod.
+''' Lots and size/colour stock live in lotesprod and tallacolorprod (tables of the schema).
 ''' </summary>
 Public Class Stock
-    Private Shared TablasListas As Boolean
-
     Private Shared Function Abrir() As MySqlConnection
         Dim s As New MySqlConnectionStringBuilder With {.Server = Ser_localHost, .Database = DBGlobal, .UserID = UserDordaBexRoot,
             .Password = PassDordaBexRoot, .ConnectionTimeout = TimeOutMainSql}
         Dim cn As New MySqlConnection(s.ToString)
         cn.Open()
-        If Not TablasListas Then
-            Ejecutar(cn, Nothing, "CREATE TABLE IF NOT EXISTS lotesprod(lt_code VARCHAR(15),lt_lote VARCHAR(20),lt_fecha DATE,lt_qty DOUBLE,lt_costo DOUBLE,lt_ubica INT)")
-            Ejecutar(cn, Nothing, "CREATE TABLE IF NOT EXISTS tallacolorprod(tc_code VARCHAR(15),tc_talla INT,tc_color INT,tc_qty DOUBLE,tc_costo DOUBLE,tc_precio DOUBLE,tc_ubica INT)")
-            TablasListas = True
-        End If
         Return cn
     End Function
 
@@ -118,6 +111,34 @@ Public Class Stock
                     tr.Commit()
                 End Using
                 Return 1
+            End Using
+        Catch ex As Exception
+            Return 3
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' An invoiced line: the reserved qty leaves pcomprometido and is booked as sold (psalidasx, phoy and
+    ''' their amounts). Type 2 (combo) books its product parts, the amount shared by their cost; type 1
+    ''' (service) books the service's own counters; other types hold no stock.
+    ''' </summary>
+    Public Function Set_VentaConfirmada(code As String, tipo As Integer, qty As Double, monto As Double) As Integer
+        Const Sql As String = "UPDATE productos SET pcomprometido=pcomprometido-@p1,psalidasx=psalidasx+@p1,ptotalsalidas=ptotalsalidas+@p2,phoy=phoy+@p1,ptotalhoy=ptotalhoy+@p2 WHERE pcode=@p0"
+        Try
+            Using cn As MySqlConnection = Abrir()
+                If tipo = 0 Then Return If(Ejecutar(cn, Nothing, Sql, code, qty, monto) > 0, 1, 3)
+                If tipo = 1 Then Return If(Ejecutar(cn, Nothing, "UPDATE servicios SET ssalidasx=ssalidasx+@p1,stotalsalidas=stotalsalidas+@p2,shoy=shoy+@p1,stotalhoy=stotalhoy+@p2 WHERE scode=@p0", code, qty, monto) > 0, 1, 3)
+                If tipo <> 2 Then Return 1
+                Dim t As DataTable = Partes(cn, code, 0)
+                Dim costoTotal As Double = 0, n As Integer = 0
+                For Each r As DataRow In t.Rows
+                    If Not IsDBNull(r("pcode")) Then costoTotal += Num(r("cporc1")) * Num(r("pcosto")) : n += 1
+                Next
+                For Each r As DataRow In t.Rows
+                    If IsDBNull(r("pcode")) Then Continue For
+                    Ejecutar(cn, Nothing, Sql, r("ccode2").ToString, qty * Num(r("cporc1")), If(costoTotal > 0, monto * Num(r("cporc1")) * Num(r("pcosto")) / costoTotal, monto / n))
+                Next
+                Return If(n > 0, 1, 3)
             End Using
         Catch ex As Exception
             Return 3

@@ -78,7 +78,7 @@ Partial Public Class TiendaVirtualForm
                      Txtprecio3.Text.Trim & "=" & PrepararMontosDBLparaDB(pbaseV3f) & "," &
                      Txtprecio4.Text.Trim & "=" & PrepararMontosDBLparaDB(PbaseV4f) & "," &
                      txtexistencia.Text.Trim & "=" & PrepararMontosDBLparaDB(pexiste) &
-                     " where " & txtcode.Text.Trim & "=" & pcodpro & ";"
+                     " where " & txtcode.Text.Trim & "='" & MySqlHelper.EscapeString(pcodpro) & "';"
             If CrearVariosVirtualStore(txtweb1.Text, txtuser1.Text, txtport1.Text, txtpass1.Text, txtdatabase1.Text, updata) = True Then
                nn = nn + 1
             Else

@@ -301,6 +301,7 @@ Partial Public Class ventas
         lblgarantia.Text = ""
         lblextrax.Text = ""
         lblsubdep.Text = ""
+        lblref.Text = ""
         lblivatipo.Text = ""
         lblexiste.Text = ""
         lblextrax.Text = ""

@@ -264,7 +264,7 @@ Partial Public Class Clientes
         End If
     End Sub
 
-    Private Sub btnexporthis_Click(sender As Object, e As EventArgs) Handles TlExporthis.Click
+    Private Sub btnexporthis_Click(sender As Object, e As EventArgs) Handles TlExporthis.Click, btnexporthis.Click
         If Dbpagohis.RowCount = 0 Then Exit Sub
         If Cmdsalvar.Enabled Then Exit Sub
         Dim Cuadro As New SaveFileDialog

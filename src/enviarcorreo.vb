@@ -3,7 +3,6 @@ Public Class enviarcorreo
 
     Private Sub cmdenviar_Click(sender As Object, e As EventArgs) Handles cmdenviar.Click
         If Not checkMail(txtrecip) Then Exit Sub
-        ' No SMTP settings are kept by the program, so the local mail server is used.
         Try
             Using m As New MailMessage()
                 m.From = New MailAddress("gym@localhost", NombreEmpresa.ToString)
@@ -15,7 +14,7 @@ Public Class enviarcorreo
                 Next
                 m.Subject = TextBox1.Text
                 m.Body = TextBox3.Text
-                Using s As New SmtpClient("localhost", 25)
+                Using s As New SmtpClient(ServidorCorreo.ToString, CInt(PuertoCorreo))
                     s.Send(m)
                 End Using
             End Using

@@ -48,8 +48,8 @@ Partial Public Class ventas
             CN_Close(CoN)
             If MyData.Rows.Count = 0 Then Return False
             With MyData.Rows(0)
-                lblidcl.Text = Val(.Item("cid").ToString)
                 TxtRif.Text = Trim(.Item("crif").ToString.ToUpper)
+                lblidcl.Text = Val(.Item("cid").ToString)
                 LblNcliente.Text = .Item("cnombre").ToString.ToUpper
                 TxtDirv.Text = .Item("cdireccion").ToString
                 TxtTelV.Text = .Item("ctelefono").ToString
@@ -107,7 +107,7 @@ Partial Public Class ventas
         Dim Doc As New PrintDocument
         AddHandler Doc.PrintPage,
             Sub(s As Object, e As PrintPageEventArgs)
-                Dim F As New Font("Courier New", 9)
+                Dim F As New Font("Courier New", 8)
                 Dim Y As Single = e.MarginBounds.Top
                 Dim Lin = Sub(t As String)
                               e.Graphics.DrawString(t, F, Brushes.Black, e.MarginBounds.Left, Y)

@@ -130,7 +130,7 @@ Partial Class ventas
                     ' gives "08.00", which is 1.08. The rate must stay below 100.
                     pric_para_update = My_Formati(pric_para_update / Val("1." & Replace(Format(cantIva, "00.00"), ",", "")), DecTot, 0)
                 End If
-                laticket = db1.Item(37, I).Value
+                laticket = db1.Item(36, I).Value
                 ' Backslashes and single quotes in the item id are doubled so they stay inside the
                 ' SQL string literal.
                 If CrearVarios("update pedidos set jprecio=" & PrepararMontosDBLparaDB(pric_para_update) & ",jcosto=" & PrepararMontosDBLparaDB(cosa_pa_update) & " where jid=" & Val(lblpedido.Text) & " And jiditem ='" & Replace(Replace(laticket, "\", "\\"), "'", "''") & "'", 0) Then

@@ -1,0 +1,184 @@
+Imports System.IO
+Imports System.Text
+Imports System.Windows.Forms
+
+Public Class StartTests
+    ' A program folder of this run's own, ending in "\" as splash leaves RutaLocal.
+    Private Shared Function Carpeta() As String
+        Dim r As String = Path.Combine(Path.GetTempPath(), "gymstart-" & TestDb.Db)
+        If Directory.Exists(r) Then Directory.Delete(r, True)
+        Directory.CreateDirectory(r)
+        Gym.RutaLocal.Clear().Append(r & "\")
+        Return r & "\"
+    End Function
+
+    ' The form's own clicks run after the watcher's tick, so the boxes they open get answered.
+
+    ' ConfRut as splash shows it on a first run, saving the server data for this run's database.
+    Private Shared Sub GuardarConfRut()
+        Using d As New Dialogs
+            d.OnForm("ConfRut") = Sub(f) f.BeginInvoke(Sub()
+                                                       DirectCast(f, Gym.ConfRut).txtdbase.Text = TestDb.Db
+                                                       DirectCast(f, Gym.ConfRut).btnsave.PerformClick()
+                                                   End Sub)
+            Gym.My.MyProject.Forms.ConfRut.ShowDialog()
+            Assert.Contains("¡Datos del servidor guardados satisfactoriamente!", d.Said)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FirstRunWritesTheSettingsThenTheVersionCheckAndTheSetupLoad()
+        TestDb.Prepare()
+        Dim r As String = Carpeta()
+        Gym.Iva1 = 0 : Gym.Mone.Clear()
+        Assert.False(Gym.LeerInicio())
+        GuardarConfRut()
+        Gym.DBGlobal = "" : Gym.RutaMain.Clear()
+        Assert.True(Gym.LeerInicio())
+        Assert.Equal(TestDb.Db, Gym.DBGlobal)
+        Assert.Equal(r, Gym.RutaMain.ToString)
+        Assert.True(Directory.Exists(r.Replace("\", "/") & "Sede/Data"))
+        Assert.True(Gym.VerificarVerDB())
+        Assert.True(Gym.CargarSetupValues())
+        Assert.Equal(16.0, Gym.Iva1)
+        Assert.Equal("Bs.", Gym.Mone.ToString)
+    End Sub
+
+    ' A block that names its own main folder keeps it, and the keys ConfRut does not write stay.
+    <Fact>
+    Public Sub ConfRutKeepsTheMainFolderAndKeysTheFileAlreadyHas()
+        TestDb.Prepare()
+        Dim r As String = Carpeta()
+        Directory.CreateDirectory(r.Replace("\", "/") & "Center")
+        File.WriteAllText(r.Replace("\", "/") & "Center/eLoad.ini", "NAME=Gimnasio Uno" & vbCrLf & "PATH1=/srv/gym\" & vbCrLf & "DBASE=viejo" & vbCrLf & "[/EMP]" & vbCrLf, Encoding.Default)
+        GuardarConfRut()
+        Dim ini As String = File.ReadAllText(r.Replace("\", "/") & "Center/eLoad.ini", Encoding.Default)
+        Assert.Equal(1, ini.Split({"PATH1="}, StringSplitOptions.None).Length - 1)
+        Assert.Equal("/srv/gym\", Gym.RutaMain.ToString)
+        Assert.Equal("Gimnasio Uno", Gym.Fantasia.ToString)
+        Assert.Equal(TestDb.Db, Gym.DBGlobal)
+    End Sub
+
+    ' Seguro asks through Password: a wrong password is refused, the right one reaches Seguridad.
+    <Fact>
+    Public Sub UserCheckRefusesAWrongPasswordAndGrantsTheRightOne()
+        TestDb.Prepare()
+        Carpeta()
+        Gym.UsarBiometricFingerKey = 0 : Gym.WhitoutSafe = False : Gym.Quien_es = ""
+        Using d As New Dialogs
+            d.OnForm("Password") = Sub(f) f.BeginInvoke(Sub()
+                                                        Dim p = DirectCast(f, Gym.Password)
+                                                        p.txtusuario.Text = "ADMIN" : p.txtclave.Text = "nope"
+                                                        p.btnaceptar.PerformClick()
+                                                        p.txtclave.Text = "admin"
+                                                        p.btnaceptar.PerformClick()
+                                                    End Sub)
+            Gym.Seguro(76, "Finalizar el día")
+            Assert.Equal({"¡Usuario o contraseña incorrectos!"}, d.Said.ToArray)
+        End Using
+        Assert.True(Gym.HrespA)
+        Assert.StartsWith("25", Gym.Quien_es)
+    End Sub
+
+    ' The right password of a user whose role lacks the function's flag is still refused.
+    <Fact>
+    Public Sub UserCheckRefusesAUserWhoseRoleLacksTheRight()
+        TestDb.Prepare()
+        Carpeta()
+        TestDb.Sql("replace into usuarios(user,password,permisos,logsg,logsr) values('CAJERO',SHA2('caja',256),'" & "111" & New String("0"c, 50) & "',22,0)")
+        Gym.UsarBiometricFingerKey = 0 : Gym.WhitoutSafe = False
+        Using d As New Dialogs
+            d.OnForm("Password") = Sub(f) f.BeginInvoke(Sub()
+                                                        Dim p = DirectCast(f, Gym.Password)
+                                                        p.txtusuario.Text = "CAJERO" : p.txtclave.Text = "caja"
+                                                        p.btnaceptar.PerformClick()
+                                                    End Sub)
+            Gym.Seguro(76, "Finalizar el día")
+            Assert.Equal({"Acceso denegado a este usuario"}, d.Said.ToArray)
+        End Using
+        Assert.False(Gym.HrespA)
+        TestDb.Sql("delete from usuarios where user='CAJERO'")
+    End Sub
+
+    ' With a reader configured Seguro asks through HuellaReader: a stranger's finger is not taken, the user's is.
+    <Fact>
+    Public Sub UserCheckByFingerprintTakesOnlyTheEnrolledFinger()
+        TestDb.Prepare()
+        Carpeta()
+        TestDb.Sql("update usuarios set lhuella=UNHEX(SHA2('dedo-admin',256)) where user='ADMIN'")
+        Gym.UsarBiometricFingerKey = 1 : Gym.WhitoutSafe = False : Gym.NoBiometricHere = False : Gym.Quien_es = ""
+        Dim otro As String = ""
+        Using d As New Dialogs
+            d.OnForm("HuellaReader") = Sub(f)
+                                           DPFP.Capture.Capture.Feed(New DPFP.Sample(Encoding.ASCII.GetBytes("otro-dedo")))
+                                           Application.DoEvents()
+                                           otro = DirectCast(f, Gym.HuellaReader).Label1.Text
+                                           DPFP.Capture.Capture.Feed(New DPFP.Sample(Encoding.ASCII.GetBytes("dedo-admin")))
+                                       End Sub
+            Gym.Seguro(76, "Finalizar el día")
+        End Using
+        Gym.UsarBiometricFingerKey = 0
+        TestDb.Sql("update usuarios set lhuella=NULL")
+        Assert.Equal("Huella no reconocida, intente de nuevo", otro)
+        Assert.True(Gym.HrespA)
+        Assert.StartsWith("25", Gym.Quien_es)
+    End Sub
+
+    ' Iniciar Día then Finalizar Día on dailydat, with the day's report and the Z report on the station's
+    ' fiscal printer; the same date can't be opened again.
+    <Fact>
+    Public Sub DayOpensThenClosesOnDailydatAndCannotReopenTheSameDate()
+        TestDb.Prepare()
+        Dim r As String = Carpeta().Replace("\", "/")
+        Directory.CreateDirectory(r & "Center")
+        File.WriteAllLines(r & "Center/Local.ini", {"claveBeginDay=1", "ImpFact=Impresora Fiscal HKA80", "PFpuerto=COM1"})
+        TestDb.Sql("update dailydat set destadodia=1, dfecha1=curdate() - interval 1 day where ddecovi=10")
+        TestDb.Sql("update fijos set himprire=1, hinv15=0 where hdecov=10")
+        TestDb.Sql("insert into ventas(fnumero,fdate,ftipo,ftotal,fclienten) values('1',curdate(),'FCT',100,'Socio')")
+        Gym.CargarSetupValues()
+        Gym.Conf_Local_OPEN()
+        Gym.Pfiscal = True
+        Dim m As Gym.Main = Gym.My.MyProject.Forms.Main
+        Dim z As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FiscalPrinter", "impreso.txt")
+        Dim antes As Integer = If(File.Exists(z), File.ReadAllText(z).Split({"REPORTE Z"}, StringSplitOptions.None).Length, 1)
+        Try
+            Using d As New Dialogs
+                m.mnuabrir.PerformClick()
+                Assert.Equal("0 1", TestDb.Sql("select concat(destadodia,' ',dfecha1=curdate()) from dailydat where ddecovi=10"))
+                m.mnucerrar.PerformClick()
+                Assert.Contains("Dia Finalizado Satisfactoriamente", d.Said)
+                Assert.StartsWith("Documentos: 1 ", Gym.My.MyProject.Forms.RventasNew.lbltotales.Text)
+                Assert.DoesNotContain("¡No se ha recibido respuesta desde la Impresora fiscal!", d.Said)
+                Assert.Equal("1 1", TestDb.Sql("select concat(destadodia,' ',dfecha1=curdate()) from dailydat where ddecovi=10"))
+                Assert.Equal(antes + 1, File.ReadAllText(z).Split({"REPORTE Z"}, StringSplitOptions.None).Length)
+                d.Said.Clear()
+                m.mnuabrir.PerformClick()
+                Assert.Contains("¡Este día ya existe!", d.Said.Single)
+            End Using
+            Assert.Equal("1 1", TestDb.Sql("select concat(destadodia,' ',dfecha1=curdate()) from dailydat where ddecovi=10"))
+        Finally
+            Gym.Pfiscal = False : Gym.claveBeginDay = False : Gym.ImpFact.Clear() : Gym.PFpuerto.Clear()
+            TestDb.Prepare(True)
+            Gym.CargarSetupValues()
+        End Try
+    End Sub
+
+    ' A database at an older version goes through ActualizarBasedeDatos: the column its version lacks
+    ' comes back (CheckNcampo) and the version is stamped 37.
+    <Fact>
+    Public Sub OlderDatabaseIsUpgradedToTheProgramsVersion()
+        TestDb.Prepare(True)
+        Try
+            TestDb.Sql("alter table fmediospagos drop column mautopago")
+            TestDb.Sql("update fijos set hdbmysqlversion=35 where hdecov=10")
+            Using d As New Dialogs
+                Assert.True(Gym.VerificarVerDB())
+                Assert.Contains(d.Said, Function(s) s.StartsWith("¡Base de Datos actualizada ("))
+            End Using
+            Assert.Equal(37, CInt(TestDb.Sql("select hdbmysqlversion from fijos where hdecov=10")))
+            Assert.Equal(1L, TestDb.Sql("select count(*) from information_schema.columns where table_schema='" & TestDb.Db & "' and table_name='fmediospagos' and column_name='mautopago'"))
+        Finally
+            TestDb.Prepare(True)
+        End Try
+    End Sub
+End Class
