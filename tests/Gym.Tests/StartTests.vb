@@ -142,9 +142,13 @@ Public Class StartTests
         Dim z As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FiscalPrinter", "impreso.txt")
         Dim antes As Integer = If(File.Exists(z), File.ReadAllText(z).Split({"REPORTE Z"}, StringSplitOptions.None).Length, 1)
         Try
+            ' The day opens only with every other window closed, as its message asks.
+            For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
+                If f IsNot m Then f.Close() : f.Dispose()
+            Next
             Using d As New Dialogs
                 m.mnuabrir.PerformClick()
-                Assert.Equal("0 1", TestDb.Sql("select concat(destadodia,' ',dfecha1=curdate()) from dailydat where ddecovi=10"))
+                Assert.True("0 1" = TestDb.Sql("select concat(destadodia,' ',dfecha1=curdate()) from dailydat where ddecovi=10"), String.Join(" / ", d.Said))
                 m.mnucerrar.PerformClick()
                 Assert.Contains("Dia Finalizado Satisfactoriamente", d.Said)
                 Assert.StartsWith("Documentos: 1 ", Gym.My.MyProject.Forms.RventasNew.lbltotales.Text)
