@@ -147,8 +147,9 @@ Public Class StartTests
                 If f IsNot m Then f.Close() : f.Dispose()
             Next
             Using d As New Dialogs
+                m.UpdateHeres()
                 m.mnuabrir.PerformClick()
-                Assert.True("0 1" = TestDb.Sql("select concat(destadodia,' ',dfecha1=curdate()) from dailydat where ddecovi=10"), String.Join(" / ", d.Said))
+                Assert.True("0 1" = CStr(TestDb.Sql("select concat(destadodia,' ',dfecha1=curdate()) from dailydat where ddecovi=10")), String.Join(" / ", d.Said))
                 m.mnucerrar.PerformClick()
                 Assert.Contains("Dia Finalizado Satisfactoriamente", d.Said)
                 Assert.StartsWith("Documentos: 1 ", Gym.My.MyProject.Forms.RventasNew.lbltotales.Text)
