@@ -38,7 +38,7 @@ Public Class ControldePagos
                 nPrecio = PriceInDifMoneyUPS(nPrecio, DevMonedaValorcambioInternaDBL(p(2)))
             End If
         End If
-        Dim dt As DataTable = PagoCtrlNew.LeerTabla("select cdatecorte from clientes where cid=@p0", Val(f(0)))
+        Dim dt As DataTable = LeerTabla("select cdatecorte from clientes where cid=@p0", Val(f(0)))
         If dt.Rows.Count > 0 Then lblcorte.Text = FechaFormatedCustomFromYMD(dt.Rows(0)(0).ToString)
         Calcular()
     End Sub

@@ -24,7 +24,7 @@ Public Class Cuenta
         sql &= " where d.lidtipodeuda=@p0 and (@p1=0 or d.lidcliente=@p1) and " & If(nEstadoCuenta = 1, "ROUND(d.ltotalpagado,2) >= ROUND(d.ltotaldeuda,2)", "ROUND(d.ltotalpagado,2) < ROUND(d.ltotaldeuda,2)")
         If txtbuscar.Text <> "" Then sql &= If(nTipoCuenta = 2, " and (p.snombre like @p2 or p.srif like @p2)", " and (c.cnombre like @p2 or c.crif like @p2)")
         sql &= " order by d.lfecha"
-        Dim dt As DataTable = PagoCtrlNew.LeerTabla(sql, If(nTipoCuenta = 1, 1, 0), nIdCuenta, "%" & txtbuscar.Text & "%")
+        Dim dt As DataTable = LeerTabla(sql, If(nTipoCuenta = 1, 1, 0), nIdCuenta, "%" & txtbuscar.Text & "%")
         Dim tot As Double = 0
         For Each r As DataRow In dt.Rows
             Dim mon As Integer = Val(r("lmonedeuda").ToString)

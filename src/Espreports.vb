@@ -1,22 +1,6 @@
 Imports MySql.Data.MySqlClient
 ' Special reports: the day summary e-mail and the notices and alerts shown at start-up or on demand.
 Public Class Espreports
-    Private Function Tabla(ByVal Sql As String, ByVal ParamArray Valores() As Object) As DataTable
-        Dim Dt As New DataTable
-        If Not ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) Then Return Dt
-        Try
-            Dim Cmd As New MySqlCommand(Sql, CoN)
-            For i As Integer = 0 To UBound(Valores)
-                Cmd.Parameters.AddWithValue("@p" & i, Valores(i))
-            Next
-            Dim Ad As New MySqlDataAdapter(Cmd)
-            Ad.Fill(Dt)
-        Catch ex As Exception
-        End Try
-        CN_Close(CoN)
-        Return Dt
-    End Function
-
     Private Function M(ByVal o As Object) As String
         Return My_Formati(Reemplazardecimales(o.ToString), DecTot, 1)
     End Function
@@ -29,15 +13,15 @@ Public Class Espreports
         C.AppendLine("Resumen del día " & Format(Today, "dd/MM/yyyy") & vbNewLine)
         If Mid(P, 1, 1) = "1" Then
             C.AppendLine("Ventas del día:")
-            For Each r As DataRow In Tabla("SELECT ftipo,COUNT(*) AS n,SUM(ftotal) AS t FROM ventas WHERE fdate=@p0 GROUP BY ftipo", Today.Date).Rows
+            For Each r As DataRow In LeerTabla("SELECT ftipo,COUNT(*) AS n,SUM(ftotal) AS t FROM ventas WHERE fdate=@p0 GROUP BY ftipo", Today.Date).Rows
                 C.AppendLine("  " & r("ftipo").ToString & ": " & r("n").ToString & " documentos, total " & M(r("t")) & " " & Mone.ToString)
             Next
         End If
         If Mid(P, 4, 1) = "1" Then
-            C.AppendLine("Productos agotados: " & Tabla("SELECT COUNT(*) AS n FROM productos WHERE pexiste<=0").Rows(0)("n").ToString)
+            C.AppendLine("Productos agotados: " & LeerTabla("SELECT COUNT(*) AS n FROM productos WHERE pexiste<=0").Rows(0)("n").ToString)
         End If
         If Mid(P, 6, 1) = "1" Then
-            Dim D As DataTable = Tabla("SELECT COUNT(*) AS n,IFNULL(SUM(ltotaldeuda-ltotalpagado),0) AS t FROM deudacustomerlist WHERE lfechavence<@p0 AND ltotaldeuda>ltotalpagado", Today.Date)
+            Dim D As DataTable = LeerTabla("SELECT COUNT(*) AS n,IFNULL(SUM(ltotaldeuda-ltotalpagado),0) AS t FROM deudacustomerlist WHERE lfechavence<@p0 AND ltotaldeuda>ltotalpagado", Today.Date)
             If D.Rows.Count > 0 Then C.AppendLine("Cuentas por cobrar vencidas: " & D.Rows(0)("n").ToString & ", por " & M(D.Rows(0)("t")))
         End If
         enviarcorreo.TextBox1.Text = "Resumen del día " & Format(Today, "dd/MM/yyyy") & " - " & NombreEmpresa.ToString
@@ -49,11 +33,11 @@ Public Class Espreports
 
     Friend Sub RepNoticiasfind()
         Dim L As New List(Of String)
-        Dim D As DataTable = Tabla("SELECT COUNT(*) AS n FROM clientes WHERE cdatecorte BETWEEN @p0 AND @p1", Today.Date, Today.Date.AddDays(5))
+        Dim D As DataTable = LeerTabla("SELECT COUNT(*) AS n FROM clientes WHERE cdatecorte BETWEEN @p0 AND @p1", Today.Date, Today.Date.AddDays(5))
         If D.Rows.Count > 0 AndAlso Val(D.Rows(0)("n").ToString) > 0 Then L.Add("Clientes con membresía por vencer en 5 días: " & D.Rows(0)("n").ToString)
-        D = Tabla("SELECT COUNT(*) AS n,IFNULL(SUM(ltotaldeuda-ltotalpagado),0) AS t FROM deudacustomerlist WHERE lfechavence<@p0 AND ltotaldeuda>ltotalpagado", Today.Date)
+        D = LeerTabla("SELECT COUNT(*) AS n,IFNULL(SUM(ltotaldeuda-ltotalpagado),0) AS t FROM deudacustomerlist WHERE lfechavence<@p0 AND ltotaldeuda>ltotalpagado", Today.Date)
         If D.Rows.Count > 0 AndAlso Val(D.Rows(0)("n").ToString) > 0 Then L.Add("Cuentas por cobrar vencidas: " & D.Rows(0)("n").ToString & " por " & M(D.Rows(0)("t")))
-        D = Tabla("SELECT COUNT(*) AS n FROM productos WHERE pexiste<=0")
+        D = LeerTabla("SELECT COUNT(*) AS n FROM productos WHERE pexiste<=0")
         If D.Rows.Count > 0 AndAlso Val(D.Rows(0)("n").ToString) > 0 Then L.Add("Productos agotados: " & D.Rows(0)("n").ToString)
         If L.Count = 0 Then
             MsgBox("No existen notificaciones ni alertas pendientes", MsgBoxStyle.Information, "Notificaciones y Alertas")

@@ -21,8 +21,8 @@ Partial Module ModMain
         Return New MySqlConnection(str.ToString)
     End Function
 
-    ' Ejecuta una sentencia con parametros @p0..@pN; devuelve filas afectadas o -1 si falla
-    Private Function LocB_Exec(ByVal Sql As String, ByVal ParamArray Valores() As Object) As Integer
+    ' Runs a statement with parameters @p0..@pN; returns the rows affected, or -1 when it fails.
+    Friend Function EjecutaSQL(ByVal Sql As String, ByVal ParamArray Valores() As Object) As Integer
         Try
             Using Cn As MySqlConnection = LocB_Cnx(), Cmd As New MySqlCommand(Sql, Cn)
                 Cn.Open()
@@ -35,7 +35,7 @@ Partial Module ModMain
         End Try
     End Function
 
-    Private Function LocB_Tabla(ByVal Sql As String, ByVal ParamArray Valores() As Object) As DataTable
+    Friend Function LeerTabla(ByVal Sql As String, ByVal ParamArray Valores() As Object) As DataTable
         Try
             Using Cn As MySqlConnection = LocB_Cnx(), Cmd As New MySqlCommand(Sql, Cn), Da As New MySqlDataAdapter(Cmd)
                 For i As Integer = 0 To Valores.Length - 1 : Cmd.Parameters.AddWithValue("@p" & i, Valores(i)) : Next
@@ -79,13 +79,13 @@ Partial Module ModMain
 
     ' Deja constancia de una falla o abuso en la tabla de auditoria
     Friend Function MarcarAbusoFalla(ByVal Motivo As String, ByVal FechaYMD As String, ByVal Hora As String, ByVal Usuario As String, ByVal NRegistros As Integer, ByVal Detalle As String) As Boolean
-        Return LocB_Exec("INSERT INTO nauditoria(ntabla,nfecha,ntime,nusuarioguardia,nregistros,ntabaudithas) VALUES(@p0,@p1,@p2,@p3,@p4,@p5)",
+        Return EjecutaSQL("INSERT INTO nauditoria(ntabla,nfecha,ntime,nusuarioguardia,nregistros,ntabaudithas) VALUES(@p0,@p1,@p2,@p3,@p4,@p5)",
                          Left(Motivo & "", 30), FechaYMD, Left(Hora & "", 10), Left(Usuario & "", 30), NRegistros, Left(Detalle & "", 150)) > 0
     End Function
 
     ' Al finalizar el dia avisa de las marcas de auditoria registradas en el periodo
     Friend Function ChcekMark_Abuse(ByVal Fecha1 As String, ByVal Fecha2 As String) As Integer
-        Dim Tb As DataTable = LocB_Tabla("select ntabla,ntime,nusuarioguardia,ntabaudithas from nauditoria where nfecha between @p0 and @p1 order by nfecha,ntime", FechaFormatedYMD(Fecha1), FechaFormatedYMD(Fecha2))
+        Dim Tb As DataTable = LeerTabla("select ntabla,ntime,nusuarioguardia,ntabaudithas from nauditoria where nfecha between @p0 and @p1 order by nfecha,ntime", FechaFormatedYMD(Fecha1), FechaFormatedYMD(Fecha2))
         If Tb Is Nothing OrElse Tb.Rows.Count = 0 Then Return 0
         Dim Txt As New StringBuilder
         For i As Integer = 0 To Math.Min(Tb.Rows.Count, 10) - 1
@@ -291,14 +291,14 @@ Partial Module ModMain
 
 #Region "Dia, inventario y ventas"
     Friend Function StarDayInit(ByVal Fecha As Date) As Boolean
-        Dim Filas As Integer = LocB_Exec("UPDATE dailydat SET destadodia=0, dfecha1=@p0, dotros='' WHERE ddecovi=10", Fecha.Date)
-        If Filas = 0 Then Filas = LocB_Exec("INSERT INTO dailydat(ddecovi,destadodia,dfecha1,dstranscc,dotros) VALUES(10,0,@p0,'','')", Fecha.Date)
+        Dim Filas As Integer = EjecutaSQL("UPDATE dailydat SET destadodia=0, dfecha1=@p0, dotros='' WHERE ddecovi=10", Fecha.Date)
+        If Filas = 0 Then Filas = EjecutaSQL("INSERT INTO dailydat(ddecovi,destadodia,dfecha1,dstranscc,dotros) VALUES(10,0,@p0,'','')", Fecha.Date)
         Return Filas > 0
     End Function
 
     ' Ordenes de entrega (pedidos tipo NTE) que aun esperan su factura
     Friend Function ListarOrdenesEntregaPorFacturar() As Integer
-        Dim Tb As DataTable = LocB_Tabla("select count(*) from listadopedidos where jtipo=@p0", DevTipoPedidoINT("NTE"))
+        Dim Tb As DataTable = LeerTabla("select count(*) from listadopedidos where jtipo=@p0", DevTipoPedidoINT("NTE"))
         If Tb Is Nothing OrElse Tb.Rows.Count = 0 Then Return 0
         Return CInt(LocB_Dbl(Tb.Rows(0)(0)))
     End Function
@@ -311,7 +311,7 @@ Partial Module ModMain
 
     ' Resumen gerencial del inventario del mes antes de reiniciar los acumulados mensuales
     Friend Function ReporteGerencialInventarioAll(ByVal nfile As String) As Boolean
-        Dim Tb As DataTable = LocB_Tabla("select pcode,pdescribe,pdepartamento,pmedida,pcosto,pventa1,pmoneydif,ptasac,pexiste,pdeposito1,pdeposito2,pdeposito3,pdeposito4,pdeposito5,pdeposito6,pdeposito7,pdeposito8,pdeposito9,pdeposito10,pentradasx,psalidasx,pajustadox from productos order by pdescribe ASC")
+        Dim Tb As DataTable = LeerTabla("select pcode,pdescribe,pdepartamento,pmedida,pcosto,pventa1,pmoneydif,ptasac,pexiste,pdeposito1,pdeposito2,pdeposito3,pdeposito4,pdeposito5,pdeposito6,pdeposito7,pdeposito8,pdeposito9,pdeposito10,pentradasx,psalidasx,pajustadox from productos order by pdescribe ASC")
         If Tb Is Nothing Then Return False
         Dim TotCosto, TotVenta As Double
         Try
@@ -339,7 +339,7 @@ Partial Module ModMain
     ' Avisa cuando lo cobrado hoy en este equipo alcanza el saldo maximo definido para la caja
     Friend Function SaldomaximoenCaja() As Boolean
         If VMaxsaldo1 <= 0 And VMaxsaldo2 <= 0 Then Return False
-        Dim Tb As DataTable = LocB_Tabla("select sum(case when ftipo='NCD' then -ftotal else ftotal end) from ventas where fdate=@p0 and upper(fequipo)=@p1 and ftipo in ('FCT','NTE','COB','NCD')",
+        Dim Tb As DataTable = LeerTabla("select sum(case when ftipo='NCD' then -ftotal else ftotal end) from ventas where fdate=@p0 and upper(fequipo)=@p1 and ftipo in ('FCT','NTE','COB','NCD')",
                                          FechaFormatedYMD(Main.LblFecaja.Text), YoSoy.ToUpper)
         If Tb Is Nothing OrElse Tb.Rows.Count = 0 Then Return False
         Dim Saldo As Double = LocB_Dbl(Tb.Rows(0)(0))
@@ -355,7 +355,7 @@ Partial Module ModMain
     Friend Function InformaAlModificarInventario(ByVal Fecha As String, ByVal TipoMov As Integer, ByVal Codigo As String, ByVal Describe As String, ByVal Cantidad As Double,
                                                  ByVal ExisteFinal As Double, ByVal Costo As Double, ByVal FechaDoc As String, ByVal Hora As String, ByVal Documento As String,
                                                  ByVal Usuario As String, ByVal Equipo As String, ByVal EsServicio As Boolean, ByVal Moneda As Integer) As Boolean
-        Return LocB_Exec("INSERT INTO moveproducts(mcode,mdate,mdescribe,mcantidad,mcosto,mdoc,mdocinternal,mexistefinal,mlink,mmoney,mprser) VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10)",
+        Return EjecutaSQL("INSERT INTO moveproducts(mcode,mdate,mdescribe,mcantidad,mcosto,mdoc,mdocinternal,mexistefinal,mlink,mmoney,mprser) VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10)",
                          Codigo, FechaFormatedYMD(Fecha), Describe, Cantidad, Costo, Documento, CInt(Val(Mid(Documento, InStrRev(Documento, " ") + 1))), ExisteFinal, TipoMov, Moneda, If(EsServicio, 1, 0)) > 0
     End Function
 
@@ -364,9 +364,9 @@ Partial Module ModMain
                                                ByVal Precio As String, ByVal Observa As String, ByVal Revisa As String, ByVal Monto As Double, ByVal Cantidad As Double, ByVal Valor1 As Double,
                                                ByVal Valor2 As Double, ByVal Texto1 As String, ByVal Equipo As String, ByVal Usuario As String, ByVal Texto2 As String, ByVal Estado As Integer) As Boolean
         Dim V() As Object = {Nref, FechaFormatedYMD(Fecha), Motivo, Destino, Autoriza, Elabora, Precio, Observa, Revisa, Monto, Cantidad, Valor1, Valor2, Texto1, Equipo, Usuario, Texto2, Estado}
-        Dim Filas As Integer = LocB_Exec("UPDATE trajustes SET tras_fecha=@p1,tras_motivo=@p2,tras_destino=@p3,tras_autoriza=@p4,tras_elabora=@p5,tras_precio=@p6,tras_observa=@p7,tras_revisa=@p8," &
+        Dim Filas As Integer = EjecutaSQL("UPDATE trajustes SET tras_fecha=@p1,tras_motivo=@p2,tras_destino=@p3,tras_autoriza=@p4,tras_elabora=@p5,tras_precio=@p6,tras_observa=@p7,tras_revisa=@p8," &
                                          "tras_monto=@p9,tras_cantidad=@p10,tras_valor1=@p11,tras_valor2=@p12,tras_texto1=@p13,tras_equipo=@p14,tras_usuario=@p15,tras_texto2=@p16,tras_status=@p17 WHERE trasref=@p0", V)
-        If Filas = 0 Then Filas = LocB_Exec("INSERT INTO trajustes(trasref,tras_fecha,tras_motivo,tras_destino,tras_autoriza,tras_elabora,tras_precio,tras_observa,tras_revisa,tras_monto,tras_cantidad," &
+        If Filas = 0 Then Filas = EjecutaSQL("INSERT INTO trajustes(trasref,tras_fecha,tras_motivo,tras_destino,tras_autoriza,tras_elabora,tras_precio,tras_observa,tras_revisa,tras_monto,tras_cantidad," &
                                             "tras_valor1,tras_valor2,tras_texto1,tras_equipo,tras_usuario,tras_texto2,tras_status) VALUES(@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11,@p12,@p13,@p14,@p15,@p16,@p17)", V)
         Return Filas > 0
     End Function
@@ -374,7 +374,7 @@ Partial Module ModMain
     ' Libera (para reuso) todos los pagos del pedido con ese tipo de documento, como Inst_Borrar_Pago
     Friend Function Inst_Borrar_TodoslosPagosVinculadosPedido(ByVal sIDped As Integer, ByVal stipoDocumento As Byte) As Boolean
         If sIDped = 0 Then Return False
-        Dim Tb As DataTable = LocB_Tabla("select sidpayme from ispagos where sidped=@p0 and stipodoc=@p1", sIDped, stipoDocumento)
+        Dim Tb As DataTable = LeerTabla("select sidpayme from ispagos where sidped=@p0 and stipodoc=@p1", sIDped, stipoDocumento)
         If Tb Is Nothing Then Return False
         Dim Todo As Boolean = True
         For Each R As DataRow In Tb.Rows
@@ -385,7 +385,7 @@ Partial Module ModMain
 
     Friend Function VerificarSiexisteMediodePagoPrevio(ByVal sIDped As Integer, ByVal stipoDocumento As Byte) As Boolean
         If sIDped = 0 Then Return False
-        Dim Tb As DataTable = LocB_Tabla("select count(*) from ispagos where sidped=@p0 and stipodoc=@p1", sIDped, stipoDocumento)
+        Dim Tb As DataTable = LeerTabla("select count(*) from ispagos where sidped=@p0 and stipodoc=@p1", sIDped, stipoDocumento)
         Return Tb IsNot Nothing AndAlso Tb.Rows.Count > 0 AndAlso LocB_Dbl(Tb.Rows(0)(0)) > 0
     End Function
 
@@ -394,9 +394,9 @@ Partial Module ModMain
         Dim EsServicio As Boolean = (Tipo = 1 Or Tipo = 4 Or Tipo = 5)
         Dim Tb As DataTable
         If EsServicio Then
-            Tb = LocB_Tabla("select scosto as costo,sventa1 as v1,sventa2 as v2,sventa3 as v3,sventa4 as v4,sventa5 as v5,smoneydif as mon,stasac as tasa,0 as max2,0 as max3 from servicios where scode=@p0", Codigo)
+            Tb = LeerTabla("select scosto as costo,sventa1 as v1,sventa2 as v2,sventa3 as v3,sventa4 as v4,sventa5 as v5,smoneydif as mon,stasac as tasa,0 as max2,0 as max3 from servicios where scode=@p0", Codigo)
         Else
-            Tb = LocB_Tabla("select pcosto as costo,pventa1 as v1,pventa2 as v2,pventa3 as v3,pventa4 as v4,pventa5 as v5,pmoneydif as mon,ptasac as tasa,pmaxp2 as max2,pmaxp3 as max3 from productos where pcode=@p0", Codigo)
+            Tb = LeerTabla("select pcosto as costo,pventa1 as v1,pventa2 as v2,pventa3 as v3,pventa4 as v4,pventa5 as v5,pmoneydif as mon,ptasac as tasa,pmaxp2 as max2,pmaxp3 as max3 from productos where pcode=@p0", Codigo)
         End If
         If Tb Is Nothing OrElse Tb.Rows.Count = 0 Then Return "0"
         Dim R As DataRow = Tb.Rows(0)
@@ -415,11 +415,11 @@ Partial Module ModMain
     End Function
 
     Friend Function EditHuellaCliente(ByVal IdCliente As String, ByVal Huella() As Byte) As Boolean
-        Return LocB_Exec("UPDATE clientes SET chuella=@p0 WHERE cid=@p1", Huella, CInt(Val(IdCliente))) > 0
+        Return EjecutaSQL("UPDATE clientes SET chuella=@p0 WHERE cid=@p1", Huella, CInt(Val(IdCliente))) > 0
     End Function
 
     Friend Function EditHuellaUsuario(ByVal Usuario As String, ByVal Huella() As Byte) As Boolean
-        Return LocB_Exec("UPDATE usuarios SET lhuella=@p0 WHERE user=@p1", Huella, Usuario) > 0
+        Return EjecutaSQL("UPDATE usuarios SET lhuella=@p0 WHERE user=@p1", Huella, Usuario) > 0
     End Function
 #End Region
 

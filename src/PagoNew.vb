@@ -104,7 +104,7 @@ Public Class PagoNew
                 If Val(.db1.Item(31, i).Value) > 0 Then GymInscribeOMensualidad(Val(.db1.Item(31, i).Value), Val(.db1.Item(32, i).Value), .db1.Item(33, i).Value & "")
             Next
             BorrarTodosLosItems(pedido)
-            PagoCtrlNew.EjecutaSQL("delete from listadopedidos where jid=@p0", pedido)
+            EjecutaSQL("delete from listadopedidos where jid=@p0", pedido)
             .Local_Clears()
             .AutosumaFac()
             DisplayLCD("  Proximo Cliente ", " ")

@@ -26,7 +26,7 @@ Public Class TdeudaAjuste
         If nModo = 4 Then
             Clientes.LblTasaCambioDeuda.Text = CDbl(txtvalor1.Text)
         Else
-            Dim dt As DataTable = PagoCtrlNew.LeerTabla("select ltasacambio from deudacustomerlist where lyo=@p0", nIdDoc)
+            Dim dt As DataTable = LeerTabla("select ltasacambio from deudacustomerlist where lyo=@p0", nIdDoc)
             Dim tasa As Double = 0
             If dt.Rows.Count > 0 AndAlso IsNumeric(dt.Rows(0)(0).ToString) Then tasa = CDbl(dt.Rows(0)(0).ToString)
             If Inst_AjustarSaldoDeudaClientexDocs(nIdDoc, CDbl(txtvalor1.Text), CDbl(txtvalor2.Text), tasa, DevMonedaID(lblmoneda.Text)) Then

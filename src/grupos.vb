@@ -7,12 +7,12 @@ Public Class grupos
     End Sub
 
     Private Sub Listar()
-        Db1.DataSource = PagoCtrlNew.LeerTabla("select * from gruposcl order by gnombre")
+        Db1.DataSource = LeerTabla("select * from gruposcl order by gnombre")
     End Sub
 
     Private Sub btnagregar_Click(sender As Object, e As EventArgs) Handles btnagregar.Click
         If txtnombre.Text.Trim = "" Then Exit Sub
-        If PagoCtrlNew.EjecutaSQL("insert into gruposcl(gnombre,gestado,gdate) values(@p0,1,@p1)", Strings.Left(txtnombre.Text.Trim, 100), FechaFormatedYMD(Main.LblFecaja.Text)) Then txtnombre.Clear()
+        If EjecutaSQL("insert into gruposcl(gnombre,gestado,gdate) values(@p0,1,@p1)", Strings.Left(txtnombre.Text.Trim, 100), FechaFormatedYMD(Main.LblFecaja.Text)) > 0 Then txtnombre.Clear()
         Listar()
     End Sub
 

@@ -18,7 +18,7 @@ Public Class listaClientes
     End Sub
 
     Private Sub Buscar()
-        Db1.DataSource = PagoCtrlNew.LeerTabla("select cid as ID,crif as `RIF/CI`,cnombre as Nombre,ctelefono as Telefono,ccorreo as Correo,cdireccion as Direccion from clientes where cnombre like @p0 or replace(replace(crif,'-',''),'.','') like @p0 order by cnombre limit 500",
+        Db1.DataSource = LeerTabla("select cid as ID,crif as `RIF/CI`,cnombre as Nombre,ctelefono as Telefono,ccorreo as Correo,cdireccion as Direccion from clientes where cnombre like @p0 or replace(replace(crif,'-',''),'.','') like @p0 order by cnombre limit 500",
                                                "%" & Replace(Replace(TextBox1.Text.Trim, "-", ""), ".", "") & "%")
     End Sub
 
