@@ -1,7 +1,7 @@
 Imports System.Globalization
 
 ''' <summary>
-''' The licence probe. Sets Ltrue (licensed, plan 1) or LdemoX (1 demo within its 30 days, 2 monthly
+''' The licence probe. Sets Ltrue (licensed, plan 1) or LdemoX (1 demo from its registration date to 30 days later, 2 monthly
 ''' "emprendedor" plan) from this copy's registration. An activated licence counts only once the
 ''' activation server confirms it (SoloLocal False); SoloLocal True reuses that session's answer.
 ''' </summary>
@@ -17,7 +17,7 @@ Public Class ParamOnlyDordaBex
         If Not String.Equals(r(1), rif, StringComparison.OrdinalIgnoreCase) OrElse r(3) <> x.GetHardCode() Then Return False
         If r(0) = "DEMO" Then
             Dim d As Date
-            If Date.TryParseExact(r(2), "yyyy-MM-dd", CultureInfo.InvariantCulture, DateTimeStyles.None, d) AndAlso Today < d.AddDays(ParamOnlyD3xD.DiasDemo) Then LdemoX = 1
+            If Date.TryParseExact(r(2), "yyyy-MM-dd", CultureInfo.InvariantCulture, DateTimeStyles.None, d) AndAlso Today >= d AndAlso Today < d.AddDays(ParamOnlyD3xD.DiasDemo) Then LdemoX = 1
             Return False
         End If
         If r(0) <> "LIC" OrElse r.Length < 9 Then Return False

@@ -16,6 +16,7 @@ Public Class RperoMain
     ''' When False, the monthly option is hidden and chkCaja stays disabled.
     ''' </summary>
     Dim SiEsAdmin As Boolean = True
+    Dim Cargado As Boolean
 
     Private Sub RperoMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Width = 800  '744
@@ -35,18 +36,19 @@ Public Class RperoMain
             CmbOpciones.Items.Add("Uso Demostrativo - 30 días de funcionamiento completo")
         End If
 
-        ' Setting Text selects the item, but the change handler exits because the combo is not
-        ' focused. That is why ReaderDats_Parametrios is called explicitly below.
+        ' Setting Text selects the item, but the change handler exits because Load has not
+        ' finished. That is why ReaderDats_Parametrios is called explicitly below.
         CmbOpciones.Text = "Uso Comercial - Requiere Activación de Licenciamiento"
 
         ReaderDats_Parametrios(CmbOpciones.Text)
         BuscarData1()
+        Cargado = True
     End Sub
 
     Private Sub CmbOpciones_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CmbOpciones.SelectedIndexChanged
-        ' Reacting only to a focused combo ignores the programmatic selection made during Load.
+        ' Reacting only once Load has finished ignores the programmatic selection made during Load.
         ' Changing mode clears ChkOk, so the terms must be accepted again for the new mode.
-        If Not CmbOpciones.Focused Then Exit Sub
+        If Not Cargado Then Exit Sub
         ChkOk.CheckState = CheckState.Unchecked
         ReaderDats_Parametrios(CmbOpciones.Text)
     End Sub

@@ -127,9 +127,25 @@ Public Class SettingsTests
         g.Close()
     End Sub
 
-    ' Demo registration as RperoMain makes it: one registration, a 30-day demo for that rif only.
+    ' The demo picked in RperoMain's mode combo after Load switches the form to the demo, whose
+    ' registration (as BtnActive makes it before it ends the program) the start's probe reads as a
+    ' 30-day demo for that rif only, from its date to 30 days later; a second one is refused.
     <Fact>
-    Public Sub DemoRegistrationGivesTheDemoOnceAndOnlyForItsRif()
+    Public Sub DemoPickedInTheFormGivesThirtyDaysOnceAndOnlyForItsRif()
+        Gym.LdemoX = 0
+        Dim licencia As String = ""
+        Using d As New Dialogs
+            d.OnForm("RperoMain") = Sub(f)
+                                        Dim r = DirectCast(f, Gym.RperoMain)
+                                        r.CmbOpciones.SelectedIndex = 2
+                                        r.ChkOk.Checked = True
+                                        r.BtnContinuar.PerformClick()
+                                        licencia = r.Txtcd.Text
+                                        r.Close()
+                                    End Sub
+            Gym.My.MyProject.Forms.RperoMain.ShowDialog()
+        End Using
+        Assert.Equal("DEMO", licencia)
         Dim x As New Gym.ParamOnlyD3xD
         Dim p As New Gym.ParamOnlyDordaBex
         Assert.True(x.MakeDeCositasNew("j123456789"))
@@ -139,6 +155,13 @@ Public Class SettingsTests
         Assert.False(x.MakeDeCositasNew("J999999999"))
         p.YesIniciarParamDataD3All("J999999999", False)
         Assert.Equal(0, Gym.LdemoX)
+        For Each dias As Integer In {-29, -31, 1}
+            Dim r As String() = Gym.ParamOnlyD3xD.LeerRegistro()
+            r(2) = Today.AddDays(dias).ToString("yyyy-MM-dd")
+            File.WriteAllText(Gym.ParamOnlyD3xD.ArchivoRegistro(), New Gym.Correo().EncriptarCadena(Join(r, vbTab)))
+            p.YesIniciarParamDataD3All("J123456789", False)
+            Assert.Equal(If(dias = -29, 1, 0), Gym.LdemoX)
+        Next
     End Sub
 
     ' A commercial activation through RperoMain: the activation server refuses, RperoMain says so,
