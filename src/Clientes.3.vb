@@ -549,15 +549,15 @@ Partial Public Class Clientes
 
             If (result = DialogResult.OK) Then
                 If una = 0 Then
-                    AddHandler oPrintDocument.PrintPage, AddressOf Imprime_Detalle
+                    AddHandler oPrintDocument.PrintPage, Sub(s, e) Facturacion.PaginaImpresa(e, AddressOf Imprime_Detalle)
                 ElseIf una = 1 Then
-                    AddHandler oPrintDocument.PrintPage, AddressOf Imprime_Aviso
+                    AddHandler oPrintDocument.PrintPage, Sub(s, e) Facturacion.PaginaImpresa(e, AddressOf Imprime_Aviso)
                 ElseIf una = 2 Then
-                    AddHandler oPrintDocument.PrintPage, AddressOf ImprimeDetallesHistoricos
+                    AddHandler oPrintDocument.PrintPage, Sub(s, e) Facturacion.PaginaImpresa(e, AddressOf ImprimeDetallesHistoricos)
                 ElseIf una = 3 Then
-                    AddHandler oPrintDocument.PrintPage, AddressOf ImprimePostal
+                    AddHandler oPrintDocument.PrintPage, Sub(s, e) Facturacion.PaginaImpresa(e, AddressOf ImprimePostal)
                 ElseIf una = 4 Then
-                    AddHandler oPrintDocument.PrintPage, AddressOf ImprimeReferencia
+                    AddHandler oPrintDocument.PrintPage, Sub(s, e) Facturacion.PaginaImpresa(e, AddressOf ImprimeReferencia)
                 End If
                 ' StandardPrintController prints without the page progress window. Any printing
                 ' error is reported in a message box.

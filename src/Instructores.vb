@@ -275,7 +275,7 @@ Public Class Instructores
 
     Private Sub Dbclases_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Dbclases.DoubleClick
         If Dbclases.Rows.Count = 0 Then Exit Sub
-        Call Laccion1(Dbclases.Item(0, Slrow1).Value)
+        Call Laccion1(Dbclases.Item(5, Slrow1).Value)
     End Sub
 
     Private Sub Dbclases_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Dbclases.KeyPress

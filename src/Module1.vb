@@ -169,7 +169,7 @@ Partial Module Module1
 		End While
 	End Function
 
-	Friend Function CrearVariosSuc(ByVal cServer As String, ByVal cuser As String, ByVal Cpassword As String, ByVal CDataBase As String, ByVal Sqlsen As String, Optional ByVal Silencioso As Short = 0) As Boolean
+	Friend Function CrearVariosSuc(ByVal cServer As String, ByVal cuser As String, ByVal Cpassword As String, ByVal CDataBase As String, ByVal Sqlsen As String, Optional ByVal Silencioso As Short = 0, Optional ByVal Valores() As Object = Nothing) As Boolean
 		Dim XINTENTOS As Byte = 0
 		While True
 			'creando la conexion
@@ -188,6 +188,7 @@ Partial Module Module1
 					connection.Open()
 					' ejecutando sentencia
 					Dim command As New MySqlCommand(Sqlsen, connection)
+					If Valores IsNot Nothing Then For i As Integer = 0 To Valores.Length - 1 : command.Parameters.AddWithValue("@p" & i, Valores(i)) : Next
 					command.ExecuteNonQuery()
 					'cerramos la conexion
 					connection.Close()

@@ -315,7 +315,6 @@ Public Class StationCheck
         If e.KeyChar = Chr(13) Then
             If Not FindCliente(TextBox2.Text, MetodoValidacion) Then
                 LblAnsw.Text = "No se encuentra el cliente solicitado"
-                ClearDatos()
 
             End If
             TextBox2.Text = ""

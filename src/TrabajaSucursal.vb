@@ -1,14 +1,12 @@
-Imports System.Globalization
-Imports MySql.Data.MySqlClient
-
 ''' <summary>
 ''' Replays a change on every branch of the sucursal table. lblaqui is the kind of change (6: a new
 ''' client, whose RIF is in lblparametros; any other: the statement in lblsentencias).
 ''' </summary>
 Public Class TrabajaSucursal
 
-    ' INSERT for the branch copy of the local client with this RIF (its id and fingerprint stay local).
-    Private Function SentenciaClienteNuevo(ByVal nrif As String) As String
+    ' INSERT for the branch copy of the local client with this RIF (its id and fingerprint stay local);
+    ' its values go into Valores, as @p0, @p1, ...
+    Private Function SentenciaClienteNuevo(ByVal nrif As String, ByVal Valores As List(Of Object)) As String
         If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return ""
         Try
             MyData = New DataTable
@@ -24,17 +22,9 @@ Public Class TrabajaSucursal
             Dim cols As New List(Of String), vals As New List(Of String)
             For Each c As DataColumn In MyData.Columns
                 If c.ColumnName = "cid" Or c.ColumnName = "chuella" Then Continue For
-                Dim v As Object = MyData.Rows(0)(c)
                 cols.Add(c.ColumnName)
-                If IsDBNull(v) Then
-                    vals.Add("NULL")
-                ElseIf TypeOf v Is DateTime Then
-                    vals.Add("'" & CDate(v).ToString("yyyy-MM-dd HH:mm:ss") & "'")
-                ElseIf TypeOf v Is String Or TypeOf v Is TimeSpan Then
-                    vals.Add("'" & MySqlHelper.EscapeString(v.ToString) & "'")
-                Else
-                    vals.Add(Convert.ToString(v, CultureInfo.InvariantCulture))
-                End If
+                vals.Add("@p" & Valores.Count)
+                Valores.Add(MyData.Rows(0)(c))
             Next
             Return "INSERT INTO clientes(" & String.Join(",", cols) & ") VALUES(" & String.Join(",", vals) & ")"
         Catch ex As Exception
@@ -53,7 +43,8 @@ Public Class TrabajaSucursal
         lstlog.Items.Clear()
         Application.DoEvents()
         Dim sentencia As String = lblsentencias.Text
-        If Val(lblaqui.Text) = 6 Then sentencia = SentenciaClienteNuevo(lblparametros.Text)
+        Dim valores As New List(Of Object)
+        If Val(lblaqui.Text) = 6 Then sentencia = SentenciaClienteNuevo(lblparametros.Text, valores)
         Dim sucursales As New DataTable
         If sentencia <> "" AndAlso ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) Then
             Try
@@ -72,7 +63,7 @@ Public Class TrabajaSucursal
             If ip = "" Then Continue For
             lstlog.Items.Add(r("suc_equipo").ToString & " (" & ip & ")...")
             Application.DoEvents()
-            Dim ok As Boolean = CrearVariosSuc(ip, UserDordaBexRoot, PassDordaBexRoot, DBGlobal, sentencia, 1)
+            Dim ok As Boolean = CrearVariosSuc(ip, UserDordaBexRoot, PassDordaBexRoot, DBGlobal, sentencia, 1, valores.ToArray)
             lstlog.Items(lstlog.Items.Count - 1) = r("suc_equipo").ToString & " (" & ip & "): " & If(ok, "Actualizada", "Sin conexión")
             Application.DoEvents()
         Next

@@ -385,4 +385,82 @@ Public Class MembersTests
         Assert.Equal(Money(200.5), ins.Dbclases.Item(3, 0).Value)
         Assert.Equal(id, ins.Dbclases.Item(5, 1).Value)
     End Sub
+
+    ' Raises a control's event the way a click or key does (its protected On... method).
+    Private Shared Sub Evento(c As Control, metodo As String, e As EventArgs)
+        GetType(Control).GetMethod(metodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+
+    ' The statement is laid out on an image (Facturacion.PaginaImpresa), so the address in its box
+    ' reaches the printed page: the page with the address differs from the one without.
+    <Fact>
+    Public Sub PrintedStatementShowsTheAddress()
+        Dim c = Ficha()
+        Dim paginas As New List(Of String)
+        Using d As New Dialogs
+            For Each dir As String In {"AV. URDANETA 45", ""}
+                TestDb.Sql("update clientes set cdireccion='" & dir & "' where cid=1")
+                c.FindCliente("1", 0)
+                Dim ps As String = Path.Combine(Path.GetTempPath(), "gymtest", "estado.ps")
+                d.OnForm("") = Sub(f)
+                                   Dim doc = DirectCast(f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), PrintDialog).Document
+                                   doc.PrinterSettings.PrintFileName = ps
+                                   AddHandler doc.BeginPrint, Sub() doc.PrinterSettings.PrintToFile = True
+                                   f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                               End Sub
+                c.DatosDelClienteActualToolStripMenuItem.PerformClick()
+                paginas.Add(String.Join(vbLf, File.ReadAllLines(ps).Where(Function(l) Not l.StartsWith("%%"))))
+            Next
+            Assert.Empty(d.Said)
+        End Using
+        Assert.NotEqual(paginas(0), paginas(1))
+    End Sub
+
+    ' Double-clicking a class loads the class's instructor (column 5), not the one whose id is the class id.
+    <Fact>
+    Public Sub ClassDoubleClickLoadsItsInstructor()
+        Ficha()
+        TestDb.Sql("insert into instructores(insnombre) values('PEDRO RUIZ'),('CARLA ROJAS'),('JUAN SOSA')")
+        TestDb.Sql("insert into instclass(icidinstr,icdate,icdetalle) values(3,CURDATE(),'SPINNING'),(3,CURDATE()-INTERVAL 1 DAY,'YOGA')")
+        Dim ins As Gym.Instructores = Gym.My.MyProject.Forms.Instructores
+        ins.Show()
+        Assert.True(ins.FindInstructor(3))
+        ins.Dbclases.CurrentCell = ins.Dbclases.Item(0, 1)
+        Evento(ins.Dbclases, "OnClick", EventArgs.Empty)
+        Evento(ins.Dbclases, "OnDoubleClick", EventArgs.Empty)
+        Assert.Equal("3", ins.LblId.Text)
+        Assert.Equal("JUAN SOSA", ins.TxtNombre.Text)
+    End Sub
+
+    ' An unknown member at the access station keeps the not-found text until the timer clears it.
+    <Fact>
+    Public Sub AccessStationShowsAnUnknownMember()
+        Ficha()
+        Dim s As Gym.StationCheck = Gym.My.MyProject.Forms.StationCheck
+        s.Show()
+        s.TextBox2.Text = "999"
+        Evento(s.TextBox2, "OnKeyPress", New KeyPressEventArgs(Chr(13)))
+        Assert.Equal("No se encuentra el cliente solicitado", s.LblAnsw.Text)
+        s.Close()
+    End Sub
+
+    ' A new member is copied to the branches with its values as parameters, so a quote and a backslash
+    ' arrive as they are (the branch here is this same server).
+    <Fact>
+    Public Sub NewMemberIsCopiedToTheBranchesAsItIs()
+        Ficha()
+        TestDb.Sql("insert into sucursal(suc_ip,suc_equipo) values('localhost','CENTRO')")
+        TestDb.Sql("insert into clientes(crif,cnombre,cdireccion) values('V33','JOSE D''ALESSIO','CALLE 5 \\ LOCAL 2')")
+        Using d As New Dialogs
+            Dim cerrar As Action(Of Form) = Nothing
+            cerrar = Sub(f)
+                         Dim t = DirectCast(f, Gym.TrabajaSucursal)
+                         If t.btncerrar.Enabled AndAlso t.lstlog.Items.Count > 0 Then t.btncerrar.PerformClick() Else d.OnForm(f.Name) = cerrar
+                     End Sub
+            d.OnForm("TrabajaSucursal") = cerrar
+            Gym.EntornoSucursalPrepara(6, "V33", "", 0, False)
+            Assert.Equal("CENTRO (localhost): Actualizada", Gym.My.MyProject.Forms.TrabajaSucursal.lstlog.Items(0))
+        End Using
+        Assert.Equal(2L, Convert.ToInt64(TestDb.Sql("select count(*) from clientes where cnombre='JOSE D''ALESSIO' and cdireccion='CALLE 5 \\ LOCAL 2'")))
+    End Sub
 End Class
