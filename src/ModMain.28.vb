@@ -1,6 +1,8 @@
 Imports MySql.Data.MySqlClient
 Imports System.IO
 Imports System.Text
+Imports iTextSharp.text
+Imports iTextSharp.text.pdf
 
 Partial Module ModMain
 
@@ -115,7 +117,7 @@ Partial Module ModMain
         End Try
     End Function
 
-    ' Exporta las columnas visibles de un listado a un archivo de texto delimitado
+    ' Exporta las columnas visibles de un listado a un archivo de texto delimitado, o a un PDF con tabla si el archivo es .pdf
     Friend Function ExportarReporteS(ByVal Grid As DataGridView, ByVal Titulo As String, ByVal Archivo As String, ByVal Pie As String, ByVal Delim As String, ByVal Avisar As Boolean) As Boolean
         Try
             Dim Sb As New StringBuilder
@@ -127,7 +129,24 @@ Partial Module ModMain
                 If Not Fila.IsNewRow Then Sb.AppendLine(String.Join(Delim, Cols.Select(Function(c) Convert.ToString(Fila.Cells(c.Index).FormattedValue).Replace(Delim, " ").Replace(vbCr, " ").Replace(vbLf, " "))))
             Next
             If Pie <> "" Then Sb.AppendLine(Pie)
-            File.WriteAllText(Archivo, Sb.ToString, Encoding.Default)
+            If Path.GetExtension(Archivo).ToLower <> ".pdf" Then
+                File.WriteAllText(Archivo, Sb.ToString, Encoding.Default)
+            Else
+                Dim Doc As New Document(PageSize.LETTER.Rotate, 20, 20, 20, 20), Letra As Font = FontFactory.GetFont(FontFactory.HELVETICA, 7)
+                Dim Tabla As New PdfPTable(Cols.Count) With {.WidthPercentage = 100, .HeaderRows = 1, .SpacingBefore = 6, .SpacingAfter = 6}
+                For Each C As DataGridViewColumn In Cols : Tabla.AddCell(New Phrase(C.HeaderText, FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 7))) : Next
+                For Each Fila As DataGridViewRow In Grid.Rows
+                    If Not Fila.IsNewRow Then Cols.ForEach(Sub(C) Tabla.AddCell(New Phrase(Convert.ToString(Fila.Cells(C.Index).FormattedValue), Letra)))
+                Next
+                Using Fs As New FileStream(Archivo, FileMode.Create)
+                    PdfWriter.GetInstance(Doc, Fs)
+                    Doc.Open()
+                    Doc.Add(New Paragraph(Titulo & vbLf & NombreEmpresa.ToString & "   " & Format(Now, "dd/MM/yyyy HH:mm"), FontFactory.GetFont(FontFactory.HELVETICA_BOLD, 10)))
+                    Doc.Add(Tabla)
+                    If Pie <> "" Then Doc.Add(New Paragraph(Pie.Replace(vbTab, "   "), Letra))
+                    Doc.Close()
+                End Using
+            End If
             ExportarReporteS = True
         Catch ex As Exception
             ExportarReporteS = False

@@ -177,4 +177,26 @@ Public Class SalesTests
         Assert.Equal(1, s.Set_ComprometeProducts("P1", 1, 3, True))
         Assert.Equal(-1.0, Num("select pdeposito3 from productos where pcode='P1'"))
     End Sub
+
+    ' An order exported as .pdf, as the order's export passes it, is a PDF with the title, the
+    ' column headers, the rows and the total.
+    <Fact>
+    Public Sub OrderExportedAsPdfHoldsTitleColumnsRowsAndTotal()
+        Tienda()
+        Using d As New Dialogs
+            Dim v = Ventas()
+            v.LocalCliente("V12345678", 1)
+            Gym.Busqueda.PasarAVentas("P1", False)
+            Gym.Busqueda.PasarAVentas("P2", False)
+            Dim f As String = IO.Path.Combine(IO.Path.GetTempPath(), "gymtest", "pedido.pdf")
+            Assert.True(Gym.ExportarReporteS(v.db1, "Pedido " & v.lblpedido.Text & vbNewLine & "Cliente:" & v.TxtRif.Text & " " & v.LblNcliente.Text, f, "Total Pedido " & Gym.Mone.ToString & vbTab & v.Lbltotalventa.Text, vbTab, False))
+            Dim texto As String = Text.Encoding.GetEncoding(1252).GetString(New iTextSharp.text.pdf.PdfReader(f).GetPageContent(1))
+            For Each t As String In {"(Cliente:V-12.345.678 ANA PEREZ)", "(Detalle)", "(BEBIDA)", "(3.50)", "(Total Pedido Bs.   33.06)"}
+                Assert.Contains(t, texto)
+            Next
+            d.Answers.Enqueue(DialogResult.Yes)
+            v.DevolverTodosToolStripMenuItem.PerformClick()
+            v.Close()
+        End Using
+    End Sub
 End Class
