@@ -77,18 +77,23 @@ Public Class PagoNew
         With ventas
             Dim b() As Double = {Num(.lblb1.Text), Num(.lblb2.Text), Num(.lblb3.Text), Num(.lblb4.Text), Num(.lblex.Text) + Num(.lblb5.Text)}
             Dim t() As Double = {Num(.lbli1.Text), Num(.lbli2.Text), Num(.lbli3.Text), Num(.lbli4.Text)}
-            NFacturaGeneral = ""
+            NFacturaGeneral = "" : DFactureAnswerSTR.Length = 0
             If Not StarInvoiceService(0, tipoFact.ToString, "0", ImpFact.ToString, detPago, "", .db1, Num(lblsub.Text), total, 0, Num(lblprd.Text), Num(lbldesc1.Text), Num(.lblprr.Text), Num(.lblrecarga.Text), credito = 0,
                                       LblNcliente.Text, TxtRif.Text, TxtDirv.Text, TxtTelV.Text, LblEmail.Text, cid, "", "", "", "", "", "", fecha, fecha, hora, vendedor, "", "",
-                                      MontosPagados, MontosPagadosDet, pagado, txtotrosmsg.Text, pedido, b, t, {0, 0, 0, 0, 0}, {0, 0, 0, 0}, Mone.ToString, tasa, 0, 0, "", "", "", "", "", "", "", 0, 0, Num(.lblQtyPiezas.Text), True) Then
+                                      MontosPagados, MontosPagadosDet, pagado, txtotrosmsg.Text, pedido, b, t, {0, 0, 0, 0, 0}, {0, 0, 0, 0}, Mone.ToString, tasa, 0, 0, "", "", "", "", "", "", "", 0, 0, Num(.lblQtyPiezas.Text), False) Then
                 MsgBox("¡No se pudo emitir la factura!", MsgBoxStyle.Critical, "Facturación")
                 Exit Sub
             End If
             Dim ndoc As String = NFacturaGeneral
             If ndoc = "" Then ndoc = pedido.ToString
-            Inst_int_Ventas(pedido, ndoc, NControlft, "", fecha, "FCT", hora, cid, LblNcliente.Text, TxtRif.Text, TxtDirv.Text, TxtTelV.Text, txtotrosmsg.Text, Num(.lbltotcosto.Text), total, Num(lblprd.Text), Num(.lblprr.Text),
+            ' The digital-invoice service answers "OK|number|control|uuid|date": its control number and uuid are kept on the sale.
+            Dim Rs() As String = If(DFactureAnswerSTR.ToString.StartsWith("OK|"), Split(DFactureAnswerSTR.ToString, "|"), {"", "", "", ""})
+            If Not Inst_int_Ventas(pedido, ndoc, Rs(2), "", fecha, "FCT", hora, cid, LblNcliente.Text, TxtRif.Text, TxtDirv.Text, TxtTelV.Text, txtotrosmsg.Text, Num(.lbltotcosto.Text), total, Num(lblprd.Text), Num(.lblprr.Text),
                             b(0), b(1), b(2), b(3), b(4), Iva1, Iva2, Iva3, t(0), t(1), t(2), 0, 0, 0, 0, 0, 0, Num(lbldesc1.Text), Num(.lblrecarga.Text), credito, tasa,
-                            If(credito > 0, "Credito", "Contado"), fecha, "", Val(lblidvende.Text), vendedor, "", "FCT", SerialMaquinaN.ToString, cobrado, 1, 0, "", 0, Mone.ToString, fecha, 0, 0, 0, EstacionDiarioTurno, OperadorDiariodeTurno, 0)
+                            If(credito > 0, "Credito", "Contado"), fecha, "", Val(lblidvende.Text), vendedor, "", "FCT", SerialMaquinaN.ToString, cobrado, 1, 0, Rs(3), 0, Mone.ToString, fecha, 0, 0, 0, EstacionDiarioTurno, OperadorDiariodeTurno, 0) Then
+                MsgBox("¡No se pudo registrar la factura # " & ndoc & "!", MsgBoxStyle.Critical, "Facturación")
+                Exit Sub
+            End If
             GuardaVenta_New(.db1, pedido, "FCT", fecha, Num(lblprd.Text), tasa)
             ' The reserved stock of each line is booked as sold (column 13 type, 23 units per pack, 16 item discount %).
             Dim Vendido As New Stock

@@ -92,8 +92,8 @@ Partial Public Class ventas
     End Sub
 
     ''' <summary>
-    ''' Prints the current order as a plain list, with amounts in the currency checked under
-    ''' EnMoneda* (main currency, Monex1 or Monex2).
+    ''' Prints the current order as a plain list on the station's ImpPedi printer, with amounts in
+    ''' the currency checked under EnMoneda* (main currency, Monex1 or Monex2).
     ''' </summary>
     Friend Sub ImprimirPedidoOtrMoney()
         If db1.Rows.Count = 0 Then Exit Sub
@@ -132,12 +132,10 @@ Partial Public Class ventas
                 Lin("Impuestos " & Mon & " " & Cv(lblimpuestos.Text))
                 Lin("Total     " & Mon & " " & Cv(Lbltotalventa.Text))
             End Sub
-        Dim Dlg As New PrintDialog With {.Document = Doc, .UseEXDialog = True}
         Try
-            If Dlg.ShowDialog() = DialogResult.OK Then
-                Doc.PrintController = New StandardPrintController()
-                Doc.Print()
-            End If
+            If ImpPedi.ToString <> "" Then Doc.PrinterSettings.PrinterName = ImpPedi.ToString
+            Doc.PrintController = New StandardPrintController()
+            Doc.Print()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Imprimir Pedido")
         End Try

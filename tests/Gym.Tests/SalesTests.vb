@@ -199,4 +199,43 @@ Public Class SalesTests
             v.Close()
         End Using
     End Sub
+
+    ' A sale whose header can't be written on either try (ventas renamed) stops there: nothing
+    ' further is written and the order stays, with its stock still reserved.
+    <Fact>
+    Public Sub SaleStopsWhenItsHeaderCannotBeWritten()
+        Tienda()
+        Gym.ImpFact.Append("Impresora Fiscal Prueba") : Gym.tipoFact.Append("Impresora Fiscal Prueba") : Gym.Pfiscal = True
+        Assert.True(New Gym.Fiscales().Set_IniciaPF(Gym.ImpFact.ToString))
+        Using d As New Dialogs
+            Dim v = Ventas()
+            Assert.True(v.LocalCliente("v12345678", 1))
+            Gym.Busqueda.PasarAVentas("P1", False)
+            Gym.Busqueda.PasarAVentas("S1", True)
+            d.OnForm("ErrorProcesos") = Sub(f)
+                                            Dim b As Button = DirectCast(f, Gym.ErrorProcesos).Button1
+                                            If b.Enabled Then b.PerformClick() Else AddHandler f.Shown, Sub() b.PerformClick()
+                                        End Sub
+            d.OnForm("PagoNew") = Sub(f)
+                                      Dim p = DirectCast(f, Gym.PagoNew)
+                                      TestDb.Sql("rename table ventas to ventas_x")
+                                      p.BeginInvoke(New MethodInvoker(Sub()
+                                                                          p.cmdfacturar.PerformClick()
+                                                                          If Not p.IsDisposed Then p.Close()
+                                                                      End Sub))
+                                  End Sub
+            v.ProcesarVentaFacturarToolStripMenuItem.PerformClick()
+            TestDb.Sql("rename table ventas_x to ventas")
+            Assert.Contains(d.Said, Function(s) s.StartsWith("¡No se pudo registrar la factura"))
+            Assert.DoesNotContain(d.Said, Function(s) s.StartsWith("¡Factura # "))
+            Assert.Equal(2, v.db1.Rows.Count)
+            v.Close()
+        End Using
+        Assert.Equal(0.0, Num("select count(*) from ventas"))
+        Assert.Equal(0.0, Num("select count(*) from docventas"))
+        Assert.Equal(0.0, Num("select count(*) from ispagos"))
+        Assert.Equal(2.0, Num("select count(*) from pedidos where jid=1"))
+        Assert.Equal(1.0, Num("select pcomprometido from productos where pcode='P1'"))
+        Assert.Equal(0.0, Num("select psalidasx from productos where pcode='P1'"))
+    End Sub
 End Class
