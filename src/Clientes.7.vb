@@ -331,16 +331,16 @@ Partial Public Class Clientes
         Seguro(105, "Ajustar saldos en DOCUMENTO de Cliente " + txtnombre.Text + "," + txtrif.Text)
         If Not HrespA Then Exit Sub
         Dim domon As Byte
-        domon = Val(DbFact.Item(17, Slrow).Value)
+        domon = DevMonedaID(DbFact.Item(17, Slrow).Value & "")
         TlAjustDeuda.Enabled = False
         Dim Adoc As Integer
         Dim ltotdeuda, ltotPagado As Double
         Adoc = Val(DbFact.Item(15, Slrow).Value)
-        ltotdeuda = DbFact.Item(6, Slrow).Value
-        ltotPagado = DbFact.Item(8, Slrow).Value
-        ' These amounts are the converted values shown in the grid, so they are in the account
-        ' currency named here, not in the document's own currency.
-        TdeudaAjuste.SetInfoData(0, Adoc, "Ajuste Deuda Cliente", "Total Deuda", "Total Pagado", DevMonedaSTR(CuentasEnDivisasShort), ltotdeuda, ltotPagado)
+        ' The document's own amounts and currency, not the converted values the grid shows.
+        Dim dd As DataTable = LeerTabla("select ltotaldeuda,ltotalpagado from deudacustomerlist where lyo=@p0", Adoc)
+        ltotdeuda = dd.Rows(0)("ltotaldeuda")
+        ltotPagado = dd.Rows(0)("ltotalpagado")
+        TdeudaAjuste.SetInfoData(0, Adoc, "Ajuste Deuda Cliente", "Total Deuda", "Total Pagado", DevMonedaSTR(domon), ltotdeuda, ltotPagado)
         TdeudaAjuste.ShowDialog()
         ' The client is reloaded whatever the dialog's outcome, which refreshes the document list.
         FindCliente(Val(lblidcl.Text), 0)

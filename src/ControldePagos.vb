@@ -52,13 +52,13 @@ Public Class ControldePagos
         Dim hoy As Date = CDate(Main.LblFecaja.Text)
         If cmbtipo.SelectedIndex = 0 Then
             lblmonto.Text = My_Formati(nInscribe, DecTot, 1)
-            lblproxima.Text = hoy.ToString("dd/MM/yyyy")
+            lblproxima.Text = FechaFormatedCustomFromYMD(hoy)
         Else
             ' A plan still running is extended from its cut date; an expired one from today.
             Dim base As Date = hoy
             If IsDate(lblcorte.Text) AndAlso CDate(lblcorte.Text) > hoy Then base = CDate(lblcorte.Text)
             lblmonto.Text = My_Formati(nPrecio, DecTot, 1)
-            lblproxima.Text = base.AddDays(nPlanDias).ToString("dd/MM/yyyy")
+            lblproxima.Text = FechaFormatedCustomFromYMD(base.AddDays(nPlanDias))
         End If
     End Sub
 

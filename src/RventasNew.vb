@@ -44,7 +44,7 @@ Public Class RventasNew
             If Not SiAnulados Then filtro &= " and fclienten<>'Anulado'"
             MyData = New DataTable
             MyCommand.Connection = CoN
-            MyCommand.CommandText = "select fdate as Fecha, ftipo as Tipo, fnumero as Numero, fclienterif as Rif, fclienten as Cliente, fcondicion as Condicion, (fbase1+fbase2+fbase3+fbase4) as Base, fexento as Exento, (fiva1+fiva2+fiva3) as Impuesto, ftotal as Total from ventas" & filtro & " order by fdate, ftipo, fnumero"
+            MyCommand.CommandText = "select fdate as Fecha, ftipo as Tipo, fnumero as Numero, fclienterif as Rif, fclienten as Cliente, fcondicion as Condicion, (fbase1+fbase2+fbase3+fbase4) as Base, fexento as Exento, (fvaliv1+fvaliv2+fvaliv3) as Impuesto, ftotal as Total from ventas" & filtro & " order by fdate, ftipo, fnumero"
             MyAdapter.SelectCommand = MyCommand
             MyAdapter.Fill(MyData)
             MyCommand.Parameters.Clear()

@@ -108,12 +108,12 @@ Public Class MembersTests
             Assert.Equal(1, c.DbFact.Rows.Count)
             Dim visto As String = ""
             d.OnForm("Emisiones") = Sub(f)
-                                        visto = DirectCast(f, Gym.Emisiones).ltipo.Text
+                                        visto = DirectCast(f, Gym.Emisiones).ltipo.Text & " " & DirectCast(f, Gym.Emisiones).lbltotal.Text
                                         f.Close()
                                     End Sub
             c.Accione(0)
             c.TlSeeDocumentos.PerformClick()
-            Assert.Equal("NDB", visto)
+            Assert.Equal("NDB " & Money(1000), visto)
         End Using
     End Sub
 
@@ -462,5 +462,71 @@ Public Class MembersTests
             Assert.Equal("CENTRO (localhost): Actualizada", Gym.My.MyProject.Forms.TrabajaSucursal.lstlog.Items(0))
         End Using
         Assert.Equal(2L, Convert.ToInt64(TestDb.Sql("select count(*) from clientes where cnombre='JOSE D''ALESSIO' and cdireccion='CALLE 5 \\ LOCAL 2'")))
+    End Sub
+
+    ' Control de Pago: a month of the member's plan is invoiced and moves the cut date on by the plan's
+    ' days, from the program date when the plan has run out and from the cut date while it runs.
+    <Fact>
+    Public Sub PlanPaidAtControlDePagoMovesTheCutDate()
+        Ficha()
+        TestDb.Sql("update dailydat set dfecha1='2026-11-29' where ddecovi=10")
+        TestDb.Sql("insert into planes(plidplan,plnombre,pldias,plprecio) values(1,'MENSUAL',1,20)")
+        TestDb.Sql("update clientes set cafiliado=1, cdatecorte=if(cid=1,'2026-11-01','2027-01-06')")
+        Gym.My.MyProject.Forms.Main.UpdateHeres()
+        Using d As New Dialogs
+            For Each rif As String In {"V11111111", "V22222222"}
+                Dim cp As Gym.ControldePagos = Gym.My.MyProject.Forms.ControldePagos
+                cp.Show()
+                cp.txtbuscar.Text = rif : cp.btnbuscar.PerformClick()
+                cp.cmdagregar.PerformClick()
+                d.OnForm("PagoNew") = Sub(f)
+                                          Dim p = DirectCast(f, Gym.PagoNew)
+                                          p.txtmonto.Text = Gym.My.MyProject.Forms.ventas.Lbltotalventa.Text : p.btnagregar.PerformClick()
+                                          p.BeginInvoke(New MethodInvoker(AddressOf p.cmdfacturar.PerformClick))
+                                      End Sub
+                d.OnForm("") = Sub(f) f.Close()
+                Gym.My.MyProject.Forms.ventas.ProcesarVentaFacturarToolStripMenuItem.PerformClick()
+            Next
+        End Using
+        Assert.Equal("2026-12-29", TestDb.Sql("select date_format(cdatecorte,'%Y-%m-%d') from clientes where cid=1"))
+        Assert.Equal("2027-02-05", TestDb.Sql("select date_format(cdatecorte,'%Y-%m-%d') from clientes where cid=2"))
+    End Sub
+
+    ' A USD document part-paid in USD and then adjusted stays in USD with its own amounts, so cancelling
+    ' the payment takes back what was paid.
+    <Fact>
+    Public Sub AdjustedUSDDocumentKeepsItsCurrencyAndThePaymentCancels()
+        Dim c = Ficha()
+        TestDb.Sql("insert into deudacustomerlist(lidcliente,lpedidodoc,ltipodoc,ldocnumber,lfecha,lfechavence,lmonedeuda,ltotaldeuda,ltasacambio) values(1,9,2,'9',CURDATE(),CURDATE(),1,10,40)")
+        Dim cuentas As String = Path.Combine(Gym.RutaMain.ToString, "Sede", "Cuentas")
+        If Directory.Exists(cuentas) Then Directory.Delete(cuentas, True)
+        Using d As New Dialogs
+            c.FindCliente("1", 0)
+            c.Accione(0)
+            d.OnForm("PagoCtrlNew") = Sub(f)
+                                          Dim p = DirectCast(f, Gym.PagoCtrlNew)
+                                          p.cmbmoneda.SelectedIndex = 1 : p.txtmonto.Text = "4" : p.btnagregar.PerformClick()
+                                          p.BeginInvoke(New MethodInvoker(AddressOf p.cmdprocesar.PerformClick))
+                                      End Sub
+            c.TlPagar.PerformClick()
+            Assert.Equal(4.0, Num("select ltotalpagado from deudacustomerlist"))
+            c.Accione(0)
+            Clave(d)
+            Dim ofrecido As String = ""
+            d.OnForm("TdeudaAjuste") = Sub(f)
+                                           Dim t = DirectCast(f, Gym.TdeudaAjuste)
+                                           ofrecido = t.lblmoneda.Text & " " & t.txtvalor1.Text & " " & t.txtvalor2.Text
+                                           t.txtvalor1.Text = "12"
+                                           t.BeginInvoke(New MethodInvoker(AddressOf t.cmdaceptar.PerformClick))
+                                       End Sub
+            c.TlAjustDeuda.PerformClick()
+            Assert.Equal("USD 10 4", ofrecido)
+            c.HoyToolStripMenuItem.PerformClick()
+            Clave(d)
+            c.tlanularpago.PerformClick()
+        End Using
+        Assert.Equal(1.0, Num("select lmonedeuda from deudacustomerlist"))
+        Assert.Equal(12.0, Num("select ltotaldeuda from deudacustomerlist"))
+        Assert.Equal(0.0, Num("select ltotalpagado from deudacustomerlist"))
     End Sub
 End Class
