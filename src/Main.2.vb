@@ -235,7 +235,7 @@ Partial Public Class Main
 
         ' Closing on the same calendar day is only warned about, not blocked. After this, the day
         ' cannot be started again until the next date.
-        If LblFecaja.Text = Today.Date.ToString("dd/MM/yyyy") Then
+        If LblFecaja.Text = FechaFormatedCustomFromYMD(Today) Then
             MsgBox("La fecha del programa es: " & LblFecaja.Text & vbNewLine &
                    "Fecha de computador: " & Today.Date & vbNewLine & "Si Finaliza el día no podrá iniciarlo hasta mañana", MsgBoxStyle.Critical, "Finalizar día")
         End If

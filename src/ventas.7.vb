@@ -145,8 +145,8 @@ Partial Public Class ventas
             End If
         Else
             ' Without a fiscal printer, a program date that differs from today only warns and does
-            ' not stop the sale. Both dates are compared as dd/MM/yyyy text.
-            If Not Main.LblFecaja.Text = Today.Date.ToString("dd/MM/yyyy") Then
+            ' not stop the sale. Both dates are compared as text formatted as the program's date label.
+            If Not Main.LblFecaja.Text = FechaFormatedCustomFromYMD(Today) Then
                 MsgBox("¡La fecha del programa: " & Main.LblFecaja.Text & " es diferente a la fecha del computador: " & Today.Date & ", Tenga este detalle en consideración antes de facturar!", vbExclamation, "Fecha del programa distinta a la fecha del computador")
             End If
         End If

@@ -152,6 +152,7 @@ Public Class StartTests
                 Assert.True("0 1" = CStr(TestDb.Sql("select concat(destadodia,' ',dfecha1=curdate()) from dailydat where ddecovi=10")), String.Join(" / ", d.Said))
                 m.mnucerrar.PerformClick()
                 Assert.Contains("Dia Finalizado Satisfactoriamente", d.Said)
+                Assert.Contains(d.Said, Function(s) s.Contains("Si Finaliza el día no podrá iniciarlo hasta mañana"))
                 Assert.StartsWith("Documentos: 1 ", Gym.My.MyProject.Forms.RventasNew.lbltotales.Text)
                 Assert.DoesNotContain("¡No se ha recibido respuesta desde la Impresora fiscal!", d.Said)
                 Assert.Equal("1 1", TestDb.Sql("select concat(destadodia,' ',dfecha1=curdate()) from dailydat where ddecovi=10"))
