@@ -315,6 +315,7 @@ System.EventArgs) Handles DatosDelClienteActualToolStripMenuItem.Click
 System.EventArgs) Handles AvisoDeCobroParaClienteActualToolStripMenuItem.Click
         If Cmdsalvar.Enabled = True Then Exit Sub
         If Val(lblidcl.Text) = 0 Then Exit Sub
+        Page1 = 1
         ItemsImpresos = 0
         'Inegral pag deuda
         Integral_pag_deuda()
