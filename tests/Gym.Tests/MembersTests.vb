@@ -5,7 +5,8 @@ Public Class MembersTests
     Implements IDisposable
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Name <> "Main").ToList()
+        ' Control de Pago makes ventas a child of Main, which OpenForms does not list while Main is hidden.
+        For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Name <> "Main").Concat(Gym.My.MyProject.Forms.Main.MdiChildren).ToList()
             f.Dispose()
         Next
         Gym.CuentasEnDivisasShort = 0 : Gym.MetodoValidacion = 0 : Gym.SiControlarHorarios = False : Gym.HrespA = False
