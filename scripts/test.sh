@@ -13,6 +13,17 @@ if [ -n "$need" ]; then
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $need >/dev/null
 fi
 bash scripts/db.sh
+# a branch for the copy-to-branches test: a second MariaDB server on its own loopback address, its data
+# in a temporary folder, with the test database's schema and the program's user; ended after the tests
+branch=$(mktemp -d); chown mysql "$branch"
+mariadb-install-db --user=mysql --datadir="$branch/data" --skip-test-db >/dev/null 2>&1
+mariadbd --user=mysql --datadir="$branch/data" --bind-address=127.0.0.44 --port=3306 --socket="$branch/s.sock" --pid-file="$branch/p.pid" --skip-log-bin >/dev/null 2>&1 &
+trap 'kill $(cat "$branch/p.pid") 2>/dev/null; sleep 2; rm -rf "$branch"' EXIT
+for i in $(seq 1 30); do mariadb -S "$branch/s.sock" -e 'select 1' >/dev/null 2>&1 && break; sleep 1; done
+mariadb -S "$branch/s.sock" -e "CREATE DATABASE ${GYM_TEST_DB:-D3GYM_TEST} CHARACTER SET utf8mb4;
+CREATE USER 'gymdbuser'@'%' IDENTIFIED BY 'CHANGE_ME'; GRANT ALL PRIVILEGES ON *.* TO 'gymdbuser'@'%';"
+mariadb -S "$branch/s.sock" "${GYM_TEST_DB:-D3GYM_TEST}" < src/Database/D3GYM_DBASE.sql
+export GYM_BRANCH_IP=127.0.0.44
 # printing goes through CUPS (a report's preview waits for it): a PDF printer stands for the printer
 pgrep -x cupsd >/dev/null || cupsd
 for i in $(seq 1 20); do lpstat -r >/dev/null 2>&1 && break; sleep 0.5; done

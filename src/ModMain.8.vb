@@ -446,7 +446,7 @@ Partial Module ModMain
                                  "iinprodinv,iinprodinv_qty," & vbCrLf & _
                                  "ioutprodinv,ioutprodinv_qty," & vbCrLf & _
                                  "isendsuc,isendsuc_qty,itasacambio) values(" & _
-                                 "'" & FechaFormatedYMD(idate) & "'," & PrepararMontosDBLparaDB(CStr(istarinv)) & "," & _
+                                 "'" & Date.ParseExact(idate, "dd-MM-yyyy", Globalization.CultureInfo.InvariantCulture).ToString("yyyy-MM-dd") & "'," & PrepararMontosDBLparaDB(CStr(istarinv)) & "," & _
                                  PrepararMontosDBLparaDB(CStr(istarinv_qty)) & "," & PrepararMontosDBLparaDB(CStr(ifinalinv)) & "," & _
                                  PrepararMontosDBLparaDB(CStr(ifinalinv_qty)) & "," & PrepararMontosDBLparaDB(CStr(iininv)) & "," & _
                                  PrepararMontosDBLparaDB(CStr(iininv_qty)) & "," & PrepararMontosDBLparaDB(CStr(ioutvinv)) & "," & _

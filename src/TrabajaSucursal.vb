@@ -4,8 +4,8 @@
 ''' </summary>
 Public Class TrabajaSucursal
 
-    ' INSERT for the branch copy of the local client with this RIF (its id and fingerprint stay local);
-    ' its values go into Valores, as @p0, @p1, ...
+    ' INSERT for the branch copy of the local client with this RIF, under the same cid so that later
+    ' edits replayed by cid reach it (its fingerprint stays local); its values go into Valores, as @p0, @p1, ...
     Private Function SentenciaClienteNuevo(ByVal nrif As String, ByVal Valores As List(Of Object)) As String
         If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return ""
         Try
@@ -21,7 +21,7 @@ Public Class TrabajaSucursal
             If MyData.Rows.Count = 0 Then Return ""
             Dim cols As New List(Of String), vals As New List(Of String)
             For Each c As DataColumn In MyData.Columns
-                If c.ColumnName = "cid" Or c.ColumnName = "chuella" Then Continue For
+                If c.ColumnName = "chuella" Then Continue For
                 cols.Add(c.ColumnName)
                 vals.Add("@p" & Valores.Count)
                 Valores.Add(MyData.Rows(0)(c))

@@ -9,7 +9,7 @@ Public Class MembersTests
         For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Name <> "Main").Concat(Gym.My.MyProject.Forms.Main.MdiChildren).ToList()
             f.Dispose()
         Next
-        Gym.CuentasEnDivisasShort = 0 : Gym.MetodoValidacion = 0 : Gym.SiControlarHorarios = False : Gym.HrespA = False
+        Gym.CuentasEnDivisasShort = 0 : Gym.SucurYes = 0 : Gym.MetodoValidacion = 0 : Gym.SiControlarHorarios = False : Gym.HrespA = False
         Gym.TorniqueteTipo.Clear() : Gym.TorniquetePuerto.Clear() : Gym.Torniquetecodes.Clear() : Gym.HuellasTipo.Clear()
         Gym.ServidorCorreo.Clear().Append("localhost") : Gym.PuertoCorreo = 25
         TestDb.Prepare(True)
@@ -445,24 +445,36 @@ Public Class MembersTests
         s.Close()
     End Sub
 
-    ' A new member is copied to the branches with its values as parameters, so a quote and a backslash
-    ' arrive as they are (the branch here is this same server).
+    ' A new member is copied to the branches under its own id, so an edit made in the form, which the branch
+    ' replays by id, reaches that copy (the branch is the second server scripts/test.sh starts on GYM_BRANCH_IP).
     <Fact>
     Public Sub NewMemberIsCopiedToTheBranchesAsItIs()
-        Ficha()
-        TestDb.Sql("insert into sucursal(suc_ip,suc_equipo) values('localhost','CENTRO')")
-        TestDb.Sql("insert into clientes(crif,cnombre,cdireccion) values('V33','JOSE D''ALESSIO','CALLE 5 \\ LOCAL 2')")
+        Dim c = Ficha()
+        Dim ip As String = Environment.GetEnvironmentVariable("GYM_BRANCH_IP")
+        Assert.False(String.IsNullOrEmpty(ip), "no branch server: run scripts/test.sh")
+        TestDb.Sql("delete from clientes", server:=ip)
+        TestDb.Sql("update fijos set hinv14=1 where hdecov=10")
+        Assert.True(Gym.CargarSetupValues())
+        TestDb.Sql("insert into sucursal(suc_ip,suc_equipo) values('" & ip & "','CENTRO')")
+        Dim t As Gym.TrabajaSucursal = Gym.My.MyProject.Forms.TrabajaSucursal
         Using d As New Dialogs
             Dim cerrar As Action(Of Form) = Nothing
-            cerrar = Sub(f)
-                         Dim t = DirectCast(f, Gym.TrabajaSucursal)
-                         If t.btncerrar.Enabled AndAlso t.lstlog.Items.Count > 0 Then t.btncerrar.PerformClick() Else d.OnForm(f.Name) = cerrar
-                     End Sub
+            cerrar = Sub(f) If t.btncerrar.Enabled AndAlso t.lstlog.Items.Count > 0 Then t.btncerrar.PerformClick() Else d.OnForm(f.Name) = cerrar
             d.OnForm("TrabajaSucursal") = cerrar
-            Gym.EntornoSucursalPrepara(6, "V33", "", 0, False)
-            Assert.Equal("CENTRO (localhost): Actualizada", Gym.My.MyProject.Forms.TrabajaSucursal.lstlog.Items(0))
+            c.NuevoClienteToolStripMenuItem.PerformClick()
+            c.txtrif.Text = "V33" : c.txtnombre.Text = "JOSE D'ALESSIO"
+            c.Cmdsalvar.PerformClick()
+            Assert.Equal("CENTRO (" & ip & "): Actualizada", t.lstlog.Items(0))
+            t.lstlog.Items.Clear()
+            Clave(d) : d.OnForm("TrabajaSucursal") = cerrar
+            c.EditarClienteToolStripMenuItem.PerformClick()
+            c.txtdir.Text = "AV. BOLIVAR"
+            c.Cmdsalvar.PerformClick()
+            Assert.Equal("CENTRO (" & ip & "): Actualizada", t.lstlog.Items(0))
         End Using
-        Assert.Equal(2L, Convert.ToInt64(TestDb.Sql("select count(*) from clientes where cnombre='JOSE D''ALESSIO' and cdireccion='CALLE 5 \\ LOCAL 2'")))
+        Dim fila As String = "select concat_ws('|',cid,crif,cnombre,cdireccion,cfechainicio,ctime1) from clientes where cid=" & c.lblidcl.Text
+        Assert.Equal("AV. BOLIVAR", TestDb.Sql("select cdireccion from clientes where cid=" & c.lblidcl.Text))
+        Assert.Equal(TestDb.Sql(fila), TestDb.Sql(fila, server:=ip))
     End Sub
 
     ' Control de Pago: a month of the member's plan is invoiced and moves the cut date on by the plan's

@@ -64,6 +64,9 @@ Public Class SalesTests
             Assert.Equal(0, v.db1.Rows.Count)
             v.Close()
         End Using
+        ' The printer's last document lists each payment in words, then its amount in Bs.
+        Dim impreso As String = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "FiscalPrinter", "impreso.txt"))
+        Assert.Contains("Efectivo USD 2.00  73.00", impreso.Substring(impreso.LastIndexOf("==== FAC")))
         Assert.Equal(85.26, Num("select ftotal from ventas where fpedid=1 and ftipo='FCT'"))
         Assert.Equal(1.0, Num("select fclienteid from ventas where fpedid=1"))
         Assert.Equal(3.0, Num("select count(*) from docventas where dv_idpedido=1"))

@@ -124,14 +124,15 @@ Public Class StartTests
         Assert.StartsWith("25", Gym.Quien_es)
     End Sub
 
-    ' Iniciar Día then Finalizar Día on dailydat, with the day's report and the Z report on the station's
-    ' fiscal printer; the same date can't be opened again.
+    ' Iniciar Día then Finalizar Día on dailydat, with the closed day's inventory row, the day's report and the
+    ' Z report on the station's fiscal printer; the same date can't be opened again.
     <Fact>
     Public Sub DayOpensThenClosesOnDailydatAndCannotReopenTheSameDate()
         TestDb.Prepare()
         Dim r As String = Carpeta().Replace("\", "/")
         Directory.CreateDirectory(r & "Center")
         File.WriteAllLines(r & "Center/Local.ini", {"claveBeginDay=1", "ImpFact=Impresora Fiscal HKA80", "PFpuerto=COM1"})
+        Gym.MakeFoldersVersion(Gym.RutaMain.ToString & Gym.EmpFolder.TrimEnd("\"c))
         TestDb.Sql("update dailydat set destadodia=1, dfecha1=curdate() - interval 1 day where ddecovi=10")
         TestDb.Sql("update fijos set himprire=1, hinv15=0 where hdecov=10")
         TestDb.Sql("insert into ventas(fnumero,fdate,ftipo,ftotal,fclienten) values('1',curdate(),'FCT',100,'Socio')")
@@ -150,6 +151,7 @@ Public Class StartTests
                 m.UpdateHeres()
                 m.mnuabrir.PerformClick()
                 Assert.True("0 1" = CStr(TestDb.Sql("select concat(destadodia,' ',dfecha1=curdate()) from dailydat where ddecovi=10")), String.Join(" / ", d.Said))
+                Assert.Equal(1L, CLng(TestDb.Sql("select count(*) from iestainvent where idate=curdate() - interval 1 day")))
                 m.mnucerrar.PerformClick()
                 Assert.Contains("Dia Finalizado Satisfactoriamente", d.Said)
                 Assert.Contains(d.Said, Function(s) s.Contains("Si Finaliza el día no podrá iniciarlo hasta mañana"))

@@ -43,9 +43,9 @@ Friend Module TestDb
         Gym.RutaMain.Clear().Append(local)
     End Sub
 
-    Friend Function Sql(q As String, Optional db As String = Nothing) As Object
+    Friend Function Sql(q As String, Optional db As String = Nothing, Optional server As String = "localhost") As Object
         If db Is Nothing Then db = TestDb.Db
-        Using cn As New MySqlConnection("server=localhost;user id=gymdbuser;password=CHANGE_ME" & If(db = "", "", ";database=" & db))
+        Using cn As New MySqlConnection("server=" & server & ";user id=gymdbuser;password=CHANGE_ME" & If(db = "", "", ";database=" & db))
             cn.Open()
             Using c As New MySqlCommand(q, cn)
                 Return c.ExecuteScalar()
