@@ -235,7 +235,7 @@ Public Class Facturacion
         Agregar("R", "TOTAL:", M(total))
         If MontosPagados IsNot Nothing Then
             For i As Integer = 0 To UBound(MontosPagados)
-                If MontosPagados(i) <> 0 Then Agregar("R", If(MontosPagadosDet IsNot Nothing AndAlso i <= UBound(MontosPagadosDet), Join(Split(MontosPagadosDet(i), "|").Where(Function(p) p <> "").ToArray, " "), "Pago") & ":", M(MontosPagados(i)))
+                If MontosPagados(i) <> 0 Then Agregar("R", If(MontosPagadosDet IsNot Nothing AndAlso i <= UBound(MontosPagadosDet), Trim(Replace(MontosPagadosDet(i), "|", " ")), "Pago") & ":", M(MontosPagados(i)))
             Next
         End If
         If TotalPagado <> 0 Then Agregar("R", "Total Pagado:", M(TotalPagado))

@@ -113,7 +113,7 @@ Public Class Fiscales
         L.Add("TOTAL  " & M(total))
         If MontosPagados IsNot Nothing Then
             For i As Integer = 0 To UBound(MontosPagados)
-                If MontosPagados(i) <> 0 Then L.Add(If(MontosPagadosDet IsNot Nothing AndAlso i <= UBound(MontosPagadosDet), Join(Split(MontosPagadosDet(i), "|").Where(Function(p) p <> "").ToArray, " "), "PAGO") & "  " & M(MontosPagados(i)))
+                If MontosPagados(i) <> 0 Then L.Add(If(MontosPagadosDet IsNot Nothing AndAlso i <= UBound(MontosPagadosDet), Trim(Replace(MontosPagadosDet(i), "|", " ")), "PAGO") & "  " & M(MontosPagados(i)))
             Next
         End If
         If TotalPagado <> 0 Then L.Add("TOTAL PAGADO  " & M(TotalPagado))
