@@ -19,7 +19,7 @@ Partial Public Class Clientes
             Dim registros As Integer = MyData.Rows.Count
             If registros = 0 Then CN_Close(CoN) : Return False
             ' VB array bounds are inclusive, so this gives registros + 1 rows by 7 columns. Only
-            ' rows 0 to registros - 1 and columns 0 to 5 are filled.
+            ' rows 0 to registros - 1 and columns 0 to 6 are filled.
             Dim Vec(registros, 6) As String
 
             '(0 Num ID cta por cobrar, 1 Total Cta x cobrar en moneda, 2 Total pagado, 3 Tasa de Cambio doc Original, 4 Tipo de doc y 5 Numero de pedido 
@@ -78,6 +78,8 @@ Partial Public Class Clientes
                 If CuentasEnDivisasShort > 0 Or Mone > 0 Then TotalDeuda = PriceInDifMoneyDownS(TotalDeuda, Fmone) : TotalPagado = PriceInDifMoneyDownS(TotalPagado, Fmone)
 
                 Vec(li, 1) = TotalDeuda : Vec(li, 2) = TotalPagado : Vec(li, 3) = Fmone : Vec(li, 4) = tdoc : Vec(li, 5) = NumDoc
+                Vec(li, 6) = Mone
+                If CuentasEnDivisasShort > 0 Then Vec(li, 6) = CuentasEnDivisasShort
                 ToolStripProgressBar1.Value = li
                 Me.Refresh()
             Next
@@ -98,10 +100,10 @@ Partial Public Class Clientes
                 Dim refTotPagado As Double = Vec(li, 2)
                 Dim refTasaCambio As Double = Vec(li, 3)
                 Dim RefTipoDoc As Byte = Vec(li, 4)
-                ' Every row is written with the global currency, whatever its original lmonedeuda.
+                ' Each row is written with the global currency, or with its own lmonedeuda when the global one is local.
                 ' Numeric fields go through Val, and amounts through PrepararMontosDBLparaDB,
                 ' before being concatenated.
-                Dim sql As String = "UPDATE deudacustomerlist Set lmonedeuda=" & CuentasEnDivisasShort & ",ltipodoc=" & RefTipoDoc & ",ltotaldeuda=" & PrepararMontosDBLparaDB(RefTotDeuda) & ",lpedidodoc=" & Val(Vec(li, 5)) & ",ltotalpagado=" & PrepararMontosDBLparaDB(refTotPagado) & ",ltasacambio=" & PrepararMontosDBLparaDB(refTasaCambio) & " WHERE lyo=" & Val(Vec(li, 0))
+                Dim sql As String = "UPDATE deudacustomerlist Set lmonedeuda=" & Val(Vec(li, 6)) & ",ltipodoc=" & RefTipoDoc & ",ltotaldeuda=" & PrepararMontosDBLparaDB(RefTotDeuda) & ",lpedidodoc=" & Val(Vec(li, 5)) & ",ltotalpagado=" & PrepararMontosDBLparaDB(refTotPagado) & ",ltasacambio=" & PrepararMontosDBLparaDB(refTasaCambio) & " WHERE lyo=" & Val(Vec(li, 0))
                 ' Each row is updated on its own, so a failure partway leaves the earlier rows
                 ' already rewritten.
                 If CrearVarios(sql, 1) = True Then
