@@ -6,7 +6,7 @@ Partial Public Class Clientes
         ' Close raises FormClosing, so this exit is still subject to the unsaved-edits check
         ' below.
         Me.Close()
-        Me.Dispose()
+        If Cmdsalvar.Enabled = False Then Me.Dispose()
     End Sub
     ''' <summary>
     ''' The enabled state of Cmdsalvar serves as the unsaved-edits flag. Whatever starts the close,
