@@ -212,6 +212,7 @@ Partial Public Class Clientes
             Mi_cargaClientes(False)
             dbg1.Rows.Clear()
             DbFact.Rows.Clear()
+            DbVisit.Rows.Clear()
             Dim rett As Boolean = False
             ' The not-found message is set before loading because Mi_cargaClientes(True)
             ' overwrites Label25 with the name on a hit. Only the first 10 characters of the
@@ -256,7 +257,9 @@ Partial Public Class Clientes
     ''' "...Clientes\57.jpg".
     ''' </summary>
     Sub CargarImagenUsria(ByVal Nid As Integer)
+        Dim oldImg As Image = PbPicture.Image
         PbPicture.Image = Nothing
+        If oldImg IsNot Nothing Then oldImg.Dispose()
         Dim rcod As String = RutaMain.ToString & EmpFolder & "Clientes\" & Nid & ".jpg"
         If My.Computer.FileSystem.FileExists(rcod) Then
             Try
