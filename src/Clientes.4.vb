@@ -228,7 +228,7 @@ Partial Public Class Clientes
         End If
         ' This is the only path that clears ItemsImpresos. Any later print that starts while it
         ' holds a leftover value begins mid-list.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             y += newFontL.GetHeight(ev.Graphics) + 5
             ev.Graphics.DrawString("Total Deuda " & DevMonedaSTR(CuentasEnDivisasShort) & "  " & My_Formati(Me.LblTotalDeuda.Text, DecTot, 1), New Font("Arial", 12, FontStyle.Bold), Brushes.Black, ev.MarginBounds.Width + 150, y, stringFormat)
             y += newFontL.GetHeight(ev.Graphics) + 10
@@ -364,12 +364,13 @@ Partial Public Class Clientes
         ev.Graphics.DrawString("Vence", newFontL, aBrush, x + 200, y)
         ev.Graphics.DrawString("Tipo", newFontL, aBrush, x + 300, y)
 
-        ev.Graphics.DrawString("Total Doc " & Mone.ToString, newFontL, aBrush, ev.MarginBounds.Width, y, stringFormat)
-        ev.Graphics.DrawString("A favor " & Mone.ToString, newFontL, aBrush, ev.MarginBounds.Width + 80, y, stringFormat)
-        ev.Graphics.DrawString("Pagado " & Mone.ToString, newFontL, aBrush, ev.MarginBounds.Width + 160, y, stringFormat)
+        ev.Graphics.DrawString("Total Doc " & Mone.ToString, newFontL, aBrush, ev.MarginBounds.Width - 50, y, stringFormat)
+        ev.Graphics.DrawString("A favor " & Mone.ToString, newFontL, aBrush, ev.MarginBounds.Width + 50, y, stringFormat)
+        ev.Graphics.DrawString("Pagado " & Mone.ToString, newFontL, aBrush, ev.MarginBounds.Width + 150, y, stringFormat)
         y += newFontL.GetHeight(ev.Graphics) + 5
-        ' There is no empty-grid guard before this loop. The first pass reads row ItemsImpresos,
-        ' so the grid must hold at least one row.
+        ' This guard keeps an empty grid from being indexed. The first pass reads row
+        ' ItemsImpresos, so the loop runs only when the grid holds at least one row.
+        If dbcontrolintegral.RowCount > 0 Then
         Do
 
             newFontL = New Font("Arial", 8, FontStyle.Regular)
@@ -394,9 +395,10 @@ Partial Public Class Clientes
             y += newFontL.GetHeight(ev.Graphics)
 
         Loop While y < ev.MarginBounds.Bottom AndAlso ItemsImpresos <= maximoTotal
+        End If
 
         ' This resets the shared cursor so a later statement or notice starts from the first row.
-        If ItemsImpresos >= maximoTotal Then
+        If ItemsImpresos > maximoTotal Then
             y += newFontL.GetHeight(ev.Graphics)
             ev.Graphics.DrawString("Aviso de Cobro Total por " & Mone.ToString & "      " & My_Formati(Me.LblTotalDeuda.Text, DecTot, 1), New Font("Arial", 12, FontStyle.Bold), Brushes.Black, ev.MarginBounds.Width + 150, y, stringFormat)
             y += newFontL.GetHeight(ev.Graphics) + 10

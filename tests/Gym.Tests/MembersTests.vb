@@ -395,23 +395,30 @@ Public Class MembersTests
     ' The statement is laid out on an image (Facturacion.PaginaImpresa), so the address in its box
     ' reaches the printed page: the page with the address differs from the one without.
     <Fact>
-    Public Sub PrintedStatementShowsTheAddress()
+    Public Sub PrintedStatementShowsTheAddressAndANoticeWithoutDocumentsPrints()
         Dim c = Ficha()
+        Dim ps As String = Path.Combine(Path.GetTempPath(), "gymtest", "estado.ps")
         Dim paginas As New List(Of String)
         Using d As New Dialogs
+            Dim imprimir = Function(menu As ToolStripMenuItem) As String
+                               File.Delete(ps)
+                               d.OnForm("") = Sub(f)
+                                                  Dim doc = DirectCast(f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), PrintDialog).Document
+                                                  doc.PrinterSettings.PrintFileName = ps
+                                                  AddHandler doc.BeginPrint, Sub() doc.PrinterSettings.PrintToFile = True
+                                                  f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                                              End Sub
+                               menu.PerformClick()
+                               Return String.Join(vbLf, File.ReadAllLines(ps).Where(Function(l) Not l.StartsWith("%%")))
+                           End Function
             For Each dir As String In {"AV. URDANETA 45", ""}
                 TestDb.Sql("update clientes set cdireccion='" & dir & "' where cid=1")
                 c.FindCliente("1", 0)
-                Dim ps As String = Path.Combine(Path.GetTempPath(), "gymtest", "estado.ps")
-                d.OnForm("") = Sub(f)
-                                   Dim doc = DirectCast(f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), PrintDialog).Document
-                                   doc.PrinterSettings.PrintFileName = ps
-                                   AddHandler doc.BeginPrint, Sub() doc.PrinterSettings.PrintToFile = True
-                                   f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
-                               End Sub
-                c.DatosDelClienteActualToolStripMenuItem.PerformClick()
-                paginas.Add(String.Join(vbLf, File.ReadAllLines(ps).Where(Function(l) Not l.StartsWith("%%"))))
+                paginas.Add(imprimir(c.DatosDelClienteActualToolStripMenuItem))
             Next
+            ' LUIS GOMEZ has no documents, and his payment notice prints all the same.
+            c.FindCliente("2", 0)
+            Assert.NotEmpty(imprimir(c.AvisoDeCobroParaClienteActualToolStripMenuItem))
             Assert.Empty(d.Said)
         End Using
         Assert.NotEqual(paginas(0), paginas(1))
