@@ -171,8 +171,8 @@ Partial Public Class Clientes
         ' before the totals are built.
         If LblMoneda.Text <> Nmoneda Then LblMoneda.Text = Nmoneda
 
-        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return False
         If pid = 0 Then Return False
+        If ConectaLe(Ser_localHost, UserDordaBexRoot, PassDordaBexRoot, DBGlobal) = False Then Return False
         dbg1.Columns(0).DefaultCellStyle.Format = "dd/MM/yyyy"
         If EF_fechas("28/01/2013") Then
             dbg1.Columns(0).DefaultCellStyle.Format = "MM/dd/yyyy"
@@ -180,9 +180,9 @@ Partial Public Class Clientes
         dbg1.Columns(4).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         dbg1.Columns(5).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         dbg1.Columns(6).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        DbFact.Columns(11).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        DbFact.Columns(12).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        DbFact.Columns(13).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        dbg1.Columns(11).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        dbg1.Columns(12).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        dbg1.Columns(13).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         CmdExport.Enabled = False
         MyData = New DataTable
         MyCommand.Connection = CoN
@@ -271,6 +271,7 @@ Partial Public Class Clientes
             ' Totals are recomputed from the grid rows as displayed, after any conversion.
             Call SumarHistoricos()
         Catch ex As Exception
+            CN_Close(CoN)
             Return False
         End Try
     End Function
