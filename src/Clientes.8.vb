@@ -15,14 +15,15 @@ Partial Public Class Clientes
             Return ""
         End If
         Try
-            Dim objreader As New System.IO.StreamReader(lafilename)
-            Dim lokR As String = ""
-            Dim linetxt As String = ""
-            Do
-                linetxt = objreader.ReadLine()
-                lokR = lokR & linetxt
-            Loop Until linetxt Is Nothing
-            Return lokR
+            Using objreader As New System.IO.StreamReader(lafilename)
+                Dim lokR As String = ""
+                Dim linetxt As String = ""
+                Do
+                    linetxt = objreader.ReadLine()
+                    lokR = lokR & linetxt
+                Loop Until linetxt Is Nothing
+                Return lokR
+            End Using
         Catch ex As Exception
             Return ""
         End Try
