@@ -56,7 +56,9 @@ Partial Public Class Clientes
                 If CuentasEnDivisasShort = MondeadelDoc Then 'Cerrada a mondea dada
                 Else
                     If CuentasEnDivisasShort > 0 Then
-                        TotalDeuda = PriceInDifMoneyUPS(TotalDeuda, LblTasaCambioDeuda.Text)
+                        Dim TasaCambioDoc As Double = LblTasaCambioDeuda.Text
+                        If TasaCambioDoc = 0 Then TasaCambioDoc = DevMonedaValorcambioDeCobroDBL(Monex1.ToString())
+                        TotalDeuda = PriceInDifMoneyUPS(TotalDeuda, TasaCambioDoc)
                     Else
                         ' A zero document rate falls back to the screen rate, and that fallback
                         ' rate is also what goes into the record string.
@@ -400,6 +402,7 @@ TlCapturaImage.Click
                 End If
             End If
         Catch ex As Exception
+            MsgBox("¡No se puede asociar esta imagen al Cliente!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Imagen de producto")
 
         End Try
     End Sub
@@ -422,6 +425,7 @@ ToolStripButton5.Click
                 End If
             End If
         Catch ex As Exception
+            MsgBox("¡Imposible exportar información!" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Exportar")
 
         End Try
     End Sub
