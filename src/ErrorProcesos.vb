@@ -15,7 +15,11 @@ Public Class ErrorProcesos
         ' Up to 10 attempts 4 s apart on the UI thread; a dead server holds the window about 40 s.
         While nqueso < 10
             Me.Text = "Haciendo pruebas " & (nqueso + 1)
-            Threading.Thread.Sleep(4000)
+            Dim espera As Date = Date.Now.AddMilliseconds(4000)
+            While Date.Now < espera
+                Application.DoEvents()
+                Threading.Thread.Sleep(50)
+            End While
 
             ' 10 means connected; 10 plus the increment ends the loop.
             If RecoenctarConservidor() = 10 Then

@@ -217,7 +217,7 @@ Public Class SalesTests
             Gym.Busqueda.PasarAVentas("S1", True)
             d.OnForm("ErrorProcesos") = Sub(f)
                                             Dim b As Button = DirectCast(f, Gym.ErrorProcesos).Button1
-                                            If b.Enabled Then b.PerformClick() Else AddHandler f.Shown, Sub() b.PerformClick()
+                                            If b.Enabled Then b.PerformClick() Else AddHandler b.EnabledChanged, Sub() b.BeginInvoke(New MethodInvoker(AddressOf b.PerformClick))
                                         End Sub
             d.OnForm("PagoNew") = Sub(f)
                                       Dim p = DirectCast(f, Gym.PagoNew)
