@@ -136,6 +136,10 @@ Public Class HuellaEnroll
     ''' </summary>
     Private Sub Form1_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         DetenerCaptura()
+        If Not Captura Is Nothing Then
+            Captura.Dispose()
+            Captura = Nothing
+        End If
         Me.Dispose()
     End Sub
 
@@ -204,8 +208,14 @@ Public Class HuellaEnroll
         End If
     End Sub
 
+    Private Delegate Sub _DelegadoImagen(ByVal Bmp As Object)
     Private Sub MostrarImagen(Bmp As Object)
-        PicHuella.Image = CType(Bmp, Image)
+        If PicHuella.InvokeRequired Then
+            Dim dlg As New _DelegadoImagen(AddressOf MostrarImagen)
+            Invoke(dlg, New Object() {Bmp})
+        Else
+            PicHuella.Image = CType(Bmp, Image)
+        End If
     End Sub
 
     Private Sub Form1_Leave(sender As Object, e As System.EventArgs) Handles MyBase.Leave
