@@ -155,8 +155,10 @@ Partial Public Class Main
             TMRENVOCA.Enabled = False
         Else
             Try
-                cualfont = New System.Drawing.Font(lblconfiguration.Font.ToString, CInt(TMRENVOCA.Tag), FontStyle.Bold)
+                cualfont = New System.Drawing.Font(lblconfiguration.Font.FontFamily, CInt(TMRENVOCA.Tag), FontStyle.Bold)
+                Dim oldfont As System.Drawing.Font = lblconfiguration.Font
                 lblconfiguration.Font = cualfont
+                If lblconfiguration.Parent IsNot Nothing AndAlso oldfont IsNot lblconfiguration.Parent.Font Then oldfont.Dispose()
                 If lblconfiguration.Visible = False Then lblconfiguration.Visible = True
             Catch ex As Exception
                 lblconfiguration.Visible = False
