@@ -14,7 +14,7 @@ Partial Module ModMain
 
     Friend Function Get_StrucForCreatePseudo(ByVal bfind As String) As String
 
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return False
+        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return ""
 
         MyData = New DataTable
         MyCommand.Connection = CoN
@@ -90,7 +90,7 @@ Partial Module ModMain
 
     Friend Function Get_StrucForCreateServicios(ByVal bfind As String) As String
 
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return False
+        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return ""
 
         MyData = New DataTable
         MyCommand.Connection = CoN
@@ -165,7 +165,7 @@ Partial Module ModMain
 
     Friend Function Get_StrucForCreateClientes(ByVal bfind As String) As String
 
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return False
+        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return ""
 
         MyData = New DataTable
         MyCommand.Connection = CoN
@@ -216,7 +216,7 @@ Partial Module ModMain
 
     Friend Function Get_StrucForCreateProveedores(ByVal bfind As String) As String
 
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return False
+        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return ""
 
         MyData = New DataTable
         MyCommand.Connection = CoN
@@ -390,9 +390,14 @@ Partial Module ModMain
                 ' eformat must include the dot, as in ".jpg".
                 Dim nivfile As New FileStream(rutaca & icode & eformat, FileMode.Open, FileAccess.Read)
                 Dim imagePicture As Image
-                imagePicture = Image.FromStream(nivfile)
-                nivfile.Close()
-                nivfile.Dispose()
+                Try
+                    Using srcImage As Image = Image.FromStream(nivfile)
+                        imagePicture = New System.Drawing.Bitmap(srcImage)
+                    End Using
+                Finally
+                    nivfile.Close()
+                    nivfile.Dispose()
+                End Try
                 Return imagePicture
             Else
                 Return Nothing
