@@ -11,44 +11,45 @@ Partial Module ModMain
         Dim xi As WebRequest = WebRequest.Create("http://www.softvendor.example/vistas/productos/sist1.xml")
         Dim sB1 As New StringBuilder
         Try
-            Dim WR1 As WebResponse = xi.GetResponse
-            Dim sTRE1 As System.IO.Stream = WR1.GetResponseStream
+            Using WR1 As WebResponse = xi.GetResponse
+                Dim sTRE1 As System.IO.Stream = WR1.GetResponseStream
 
-            ' Bueno pues aqui vamos a bajarnos el fichero.xml, como si estuviesemos leyendo un fichero.txt
-            Dim xm1 As New XmlDocument
-            Dim l1 As New XmlTextReader(sTRE1)
-            ' With no resolver, the reader does not fetch external DTDs or entities named in the
-            ' downloaded XML.
-            l1.XmlResolver = Nothing
-            Dim fr1 As String = ""
-            While l1.Read
-                Select Case l1.NodeType
-                    Case XmlNodeType.Element
-                        fr1 = "//" & l1.Name & vbTab
-                    Case XmlNodeType.Text
-                        sB1.Append(fr1 & l1.Value & "//")
-                    Case XmlNodeType.EndElement
-                End Select
-            End While
+                ' Bueno pues aqui vamos a bajarnos el fichero.xml, como si estuviesemos leyendo un fichero.txt
+                Dim xm1 As New XmlDocument
+                Dim l1 As New XmlTextReader(sTRE1)
+                ' With no resolver, the reader does not fetch external DTDs or entities named in the
+                ' downloaded XML.
+                l1.XmlResolver = Nothing
+                Dim fr1 As String = ""
+                While l1.Read
+                    Select Case l1.NodeType
+                        Case XmlNodeType.Element
+                            fr1 = "//" & l1.Name & vbTab
+                        Case XmlNodeType.Text
+                            sB1.Append(fr1 & l1.Value & "//")
+                        Case XmlNodeType.EndElement
+                    End Select
+                End While
 
-            If sB1.Length < 1 Then Return "No Disponible"
+                If sB1.Length < 1 Then Return "No Disponible"
 
-            ' consigues el producto contenido en el vector
-            Dim vFat1(10) As String
-            Dim vFat2(10) As String
-            vFat1 = Split(sB1.ToString, "//")
-            Dim ChoqueCall As String = "No Disponible"
-            ' Only the first 11 pieces are scanned. If the split gives fewer, vFat1(i) throws and
-            ' the Catch returns "No Disponible".
-            For i As Integer = 0 To 10
-                ' Matching uses only the first 6 characters of the element name and alove. If
-                ' several pieces match, the last one wins. vFat2(1) is the text after the tab.
-                If Left(vFat1(i), 6) = Left(alove, 6) Then
-                    vFat2 = Split(vFat1(i), vbTab)
-                    ChoqueCall = vFat2(1)
-                End If
-            Next
-            Return ChoqueCall
+                ' consigues el producto contenido en el vector
+                Dim vFat1(10) As String
+                Dim vFat2(10) As String
+                vFat1 = Split(sB1.ToString, "//")
+                Dim ChoqueCall As String = "No Disponible"
+                ' Only the first 11 pieces are scanned. If the split gives fewer, vFat1(i) throws and
+                ' the Catch returns "No Disponible".
+                For i As Integer = 0 To 10
+                    ' Matching uses only the first 6 characters of the element name and alove. If
+                    ' several pieces match, the last one wins. vFat2(1) is the text after the tab.
+                    If Left(vFat1(i), 6) = Left(alove, 6) Then
+                        vFat2 = Split(vFat1(i), vbTab)
+                        ChoqueCall = vFat2(1)
+                    End If
+                Next
+                Return ChoqueCall
+            End Using
         Catch ex As Exception
         End Try
         Return "No Disponible"
@@ -163,8 +164,11 @@ Partial Module ModMain
             Return Nothing
         End Try
     End Function
+    Private TopTextTip As ToolTip
     Friend Sub TopText(ByVal msg As String, ByVal lug As Object, Optional ByVal als As Integer = 0)
+        If TopTextTip IsNot Nothing Then TopTextTip.Dispose()
         Dim xb As New ToolTip
+        TopTextTip = xb
         Try
             xb.IsBalloon = True
             xb.ToolTipIcon = ToolTipIcon.Info
@@ -258,7 +262,7 @@ Partial Module ModMain
             Dim yImg1 As Integer
             '' Ahora procedemos a usar nuestra imagen original para crear a partir
             ' de ella las nuevas dimensiones.
-            If img.Width > img.Height Then
+            If img.Width / img.Height > ancho / alto Then
                 '' Ahora obtenemos la proporcion entre el alto y el factor de conversion.
                 nuevoAltoImg = newAncho * img.Height / img.Width
                 nuevoAnchoImg = newAncho
@@ -293,6 +297,9 @@ Partial Module ModMain
             nuevaImg.Dispose()
             Return True
         Catch ex As Exception
+            img.Dispose()
+            grafico.Dispose()
+            copy.Dispose()
             MsgBox(ex.Message)
             Return False
         End Try
@@ -313,7 +320,7 @@ Partial Module ModMain
                     ' error.
                     If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Data\CB" & MyData.Rows(a).Item("pcode").ToString & ".lss") = True Then
                         If ABuscaComb(MyData.Rows(a).Item("pcode").ToString) = True Then
-                            If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Data\CB\" & MyData.Rows(a).Item("pcode").ToString & ".lss") Then My.Computer.FileSystem.DeleteFile(RutaMain.ToString & EmpFolder & "Data\CB\" & MyData.Rows(a).Item("pcode").ToString & ".lss")
+                            If My.Computer.FileSystem.FileExists(RutaMain.ToString & EmpFolder & "Data\CB" & MyData.Rows(a).Item("pcode").ToString & ".lss") Then My.Computer.FileSystem.DeleteFile(RutaMain.ToString & EmpFolder & "Data\CB" & MyData.Rows(a).Item("pcode").ToString & ".lss")
                             cont1 += 1
                         End If
                     End If
@@ -388,6 +395,7 @@ Partial Module ModMain
             CN_Close(CoN)
             Return cconsulta
         Catch ex As Exception
+            CN_Close(CoN)
             Return 0
         End Try
 
