@@ -171,8 +171,8 @@ Partial Module ModMain
     End Sub
 
     ''' <summary>
-    ''' Returns True when at least one lbcompras row matches. Any connection or query error also
-    ''' returns False, which looks the same as "not found".
+    ''' Returns True when at least one lbcompras row matches. Any connection or query error is
+    ''' logged and thrown to the caller.
     ''' </summary>
     Friend Function BuscarDocumentoEnLibrodeCompras(nref As Integer, ndate As String, nrodoc As String, nproveerif As String) As Boolean
         Dim MyConnectStringBuilder As New MySqlConnectionStringBuilder
@@ -198,7 +198,7 @@ Partial Module ModMain
                 cmdF.Parameters.AddWithValue("@lbfecha", FechaFormatedYMD(ndate))
                 cmdF.Parameters.AddWithValue("@lbnfac", nrodoc & "")
                 ' Hyphens are removed to match how Inst_Add_LibroCompras stores lbrif, so J-123
-                ' and J123 compare equal. A Nothing rif throws here and ends up as False.
+                ' and J123 compare equal. A Nothing rif throws here and reaches the caller.
                 cmdF.Parameters.AddWithValue("@lbrif", nproveerif.Replace("-", ""))
                 Using ReadSelec As MySqlDataReader = cmdF.ExecuteReader
                     ' Only the existence of a row matters. Two matching rows give the same True as
@@ -211,7 +211,8 @@ Partial Module ModMain
             End Using
             Return SelecCount
         Catch ex As Exception
-            Return False
+            Errores_locales("Libro de compras", ex.Message, "Buscando documento")
+            Throw
         End Try
     End Function
 
