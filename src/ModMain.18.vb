@@ -72,9 +72,9 @@ Partial Module ModMain
             Case Is = "verde oliva"
                 Return RGB(107, 142, 35)
             Case Is = "azul claro"
-                Return RGB(53, 94, 59)
-            Case Is = "verde cazador"
                 Return RGB(176, 196, 222)
+            Case Is = "verde cazador"
+                Return RGB(53, 94, 59)
 
             Case Is = "azul cobalto"
                 Return RGB(0, 71, 171)
