@@ -38,6 +38,7 @@ Partial Module ModMain
             End If
         Catch ex As Exception
             CN_Close(CoN)
+            Throw
         End Try
     End Function
 
