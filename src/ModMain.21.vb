@@ -24,7 +24,8 @@ Partial Module ModMain
                                             ByVal BasesImpo() As Double, ByVal TaxAmount() As Double, ByVal BasesImpoThrids() As Double, ByVal TaxAmountThirds() As Double, ByVal MoneD As String, ByVal MoneTCambio As Double, ByVal retencionIva As Double, ByVal retencionislr As Double, ByVal CuponDesc As String, ByVal NroCtrlDev As String, ByVal Coduuid As String, ByVal NdocAfecta As String, ByVal NfechaAfecta As String, ByVal ElSerialprt As String, ByVal Elmotivo As String,
                                             ByVal Nmontofctadevolver As Double, ByVal NmontoIGTF As Double, ByVal nqtyPiezas As Double, ByVal VeroImprimir As Boolean) As Boolean
         ' "0" marks a new document; any other value is the number of a document to reprint.
-        ' Opening and closing trace and audit entries are only written while this is "0".
+        ' Opening and closing trace and audit entries are only written when this is "0" on entry.
+        Dim EsDocNuevo As Boolean = (nrft = "0")
         If nrft = "0" Then
             TrazasLogs("Inicio de Proceso " & Etipol & "|Pedido " & PedNum & "|" & ModelodeImpresionDoc & " " & ImpresoraAsignada & " x " & My_Formati(MontoTotalPropio, ModMain.DecTot, 1))
         End If
@@ -231,7 +232,7 @@ Partial Module ModMain
                 End If
         End Select
 
-        If nrft = "0" Then
+        If EsDocNuevo Then
             AuditoriadeFacturacionredactar("Fin del Proceso", Etipol, PedNum, WResulty)
             TrazasLogs("Fin de Proceso " & Etipol & "|Pedido " & PedNum & "|" & ModelodeImpresionDoc & " " & ImpresoraAsignada & " x " & My_Formati(MontoTotalPropio, ModMain.DecTot, 1))
         End If
