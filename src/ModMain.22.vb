@@ -202,6 +202,7 @@ Partial Module ModMain
                 End Using
             End Using
         Catch ex As Exception
+            MsgBox("No se pudieron cargar las tasas de cambio: " & ex.Message, MsgBoxStyle.Critical)
 
         End Try
         '11/09/2019 se tiene que obtener el ID de la compra
