@@ -189,7 +189,7 @@ Partial Module ModMain
         ConString.ConnectionTimeout = 240
 
 
-        ' Any error is swallowed and the function returns False, the default of resultado.
+        ' Any error is shown to the user and the function returns False, the default of resultado.
         Try
             Using mConex As New MySqlConnection(ConString.ToString)
                 mConex.Open() ''apertura de  conexion a MyslqServer
@@ -216,7 +216,7 @@ Partial Module ModMain
             End Using
 
         Catch ex As Exception
-
+            MsgBox("Error al consultar la base de datos: " + ex.Message, MsgBoxStyle.Critical, "Ingreso")
         End Try
 
         Return resultado
