@@ -182,7 +182,7 @@ Partial Module ModMain
         Try
             Dim Separadordcmal As String() = Split(Anmonto & XE, XE)
             Dim decimales As String = Separadordcmal(1)
-            If decimales = "000" Then
+            If decimales = "000" OrElse decimales = "" Then
                 XX = Separadordcmal(0)
             Else
                 XX = Separadordcmal(0) & XE & decimales
@@ -334,9 +334,15 @@ Partial Module ModMain
     ''' <summary>
     ''' Ntime is in milliseconds. Any error while showing the balloon is swallowed.
     ''' </summary>
+    Private HintEmergente As ToolTip
+
     Friend Sub MensajeEmergenteTopText(ByVal Lmsg As String, ByVal Nobjet As Object, ByVal Ntime As Integer)
         Dim Objet As Object = Nobjet
         Dim itemHint As New ToolTip
+        If HintEmergente IsNot Nothing Then
+            HintEmergente.Dispose()
+        End If
+        HintEmergente = itemHint
         Try
             itemHint.IsBalloon = True
             itemHint.ToolTipIcon = ToolTipIcon.Info
