@@ -13,7 +13,7 @@ Partial Module ModMain
 
     ''' <summary>
     ''' Returns True when at least one sales row has fnfact2 equal to iSec. Any connection or query
-    ''' error returns False, the same as an unused number.
+    ''' error is passed on to the caller.
     ''' </summary>
     Friend Function CheckNroControlNoRepeat(iSec As String) As Boolean
 
@@ -46,7 +46,7 @@ Partial Module ModMain
             Return existe
 
         Catch ex As Exception
-            Return False
+            Throw
         End Try
 
     End Function
