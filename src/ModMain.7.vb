@@ -79,6 +79,7 @@ Partial Module ModMain
         ' not clash with it.
         FileOpen(1, RutaFl, OpenMode.Output)
         If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then
+            FileClose(1)
             ReportePorDepartamento = False
             Exit Function
         End If
@@ -106,6 +107,8 @@ Partial Module ModMain
                     MyAdapter.Fill(MyData)
                     If MyData.Rows.Count > 0 Then
                         For i1 = 0 To MyData.Rows.Count - 1
+                            SalTot = 0
+                            CostoLin = 0
                             If IsNumeric(MyData.Rows(i1).Item("psalidasx").ToString) Then SalicTo = SalicTo + CDbl(Reemplazardecimales(MyData.Rows(i1).Item("psalidasx").ToString))
                             ' This is the row's own total, not a running sum; V2 adds it up below.
                             If IsNumeric(MyData.Rows(i1).Item("ptotalsalidas").ToString) Then SalTot = CDbl(Reemplazardecimales(MyData.Rows(i1).Item("ptotalsalidas").ToString))
@@ -135,7 +138,11 @@ Partial Module ModMain
                         t1 = 0
                     End If
                 Catch ex As Exception
-
+                    MyData.Rows.Clear()
+                    SalicTo = 0
+                    V2 = 0
+                    V1 = 0
+                    t1 = 0
                 End Try
             Next q
             CN_Close(CoN)
