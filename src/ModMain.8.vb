@@ -265,11 +265,9 @@ Partial Module ModMain
 
                     If VentasTotales > 0 Then
                         If yesIva Then
-                            ' This removes tax from a tax-inclusive total. Format gives "16.00" or
-                            ' "16,00" depending on culture. Dropping the comma and prefixing "1."
-                            ' gives "1.16.00" or "1.1600", and Val reads both as 1.16. Example:
-                            ' 1160 / 1.16 = 1000, then tax = 1000 * 16 / 100 = 160.
-                            VentasTotales = My_Formati(VentasTotales / Val("1." & Microsoft.VisualBasic.Replace(Format(mtaxnow, "00.00"), ",", "")), DecTot, 0)
+                            ' This removes tax from a tax-inclusive total. Example: 1160 / 1.16 =
+                            ' 1000, then tax = 1000 * 16 / 100 = 160.
+                            VentasTotales = My_Formati(VentasTotales / (1 + mtaxnow / 100), DecTot, 0)
                         End If
                         ' Siempre y cuadno sean precios exentos
                         ivaneto = My_Formati((VentasTotales * Format(mtaxnow, "00.00")) / 100, DecTot, 0)
@@ -348,7 +346,7 @@ Partial Module ModMain
                     My_Formati(wttajustq, DecTot, 1) & vbTab & _
                     My_Formati(hgginv, DecTot, 1) & vbTab & _
                     My_Formati(xwtrasenv, DevFormatoUnidadINT(mmedida), 1) & vbTab & _
-                    My_Formati(xwtrasenv, DecTot, 1) & vbTab & _
+                    My_Formati(xwtrasrec, DecTot, 1) & vbTab & _
                     Val(MyData.Rows(t).Item("pden").ToString) & vbTab & _
                     rrefgroup & _
                     ivaneto & vbTab & _
