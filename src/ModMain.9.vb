@@ -124,9 +124,14 @@ Partial Module ModMain
         MyCommand.Connection = CoN
         MyCommand.CommandText = "select scode, sdescribe, sextras, scosto, ssalidasx, stotalsalidas, scomision, siva, smoneydif FROM servicios order by sdescribe ASC"
         MyAdapter.SelectCommand = MyCommand
-        ' This Fill runs outside the Try, so a query error reaches the caller instead of
+        ' This Fill runs outside the main Try, so a query error reaches the caller instead of
         ' Errores_locales.
-        MyAdapter.Fill(MyData)
+        Try
+            MyAdapter.Fill(MyData)
+        Catch
+            CN_Close(CoN)
+            Throw
+        End Try
         Try
             FileOpen(1, ArchControl, OpenMode.Output)
             If MyData.Rows.Count > 0 Then
@@ -229,7 +234,7 @@ Partial Module ModMain
         End If
         FileOpen(1, ArchControl, OpenMode.Output)
 
-        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then Return False
+        If ConectaLe(Ser_localHost, UserD3xDRoot, PassD3xDRoot, DBGlobal) = False Then FileClose(1) : Return False
         MyData = New DataTable
         MyCommand.Connection = CoN
         Try
@@ -265,6 +270,7 @@ Partial Module ModMain
                         For Fila As Integer = 0 To MyData.Rows.Count - 1
                             ' Non-numeric values are skipped so a bad field does not throw and
                             ' abort the group.
+                            Vmm = 0 : Gs1 = 0
                             If IsNumeric(MyData.Rows(Fila)("phoy").ToString) Then Cn += My_Formati(Reemplazardecimales(MyData.Rows(Fila)("phoy").ToString), DecTot, 0)
                             If IsNumeric(MyData.Rows(Fila)("ptotalhoy").ToString) Then Vmm = My_Formati(Reemplazardecimales(MyData.Rows(Fila)("ptotalhoy").ToString), DecTot, 0)
                             If IsNumeric(MyData.Rows(Fila)("pcosto").ToString) Then Gs1 = My_Formati(Reemplazardecimales(MyData.Rows(Fila)("phoy").ToString) * Reemplazardecimales(MyData.Rows(Fila)("pcosto").ToString), DecTot, 0)
@@ -286,6 +292,8 @@ Partial Module ModMain
                         Cn = 0 : Vm = 0 : Gs = 0 : iVA = 0
                     End If
                 Catch ex As Exception
+                    MyData.Rows.Clear()
+                    Cn = 0 : Vm = 0 : Gs = 0 : iVA = 0
                 End Try
             Next
             MyCommand.Parameters.Clear()
