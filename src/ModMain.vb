@@ -485,7 +485,7 @@ Partial Module ModMain
             Pfiscal = False
         End If
 
-        If WhereIam = True Then
+        If WhereIam = True And LdemoX = 2 Then
             MsgBox("¡Conectado Satisfactoriamente con Servidor Remoto!", MsgBoxStyle.Information, "Servidor: " & Ser_localHost)
         End If
 
