@@ -1020,10 +1020,10 @@ Partial Module Module1
                 updates += 1
             End If
         End If
-        ' From here the version is compared without Val. VB converts localver to Double for the
-        ' comparison, so it must be a plain number in the current culture. An empty string, or
-        ' text with trailing letters that Val would read as its leading digits, raises
-        ' InvalidCastException here.
+        ' From here the version is compared without Val. localver is first replaced by its Val
+        ' reading, so VB converts that plain number back to Double for each comparison, and an
+        ' empty or non-numeric string counts as 0 here too.
+        localver = Val(localver).ToString()
         If localver < 17 Then
             'Tabla de cuentas por cobrar
             If CrearVarios("CREATE TABLE deudacustomerlist(lyo INT AUTO_INCREMENT PRIMARY KEY,lidtipodeuda TINYINT,lidcliente INT,lpedidodoc int,ltipodoc TINYINT,ldocnumber varchar(20),lfecha date,lfechavence date,lmonedeuda TINYINT,ltotaldeuda double,ltotalpagado double,ltasacambio DOUBLE,lstatus TINYINT,lidvendedor INT,lfechapagoultima date,lidcaja TINYINT,loperador VARCHAR(50),lobservaciones VARCHAR(30), lvinculo INT)", 1) = True Then
@@ -1777,10 +1777,12 @@ Partial Module Module1
         End If
         If localver < 37 Then
             ' This normalises fhora text before parsing. Spaces are removed, the part before the
-            ' first colon is kept as the hour, the first two characters after the last colon
-            ' become the minutes, and " PM" is added when the value contains a p. Example: '02:35
-            ' pm' becomes '02:35 PM'. NULL rows are left alone and stay NULL in the new column.
-            If CrearVarios("UPDATE ventas SET fhora = CONCAT(SUBSTRING_INDEX(REPLACE(fhora, ' ', ''), ':', 1), ':',LEFT(SUBSTRING_INDEX(REPLACE(fhora, ' ', ''), ':', -1), 2),IF(fhora LIKE '%p%', ' PM', ' AM')) WHERE fhora IS NOT NULL;", 1) = True Then
+            ' first colon is kept as the hour, the first two characters after the first colon
+            ' become the minutes, and " PM" is added when the value contains a p, " AM" when it
+            ' contains an a. Text with neither is read as 24-hour: '14:05:30' becomes '2:05 PM'.
+            ' Example: '02:35 pm' becomes '02:35 PM'. NULL rows are left alone and stay NULL in
+            ' the new column.
+            If CrearVarios("UPDATE ventas SET fhora = CONCAT(IF(fhora LIKE '%p%' OR fhora LIKE '%a%', SUBSTRING_INDEX(REPLACE(fhora, ' ', ''), ':', 1), IF(MOD(SUBSTRING_INDEX(REPLACE(fhora, ' ', ''), ':', 1), 12) = 0, 12, MOD(SUBSTRING_INDEX(REPLACE(fhora, ' ', ''), ':', 1), 12))), ':',LEFT(SUBSTRING_INDEX(SUBSTRING_INDEX(REPLACE(fhora, ' ', ''), ':', 2), ':', -1), 2),IF(fhora LIKE '%p%', ' PM', IF(fhora LIKE '%a%' OR SUBSTRING_INDEX(REPLACE(fhora, ' ', ''), ':', 1) + 0 < 12, ' AM', ' PM'))) WHERE fhora IS NOT NULL;", 1) = True Then
                 Thread.Sleep(3000)
                 ' The TIME column is added and filled separately, so the old text column stays in
                 ' place until the new values exist. A False at any step leaves fhora as normalised

@@ -172,18 +172,22 @@ Public Class StartTests
     End Sub
 
     ' A database at an older version goes through ActualizarBasedeDatos: the column its version lacks
-    ' comes back (CheckNcampo) and the version is stamped 37.
+    ' comes back (CheckNcampo), the sales' text times become TIME values and the version is stamped 37.
     <Fact>
     Public Sub OlderDatabaseIsUpgradedToTheProgramsVersion()
         TestDb.Prepare(True)
         Try
             TestDb.Sql("alter table fmediospagos drop column mautopago")
             TestDb.Sql("update fijos set hdbmysqlversion=35 where hdecov=10")
+            ' Before version 37 the sale's time was text, in 24-hour form or 12-hour form.
+            TestDb.Sql("alter table ventas modify fhora varchar(20)")
+            TestDb.Sql("insert into ventas(fpedid,fhora) values(1,'14:05:30'),(2,'02:35 pm')")
             Using d As New Dialogs
                 Assert.True(Gym.VerificarVerDB())
                 Assert.Contains(d.Said, Function(s) s.StartsWith("¡Base de Datos actualizada ("))
             End Using
             Assert.Equal(37, CInt(TestDb.Sql("select hdbmysqlversion from fijos where hdecov=10")))
+            Assert.Equal("14:05:00|14:35:00", TestDb.Sql("select group_concat(fhora order by fpedid separator '|') from ventas"))
             Assert.Equal(1L, TestDb.Sql("select count(*) from information_schema.columns where table_schema='" & TestDb.Db & "' and table_name='fmediospagos' and column_name='mautopago'"))
         Finally
             TestDb.Prepare(True)
