@@ -29,8 +29,8 @@ Partial Module Module1
                 Dim cmd As New MySqlCommand(consultaTxt, Conexion)
                 Using dr As MySqlDataReader = cmd.ExecuteReader
                     Do While dr.Read()
-                        Dim nusuario As String = dr.GetString("nusuario")
-                        Dim nequipo As String = dr.GetString("nequipo")
+                        Dim nusuario As String = If(dr.IsDBNull(dr.GetOrdinal("nusuario")), "", dr.GetString("nusuario"))
+                        Dim nequipo As String = If(dr.IsDBNull(dr.GetOrdinal("nequipo")), "", dr.GetString("nequipo"))
                         ' Rows with an empty user or station are booked under "Caja Unica".
                         If nusuario = "" Then nusuario = "Caja Unica"
                         If nequipo = "" Then nequipo = "Caja Unica"
@@ -100,6 +100,8 @@ Partial Module Module1
                     Next
                     ' One successful update is enough to return True, even if others failed.
                     If exito > 0 Then extraccion = True
+                Else
+                    CN_Close(CoN)
                 End If
                 Return extraccion
             Catch ex As Exception
