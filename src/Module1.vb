@@ -365,6 +365,10 @@ Partial Module Module1
 			Return False
 		End If
 		MakeAccionBackup(RutaBackup.ToString, dbasetomake, RifEmpresa.ToString & "Elimin-at-time-" & Left(Replace(TimeOfDay, ":", "", 1, -1, CompareMethod.Binary), 3))
+		Do While ProcesoSegundoPlano IsNot Nothing AndAlso ProcesoSegundoPlano.IsBusy
+			Application.DoEvents()
+			System.Threading.Thread.Sleep(100)
+		Loop
 		Dim Eliminada = CrearVarios("DROP DATABASE `" & Replace(dbasetomake, "`", "``") & "`", 0)
 		If Eliminada = True Then
 			BorrarlosUsuariosDB()
@@ -395,8 +399,12 @@ Partial Module Module1
 		Try
 			Dim start As New System.Diagnostics.ProcessStartInfo
 			start.FileName = RutaMysqlS.ToString & "mysqlcheck.exe"
-			start.Arguments = " --user=root --password=<ROOT_PASSWORD>" & Parametros & " " & dbasetomake
-			Dim proceso As Process = Process.Start(start)
+			start.Arguments = " --user=root" & Parametros & " " & dbasetomake
+			start.UseShellExecute = False
+			start.EnvironmentVariables("MYSQL_PWD") = Password_Global
+			Using proceso As Process = Process.Start(start)
+				proceso.WaitForExit()
+			End Using
 			Dim mmg As Short = ValidateTablas()
 			If mmg = 0 Then
 				Return True
@@ -454,9 +462,14 @@ Partial Module Module1
 		Try
 			Dim start As New System.Diagnostics.ProcessStartInfo
 			start.FileName = RutaMysqlS.ToString & "mysqldump.exe"
-			start.Arguments = " --opt --user=root --password=<ROOT_PASSWORD> --host=" & Ser_localHost & " --databases " & Dbasetomake & " -r """ & RespaldoNow & """"
+			start.Arguments = " --opt --user=root --host=" & Ser_localHost & " --databases " & Dbasetomake & " -r """ & RespaldoNow & """"
+			start.UseShellExecute = False
+			start.CreateNoWindow = True
+			start.EnvironmentVariables("MYSQL_PWD") = Password_Global
 			start.WindowStyle = ProcessWindowStyle.Hidden
-			Dim proceso As Process = Process.Start(start)
+			Using proceso As Process = Process.Start(start)
+				proceso.WaitForExit()
+			End Using
 			MadeFileInstrucciones(RutaBackUpLocal & "INSTRUCCIONES SOBRE BACKUP " & Mid("Sistemas DordaBex - Gym ", 17, 6) & ".TXT")
 			Return True
 		Catch ex As Exception
