@@ -114,7 +114,7 @@ Partial Public Class RepHistoric
 
         Db1.Columns.Clear()
         Db1.Columns.Add(0, "Id")
-        Db1.Columns.Add(1, "Departamento")
+        Db1.Columns.Add(1, DepartTitle)
         Db1.Columns.Add(2, "Cantidades")
         Db1.Columns.Add(3, "Total Venta " & DevMonedaSTR(nMoneda))
         Db1.Columns.Add(4, "Tot. Costo " & DevMonedaSTR(nMoneda))
