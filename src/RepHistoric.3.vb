@@ -77,7 +77,7 @@ Partial Public Class RepHistoric
                 "FROM docventas " &
                 "WHERE dv_freenow IN (0, 1, 2) " & CondicionProdSERV &
                 "AND dv_dateseals BETWEEN @Fecha1 AND @Fecha2 " &
-                "GROUP BY dv_code, dv_ref, dv_details " & OrdenarMayorMenor & Limite
+                "GROUP BY dv_code, dv_ref, dv_details HAVING Salidas <> 0 " & OrdenarMayorMenor & Limite
 
                 Dim cmd As New MySqlCommand(SQLString, cnx)
                 cmd.Parameters.AddWithValue("@Fecha1", Fecha1)
@@ -85,8 +85,8 @@ Partial Public Class RepHistoric
                 Using readerp = cmd.ExecuteReader()
                     While readerp.Read
                         Dim cantidades As Decimal = readerp.GetDecimal("Salidas")
-                        ' Items whose net quantity is zero are dropped here, after the SQL LIMIT.
-                        ' A limited report can therefore show fewer than Nlimite rows.
+                        ' Items whose net quantity is zero are already excluded by HAVING before
+                        ' the SQL LIMIT, so this check only repeats that filter.
                         If cantidades = 0D Then
                             Continue While
                         End If
