@@ -335,7 +335,7 @@ Partial Public Class TiendaVirtualForm
                 ' The rate comes from each product's own currency. All four prices are
                 ' recalculated from the raw stored values with it.
                 Ntaxax = DevMonedaValorcambioInternaDBL(DevMonedaSTR(plmoneytaxa)) 'siempre mi split es diferente
-                mPrecioWeb = PriceInDifMoneyUPS(M1x, Ntaxax) 'siempre mi split es diferente
+                mPrecioWeb = PriceInDifMoneyUPS(mPrecioWeb, Ntaxax) 'siempre mi split es diferente
                 mPrecioX = PriceInDifMoneyUPS(M2x, Ntaxax) 'siempre mi split es diferente
                 PriceTaxa = PriceInDifMoneyUPS(M3x, Ntaxax) 'siempre mi split es diferente
                 PriceTaxa2 = PriceInDifMoneyUPS(M4x, Ntaxax) 'siempre mi split es diferente
