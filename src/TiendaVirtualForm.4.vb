@@ -51,7 +51,7 @@ Partial Public Class TiendaVirtualForm
             Dim pcodpro As String = MyData.Rows(i).Item("pcode").ToString
             Dim PMONEYDIF As Integer = Val(MyData.Rows(i).Item("pmoneydif").ToString)
             Dim valorcmbref As Double = DevMonedaValorcambioInternaDBL(DevMonedaSTR(PMONEYDIF))
-            PbaseV1f = PriceInDifMoneyUPS(PbaseV1, valorcmbref)
+            PbaseV1f = PriceInDifMoneyUPS(PbaseV1f, valorcmbref)
             pbaseV2f = PriceInDifMoneyUPS(pbaseV2, valorcmbref)
             pbaseV3f = PriceInDifMoneyUPS(pbaseV3, valorcmbref)
             PbaseV4f = PriceInDifMoneyUPS(PbaseV4, valorcmbref)
