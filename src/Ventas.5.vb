@@ -283,6 +283,8 @@ Partial Public Class ventas
 
         Catch ex As Exception
             CN_Close(CoN)
+            LimpiarCtrls()
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Error de Datos")
             Return False
         End Try
     End Function
