@@ -199,11 +199,9 @@ Partial Public Class ventas
         Dim xiva As Double = DevTaxNowValorDbl(db1.Item(5, Slrow).Value)
         Dim caption1 As String = "Con " & IVApais.ToString & " Incluido"
         If yesIva Then
-            ' Builds the tax factor from the rate. For 16, Format gives "16,00" or "16.00", so the
-            ' text is "1.1600" or "1.16.00", and Val reads 1.16 in both cases. A rate of 8 gives
-            ' "1.0800", which is 1.08.
-            pprecio = My_Formati(pprecio * Val("1." & Replace(Format(xiva, "00.00"), ",", "")), DecTot, 0)
-            psubt = My_Formati(psubt * Val("1." & Replace(Format(xiva, "00.00"), ",", "")), DecTot, 0)
+            ' Builds the tax factor from the rate: 16 gives 1.16, 8 gives 1.08 and 16.5 gives 1.165.
+            pprecio = My_Formati(pprecio * (1 + xiva / 100), DecTot, 0)
+            psubt = My_Formati(psubt * (1 + xiva / 100), DecTot, 0)
             caption1 = "Sin " & IVApais.ToString & " Incluido"
         End If
         Dim uuni As String = db1.Item(6, Slrow).Value
@@ -213,8 +211,8 @@ Partial Public Class ventas
         s1.Append("Cantidad: " & db1.Item(0, Slrow).Value & " " & uuni & vbCrLf & vbCrLf)
         s1.Append("Total precio del producto por " & uuni & " en " & Mone.ToString & " " & My_Formati(pprecio, DecTot, 1) & vbCrLf)
         If PvpEnOtraMOneda Then
-            s1.Append("Total precio del producto por " & uuni & " en " & My_Formati(PriceInDifMoneyDownS(pprecio, DevMonedaValorcambioDeCobroDBL(Monex1.ToString)), DecTot, 1) & vbCrLf)
-            s1.Append("Total precio del producto por " & uuni & " en " & My_Formati(PriceInDifMoneyDownS(pprecio, DevMonedaValorcambioDeCobroDBL(Monex2.ToString)), DecTot, 1) & vbCrLf)
+            s1.Append("Total precio del producto por " & uuni & " en " & Monex1.ToString & " " & My_Formati(PriceInDifMoneyDownS(pprecio, DevMonedaValorcambioDeCobroDBL(Monex1.ToString)), DecTot, 1) & vbCrLf)
+            s1.Append("Total precio del producto por " & uuni & " en " & Monex2.ToString & " " & My_Formati(PriceInDifMoneyDownS(pprecio, DevMonedaValorcambioDeCobroDBL(Monex2.ToString)), DecTot, 1) & vbCrLf)
         End If
         s1.Append(vbCrLf & "Total precio final del producto en " & Mone.ToString & " " & My_Formati(psubt, DecTot, 1) & vbCrLf)
         If PvpEnOtraMOneda Then
