@@ -100,6 +100,7 @@ Partial Public Class Clientes
             Return queryRe
         Catch ex As Exception
             CN_Close(CoN)
+            MsgBox(ex.Message, vbExclamation, "Cambio de moneda para cuentas por cobrar")
             Return False
         End Try
 
