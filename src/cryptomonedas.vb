@@ -136,14 +136,13 @@ Public Class cryptomonedas
             Dim request As WebRequest = WebRequest.Create(lacon)
             request.ContentType = "application/x-www-form-urlencoded"
             'GET the Response
-            Dim response As WebResponse = request.GetResponse()
-            Dim dataStream As Stream = response.GetResponseStream()
-            Dim reader As New StreamReader(dataStream)
-            ' Only the text before the first space is returned, so a reply containing spaces
-            ' reaches the parsers truncated.
-            Dim vector As String() = Split(reader.ReadToEnd(), " ")
-
-            Return vector(0)
+            Using response As WebResponse = request.GetResponse()
+                Dim dataStream As Stream = response.GetResponseStream()
+                ' The whole reply text is returned to the parsers.
+                Using reader As New StreamReader(dataStream)
+                    Return reader.ReadToEnd()
+                End Using
+            End Using
 
         Catch ex As Exception
 
@@ -160,7 +159,7 @@ Public Class cryptomonedas
         Dim laurl As String = laadressStr
         Dim request As WebRequest = WebRequest.Create(laurl)
         request.Method = "POST"
-        request.ContentType = "Content-Type: application/json"
+        request.ContentType = "application/json"
 
         Dim paramSTR0 As New String(paramSTR)
         ' ASCIIEncoding turns non-ASCII characters into "?"; the only body sent here is plain
@@ -176,32 +175,33 @@ Public Class cryptomonedas
             End Using
 
             ' Get the response.
-            Dim response As WebResponse = request.GetResponse()
-            ' Display the status.
-            Dim lestring As String = "Ninguna"
+            Using response As WebResponse = request.GetResponse()
+                ' Display the status.
+                Dim lestring As String = "Ninguna"
 
-            Select Case CType(response, HttpWebResponse).StatusCode
+                Select Case CType(response, HttpWebResponse).StatusCode
 
-                Case 200 'Success
+                    Case 200 'Success
 
-                    Dim dataStream2 As Stream = response.GetResponseStream()
-                    Dim reader As New StreamReader(dataStream2)
+                        Dim dataStream2 As Stream = response.GetResponseStream()
+                        Dim reader As New StreamReader(dataStream2)
 
-                    Dim responseFromServer As String = reader.ReadToEnd()
-                    lestring = responseFromServer
+                        Dim responseFromServer As String = reader.ReadToEnd()
+                        lestring = responseFromServer
 
-                Case 102 'ERR_CONNECTION_REFUSED
+                    Case 102 'ERR_CONNECTION_REFUSED
 
-                    PreparaErrorJasonA(1, " // Post " & CType(response, HttpWebResponse).StatusCode & " ERR_CONNECTION_REFUSED")
+                        PreparaErrorJasonA(1, " // Post " & CType(response, HttpWebResponse).StatusCode & " ERR_CONNECTION_REFUSED")
 
-                Case 403 'datos invalidos
+                    Case 403 'datos invalidos
 
-                    PreparaErrorJasonA(1, " // Post " & CType(response, HttpWebResponse).StatusCode & " Datos Invalidos")
+                        PreparaErrorJasonA(1, " // Post " & CType(response, HttpWebResponse).StatusCode & " Datos Invalidos")
 
-            End Select
+                End Select
 
 
-            Return lestring
+                Return lestring
+            End Using
 
         Catch ex As Exception
 
@@ -230,31 +230,32 @@ Public Class cryptomonedas
                 dataStream.Write(byteArray, 0, byteArray.Length)
             End Using
 
-            Dim response As WebResponse = request.GetResponse()
-            ' Display the status.
-            Dim lestring As String = "Ninguna"
+            Using response As WebResponse = request.GetResponse()
+                ' Display the status.
+                Dim lestring As String = "Ninguna"
 
-            Select Case CType(response, HttpWebResponse).StatusCode
+                Select Case CType(response, HttpWebResponse).StatusCode
 
-                Case 200 'Success
+                    Case 200 'Success
 
-                    Dim dataStream2 As Stream = response.GetResponseStream()
-                    Dim reader As New StreamReader(dataStream2)
+                        Dim dataStream2 As Stream = response.GetResponseStream()
+                        Dim reader As New StreamReader(dataStream2)
 
-                    Dim responseFromServer As String = reader.ReadToEnd()
-                    lestring = responseFromServer
+                        Dim responseFromServer As String = reader.ReadToEnd()
+                        lestring = responseFromServer
 
-                Case 102 'ERR_CONNECTION_REFUSED
+                    Case 102 'ERR_CONNECTION_REFUSED
 
-                    PreparaErrorJasonA(1, " // Delete " & CType(response, HttpWebResponse).StatusCode & " ERR_CONNECTION_REFUSED")
+                        PreparaErrorJasonA(1, " // Delete " & CType(response, HttpWebResponse).StatusCode & " ERR_CONNECTION_REFUSED")
 
-                Case 403 'datos invalidos
+                    Case 403 'datos invalidos
 
-                    PreparaErrorJasonA(1, " // Post " & CType(response, HttpWebResponse).StatusCode & " Datos Invalidos")
+                        PreparaErrorJasonA(1, " // Post " & CType(response, HttpWebResponse).StatusCode & " Datos Invalidos")
 
-            End Select
+                End Select
 
-            Return lestring
+                Return lestring
+            End Using
 
         Catch ex As Exception
 
@@ -750,7 +751,7 @@ Public Class cryptomonedas
 
     Friend Function Save_TiquetePos(ento As String) As String
 
-        Dim lnomball As String = "", lacop As String = ""
+        Dim lnomball As String = "", lacop As String = "", lsuma As Boolean = False
 
         ' An empty input returns "" before any file or number is touched.
         If ento = "" Then Return ""
@@ -795,6 +796,7 @@ Public Class cryptomonedas
             ' xpto is printed on the receipt and also names the file. Imprime_Voucher and
             ' Muestra_Voucher find the receipt later by this number alone.
             Dim xpto As Integer = AumentarNumbers("k")
+            lsuma = True
             ltxv += Left("SEC:" & ltr(7) & " NRO. D3XD:" & xpto, suclen) & vbCrLf
 
             Dim qut As String = ""
@@ -843,9 +845,9 @@ Public Class cryptomonedas
         Catch ex As Exception
 
             ' Any exception in the block ends here: the file number is closed,
-            ' DisminuirNumbers("k") is called and the caller gets "" instead of a path.
+            ' DisminuirNumbers("k") is called only if the number was increased, and the caller gets "" instead of a path.
             FileClose(1)
-            DisminuirNumbers("k")
+            If lsuma Then DisminuirNumbers("k")
             Return ""
 
         End Try
