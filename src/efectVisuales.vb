@@ -4,7 +4,9 @@ Public Class efectVisuales
             ' nrutatal must end with a path separator.
             Dim file As New System.IO.FileStream(nrutatal & nfile1, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             Try
-                pbpic.Image = Image.FromStream(file)
+                Using tmp As Image = Image.FromStream(file)
+                    pbpic.Image = New Bitmap(tmp)
+                End Using
                 file.Close()
                 file.Dispose()
             Catch ex As Exception
@@ -19,16 +21,16 @@ Public Class efectVisuales
     End Sub
     Friend Function Lighter(imgLight As Image, level As Integer, nRed As Integer, nGreen As Integer, nBlue As Integer) As Image
         Try
-            Dim graph As Graphics
-            graph = Graphics.FromImage(imgLight)
-            ' Alpha must stay within 0 to 255, so level must be 50 to 101; level 60 gives alpha
-            ' 50. Other levels throw, returning Nothing.
-            Dim transparency As Integer = 5 * (level - 50)
-            ' Twice the image width lets one diagonal stroke cover every pixel.
-            Dim p As New Pen(Color.FromArgb(transparency, nRed, nGreen, nBlue), imgLight.Width * 2)
-            graph.DrawLine(p, -1, -1, imgLight.Width, imgLight.Height)
-            graph.Save()
-            graph.Dispose()
+            Using graph As Graphics = Graphics.FromImage(imgLight)
+                ' Alpha must stay within 0 to 255, so level must be 50 to 101; level 60 gives alpha
+                ' 50. Other levels throw, returning Nothing.
+                Dim transparency As Integer = 5 * (level - 50)
+                ' Twice the image width lets one diagonal stroke cover every pixel.
+                Using p As New Pen(Color.FromArgb(transparency, nRed, nGreen, nBlue), imgLight.Width * 2)
+                    graph.DrawLine(p, -1, -1, imgLight.Width, imgLight.Height)
+                End Using
+                graph.Save()
+            End Using
             Return imgLight
         Catch ex As Exception
             Return Nothing
