@@ -52,20 +52,23 @@ Partial Module ModMain
                 MsgBox("Acceso denegado a este usuario", vbInformation, "Usuario no Autorizado")
                 GoTo salir2
             End If
-            ' The caption changes before the update runs. If CrearVarios fails, execution falls
-            ' through to the log line. That line then takes its date and its monthly file name
-            ' from today's date, not from whatever the caption held before.
-            Main.LblFecaja.Text = Today.Date
+            ' The caption changes only after the update succeeds. If CrearVarios fails, the caption
+            ' keeps its previous date, so the log line takes its date and monthly file name from it.
             ' The UPDATE has no filter, so it marks every row of dailydat with destadodia=0 and
             ' today's date in dfecha1. The program ends only when CrearVarios returns True.
-            ' Otherwise this branch shows nothing, logs, and returns False.
+            ' Otherwise this branch shows an error, logs the attempt as not completed, and
+            ' returns False.
             If CrearVarios("UPDATE dailydat SET destadodia=0, dfecha1='" & FechaFormatedYMD(Today.Date) & "';", 0) Then
+                Main.LblFecaja.Text = Today.Date
                 Main.UpdateHeres()
                 ' The End statement after this message stops the program at once. For a successful
                 ' reset, neither the log line nor the return value below is ever reached, and the
                 ' program has to be started again.
                 MsgBox("¡Día Iniciado Satisfactoriamente!" & vbNewLine & "¡El programa se cerrará!", vbInformation, "Problema corregido")
                 End
+            Else
+                Rta = Rta & " - no completado"
+                MsgBox("No se pudo reiniciar la fecha del programa", vbExclamation, "Reiniciar fecha de programa")
             End If
         ElseIf CodEA = 5 Then
             Rta = "Modificar datos del Cliente"
