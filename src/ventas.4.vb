@@ -220,7 +220,7 @@ Partial Public Class ventas
                 MsgBox("¡Referencia No Registrada!", MsgBoxStyle.Exclamation, "Referencia Incorrecta")
                 txtsearch.Focus()
             End If
-            BloqueoSupervisor(txtsearch.Text)
+            BloqueoSupervisor(Bfind)
             Return False
         End If
 
