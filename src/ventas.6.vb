@@ -103,12 +103,11 @@ Partial Public Class ventas
         lblrecarga.Text = My_Formati(Tasaprorv(0) + Tasaprorv(1) + Tasaprorv(2) + Tasaprorv(3) + Tasaprorv(4) + Tasaprorv(5), DecTot, 1)
         lbldespro.Text = CantProductosConDesc
         lbldesproTot.Text = My_Formati(totDesProd, DecTot, 1)
-        ' Turns a percent into a fraction without depending on the decimal separator. With Iva1 =
-        ' 16, Format gives "16.00" or "16,00". The result is "0.16.00" or "0.1600", and Val reads
-        ' both as 0.16. The rate is assumed to be below 100.
-        Tot_iva1 = My_Formati(Tsub1 * Val("0." & Replace(Format(Iva1, "00.00"), ",", "")), DecTot, 0)
-        Tot_iva2 = My_Formati(Tsub2 * Val("0." & Replace(Format(Iva2, "00.00"), ",", "")), DecTot, 0)
-        Tot_iva3 = My_Formati(Tsub3 * Val("0." & Replace(Format(Iva3, "00.00"), ",", "")), DecTot, 0)
+        ' Turns a percent into a fraction by dividing by 100, without depending on the decimal
+        ' separator. With Iva1 = 16 the factor is 0.16, and with 16.5 it is 0.165.
+        Tot_iva1 = My_Formati(Tsub1 * Iva1 / 100, DecTot, 0)
+        Tot_iva2 = My_Formati(Tsub2 * Iva2 / 100, DecTot, 0)
+        Tot_iva3 = My_Formati(Tsub3 * Iva3 / 100, DecTot, 0)
         ' tsub4 is taxed at rate 0, so Tot_ivaex is always 0. Tsub5 and tsubex get no tax line at
         ' all.
         Tot_ivaex = My_Formati(tsub4 * Val("0." & Replace(Format(0, "00.00"), ",", "")), DecTot, 0)

@@ -137,6 +137,15 @@ Public Class SalesTests
             Assert.Equal("5.67", v.lblex.Text)
             Assert.Equal("32.92", v.LBLSUBtotal.Text)
             Assert.Equal("33.63", v.Lbltotalventa.Text)
+            ' A rate with a fraction keeps it whatever the decimal separator: 16.5 % of 24.10.
+            Dim iva As Double = Gym.Iva1
+            Gym.Iva1 = 16.5
+            Try
+                v.AutosumaFac()
+                Assert.Equal("3.98", v.lbli1.Text)
+            Finally
+                Gym.Iva1 = iva
+            End Try
         End Using
     End Sub
 
