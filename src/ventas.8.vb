@@ -52,13 +52,13 @@ Partial Class ventas
         Dim basededato As New SaveFileDialog
         basededato.Title = "Exportar Pedido " & lblpedido.Text
         basededato.Filter = "Archivo de Excel (*.csv) |*.csv| Archivo de texto delimitado por tabulaciones (*.txt) |*.txt| Archivo de Adobe (*.pdf) |*.pdf"
-        ' Export errors are swallowed, so a failed export gives no message.
+        ' Export errors are shown to the user.
         Try
             If basededato.ShowDialog = DialogResult.OK Then
                 ExportarReporteS(db1, "Pedido " & lblpedido.Text & vbNewLine & "Cliente:" & TxtRif.Text & " " & LblNcliente.Text, basededato.FileName, "Total Pedido " & Mone.ToString & vbTab & Lbltotalventa.Text, vbTab, False)
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Exportar Pedido")
         End Try
     End Sub
     Private Sub ParkingControlToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ParkingControlToolStripMenuItem.Click
@@ -125,10 +125,9 @@ Partial Class ventas
                 Dim cantIva As Double
                 cantIva = DevTaxNowValorDbl(db1.Item(5, I).Value)
                 If yesIva Then
-                    ' With yesIva the stored price is net of tax. The divisor is built as "1."
-                    ' plus the rate's digits, so 16 gives 1.16 (116.00 / 1.16 = 100.00) and 8
-                    ' gives "08.00", which is 1.08. The rate must stay below 100.
-                    pric_para_update = My_Formati(pric_para_update / Val("1." & Replace(Format(cantIva, "00.00"), ",", "")), DecTot, 0)
+                    ' With yesIva the stored price is net of tax. The divisor is 1 plus the rate
+                    ' over 100, so 16 gives 1.16 (116.00 / 1.16 = 100.00) and 8 gives 1.08.
+                    pric_para_update = My_Formati(pric_para_update / (1 + cantIva / 100), DecTot, 0)
                 End If
                 laticket = db1.Item(36, I).Value
                 ' Backslashes and single quotes in the item id are doubled so they stay inside the
@@ -325,13 +324,16 @@ Partial Class ventas
             ' file error is swallowed.
             FileOpen(1, nombrearch, OpenMode.Output)
             For I = 0 To db1.Rows.Count - 1
-                cantidad = CDbl(db1.Item(0, I).Value) * CDbl(db1.Item(23, I).Value)
+                unit = 1
+                If CDbl(db1.Item(23, I).Value) > 1 Then unit = CDbl(db1.Item(23, I).Value)
+                cantidad = CDbl(db1.Item(0, I).Value) * unit
                 totinv = totinv + cantidad
                 Respexc = "Existencia Local"
                 If Val(db1.Item(15, I).Value) > 0 Then
                     Respexc = "Deposito " & Val(db1.Item(15, I).Value)
                 End If
                 monto = CDbl(db1.Item(11, I).Value) * cantidad
+                totalinventary = totalinventary + monto
                 ' The record layout is positional, one line per grid row. Keep the field order and
                 ' count unchanged.
                 PrintLine(1, db1.Item(1, I).Value & vbTab & db1.Item(2, I).Value & vbTab & 0 & vbTab &
@@ -394,6 +396,7 @@ Partial Class ventas
             Exit Sub
         End If
         If OtraMonedaFac = False Then Exit Sub
+        HrespA = False
         Seguro(66, "Cambiar moneda de facturación a " & Monex2.ToString)
         If HrespA = False Then Exit Sub
         If Monex2.ToString = "" Then Exit Sub
