@@ -52,7 +52,7 @@ Partial Public Class ventas
             lblpedido.Text = BuscarEnPedidosOciosos()
             If Val(lblpedido.Text) > 0 Then
                 If ActualizarPedidosTodos(Val(lblpedido.Text), 1, Main.LblFecaja.Text, Lbltotalventa.Text, YoSoy.ToUpper, Val(lblidcl.Text), TxtRif.Text, LblNcliente.Text, TxtDirv.Text,
-                                             TxtTelV.Text, LblMensaje.Text, 0, lbldpor.Text, lblprr.Text, "", "", lblmoneda.Text, "", "", "", "", "", 0) = True Then Detener = True
+                                             TxtTelV.Text, LblMensaje.Text, 0, lbldpor.Text, lblprr.Text, "", "", lblmoneda.Text, "", "", "", "", "", 0) = True Then Detener = True Else lblpedido.Text = ""
             Else
                 lblpedido.Text = AumentarNumbers("i"c)
                 ' A zero number means none could be obtained, so nothing is added.
@@ -102,10 +102,9 @@ Partial Public Class ventas
         Dim mPreciocbase As Double
         Dim mPreciocUnid As Double
         mPreciocbase = lbscpre
-        ' Strips tax from a tax-inclusive price by building the divisor as text. With a 16 rate,
-        ' "16.00" or "16,00" becomes "1.16.00" or "1.1600", and Val reads 1.16 either way, so 116
-        ' becomes 100. This only works for rates from 0 to 99.99.
-        If yesIva = True Then mPreciocbase = My_Formati(mPreciocbase / Val("1." & Replace(Format(PorcentajeIva, "00.00"), ",", "")), DecTot, 0)
+        ' Strips tax from a tax-inclusive price. With a 16 rate the divisor is 1.16, so 116
+        ' becomes 100.
+        If yesIva = True Then mPreciocbase = My_Formati(mPreciocbase / (1 + PorcentajeIva / 100), DecTot, 0)
         mPreciocUnid = My_Formati(CDbl(mPreciocbase) * cant1, DecTot, 0)
 
         Dim mNoCalculoIvadesc As Double
@@ -170,7 +169,7 @@ Partial Public Class ventas
         Dim mPreciocbase As Double
         Dim mPreciocUnid As Double
         mPreciocbase = Lbscpre
-        If yesIva = True Then mPreciocbase = My_Formati(mPreciocbase / Val("1." & Replace(Format(PorcentajeIva, "00.00"), ",", "")), DecTot, 0)
+        If yesIva = True Then mPreciocbase = My_Formati(mPreciocbase / (1 + PorcentajeIva / 100), DecTot, 0)
         mPreciocUnid = My_Formati(CDbl(mPreciocbase) * Cant1, DecTot, 0)
 
         Dim mNoCalculoIvadesc As Double
@@ -287,7 +286,7 @@ Partial Public Class ventas
 
         ' Tax is removed last, so tier and currency prices are treated as tax-inclusive. With a 16
         ' rate, a converted 58 becomes 50.
-        If yesIva = True Then mPreciocbase = My_Formati(CDbl(mPreciocbase) / Val("1." & Replace(Format(Mtiva, "00.00"), ",", "")), DecTot, 0)
+        If yesIva = True Then mPreciocbase = My_Formati(CDbl(mPreciocbase) / (1 + Mtiva / 100), DecTot, 0)
         mPreciocUnid = My_Formati(CDbl(mPreciocbase) * cuantos, DecTot, 0)
         mPrecioCompra = My_Formati(lblcostos.Text, DecTot, 0)
 
