@@ -289,12 +289,8 @@ Partial Module ModMain
                     If PvpEnOtraMOneda Then
                         MyNewpreu = PriceInDifMoneyDownS(MyNewpreu, DevMonedaValorcambioDeCobroDBL(Monex1.ToString))
                         If yesIva Then
-                            ' Builds the tax factor from text: rate 16 gives "16.00", or "16,00"
-                            ' under a comma culture, which the Replace turns into "1600". Either
-                            ' way "1." is prefixed and Val reads 1.16, since Val stops at the
-                            ' second dot. The "00.00" format keeps a rate of 8 as 1.08 rather than
-                            ' 1.8.
-                            MyNewpreu = My_Formati(CDbl(MyNewpreu * Val(("1." & Replace(Format(DevTaxNowValorDbl(myivastr), "00.00"), ",", "")))), DecTot, 0)
+                            ' Builds the tax factor from the rate: 16 gives 1.16 and 8 gives 1.08.
+                            MyNewpreu = My_Formati(CDbl(MyNewpreu * (1 + DevTaxNowValorDbl(myivastr) / 100)), DecTot, 0)
                         End If
                         ' The converted total is rebuilt from the converted unit price, which may
                         ' include tax, not from nettt. With a unit price of 11.60 after tax and a
@@ -400,7 +396,7 @@ Partial Module ModMain
                             ' Same tax factor as in CargarSuPedido: rate 16 becomes 1.16 and rate
                             ' 8 becomes 1.08. It is applied only to the converted price, never to
                             ' the original one.
-                            MyNewpreu = My_Formati(CDbl(MyNewpreu * Val(("1." & Replace(Format(DevTaxNowValorDbl(Midocu(5)), "00.00"), ",", "")))), DecTot, 0)
+                            MyNewpreu = My_Formati(CDbl(MyNewpreu * (1 + DevTaxNowValorDbl(Midocu(5)) / 100)), DecTot, 0)
                         End If
                         MyNewcalu = MyNewpreu * mycantidadYes
                     End If
