@@ -32,7 +32,7 @@ Public Class HuellaReader
         Plantillas.Clear()
         Dim sql As String = "select user as id, concat(logsg,'|',permisos) as datos, lhuella as huella from usuarios where lhuella is not null"
         If Val(LblAccion.Text) = 1 Then sql = "select cid as id, '' as datos, chuella as huella from clientes where chuella is not null"
-        Dim cs As New MySqlConnectionStringBuilder With {.Server = Ser_localHost, .Database = DBGlobal, .UserID = UserDordaBexRoot, .Password = PassDordaBexRoot, .ConnectionTimeout = 240}
+        Dim cs As New MySqlConnectionStringBuilder With {.Server = Ser_localHost, .Database = DBGlobal, .UserID = UserDordaBexRoot, .Password = PassDordaBexRoot, .ConnectionTimeout = TimeOutMainSql}
         Try
             Using cn As New MySqlConnection(cs.ToString)
                 cn.Open()

@@ -170,7 +170,7 @@ Partial Public Class Main
             .Database = DBGlobal,
             .UserID = UserDordaBexRoot,
             .Password = PassDordaBexRoot,
-            .ConnectionTimeout = 240UI
+            .ConnectionTimeout = TimeOutMainSql
        }
         Try
             Dim LaQueryAbreDia As String

@@ -163,7 +163,7 @@ Partial Module ModMain
         builder.Database = DBGlobal
         builder.UserID = UserD3xDRoot
         builder.Password = PassD3xDRoot
-        builder.ConnectionTimeout = 240
+        builder.ConnectionTimeout = TimeOutMainSql
         Dim MiBaseD As String = builder.ToString
         Dim sicreo As Boolean = False
         If Ilugar = 0 Then

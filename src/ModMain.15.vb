@@ -181,7 +181,7 @@ Partial Module ModMain
         MyConnectStringBuilder.UserID = UserD3xDRoot
         MyConnectStringBuilder.Password = PassD3xDRoot
         ' Seconds to wait when opening the connection, not the time limit for the query.
-        MyConnectStringBuilder.ConnectionTimeout = 240
+        MyConnectStringBuilder.ConnectionTimeout = TimeOutMainSql
         Try
             Dim SelecCount As Boolean = False
             Using MyconnectLBF As New MySqlConnection(MyConnectStringBuilder.ToString)
@@ -373,7 +373,7 @@ Partial Module ModMain
         MyConnectStringBuilder.Database = DBGlobal
         MyConnectStringBuilder.UserID = UserD3xDRoot
         MyConnectStringBuilder.Password = PassD3xDRoot
-        MyConnectStringBuilder.ConnectionTimeout = 240
+        MyConnectStringBuilder.ConnectionTimeout = TimeOutMainSql
         ' At most two attempts. A first failure shows ErrorProcesos and waits two seconds before
         ' retrying. A second failure leaves the loop returning False.
         Do

@@ -57,7 +57,7 @@ Partial Module ModMain
             .Database = DBGlobal,
             .UserID = UserD3xDRoot,
             .Password = PassD3xDRoot,
-            .ConnectionTimeout = 240
+            .ConnectionTimeout = TimeOutMainSql
         }
 
         ' Despite its name, this flag is set True only after ExecuteNonQuery returns, and it is
@@ -122,7 +122,7 @@ collando:
             .Database = DBGlobal,
             .UserID = UserD3xDRoot,
             .Password = PassD3xDRoot,
-            .ConnectionTimeout = 240
+            .ConnectionTimeout = TimeOutMainSql
         }
 
         Try
@@ -344,7 +344,7 @@ collando:
                 .Database = DBGlobal,
                 .UserID = UserD3xDRoot,
                 .Password = PassD3xDRoot,
-                .ConnectionTimeout = 240
+                .ConnectionTimeout = TimeOutMainSql
             }
 
             Dim idcuentaMoneda(1) As Integer

@@ -110,7 +110,7 @@ Partial Module ModMain
             .Database = DBGlobal
             .UserID = UserD3xDRoot
             .Password = PassD3xDRoot
-            .ConnectionTimeout = 240
+            .ConnectionTimeout = TimeOutMainSql
         End With
         Dim SQLConexion1 As MySqlConnectionStringBuilder = MdConexionLocal1
 
@@ -187,7 +187,7 @@ Partial Module ModMain
             .Database = DBGlobal
             .UserID = UserD3xDRoot
             .Password = PassD3xDRoot
-            .ConnectionTimeout = 240
+            .ConnectionTimeout = TimeOutMainSql
         End With
         Dim SQLConexion1 As MySqlConnectionStringBuilder = MdConexionLocal1
 

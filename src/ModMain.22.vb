@@ -142,7 +142,7 @@ Partial Module ModMain
             .Database = DBGlobal,
             .UserID = UserD3xDRoot,
             .Password = PassD3xDRoot,
-            .ConnectionTimeout = 240
+            .ConnectionTimeout = TimeOutMainSql
         }
         Dim activarx As Boolean = False
         ' All values are cleared first, so if the query fails or finds no row, the names stay

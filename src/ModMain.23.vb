@@ -186,7 +186,7 @@ Partial Module ModMain
         ConString.UserID = UserDordaBexRoot
         ConString.Password = PassDordaBexRoot
         ' Connector/NET counts this timeout in seconds.
-        ConString.ConnectionTimeout = 240
+        ConString.ConnectionTimeout = TimeOutMainSql
 
 
         ' Any error is shown to the user and the function returns False, the default of resultado.

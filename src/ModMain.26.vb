@@ -23,7 +23,7 @@ Partial Module ModMain
             .Database = DBGlobal
             .UserID = UserD3xDRoot
             .Password = PassD3xDRoot
-            .ConnectionTimeout = 240
+            .ConnectionTimeout = TimeOutMainSql
         End With
 
         Try
@@ -89,7 +89,7 @@ Partial Module ModMain
             .Database = DBGlobal
             .UserID = UserD3xDRoot
             .Password = PassD3xDRoot
-            .ConnectionTimeout = 240
+            .ConnectionTimeout = TimeOutMainSql
         End With
 
         ' The list is cleared first, so a failed query leaves it empty with no error shown.

@@ -19,7 +19,7 @@ Partial Module Module1
             .Database = DBGlobal,
             .UserID = UserD3xDRoot,
             .Password = PassD3xDRoot,
-            .ConnectionTimeout = 240
+            .ConnectionTimeout = TimeOutMainSql
         }
 
         Try 'Intentando Abriendo Conexión Con Servidor

@@ -142,7 +142,7 @@ Partial Public Class RepHistoric
             My_Builder.UserID = UserDordaBexRoot
             My_Builder.Password = PassDordaBexRoot
             ' ConnectionTimeout is in seconds.
-            My_Builder.ConnectionTimeout = 240
+            My_Builder.ConnectionTimeout = TimeOutMainSql
 
             ' Obtenemos la cadena de conexion formateada 
             Using MyConn As New MySqlConnection(My_Builder.ToString())
@@ -288,7 +288,7 @@ Partial Public Class RepHistoric
             My_Builder.Database = DBGlobal
             My_Builder.UserID = UserDordaBexRoot
             My_Builder.Password = PassDordaBexRoot
-            My_Builder.ConnectionTimeout = 240
+            My_Builder.ConnectionTimeout = TimeOutMainSql
 
             ' Obtenemos la cadena de conexion formateada 
             Using MyConn As New MySqlConnection(My_Builder.ToString())
@@ -439,7 +439,7 @@ Partial Public Class RepHistoric
             My_Builder.Database = DBGlobal
             My_Builder.UserID = UserDordaBexRoot
             My_Builder.Password = PassDordaBexRoot
-            My_Builder.ConnectionTimeout = 240
+            My_Builder.ConnectionTimeout = TimeOutMainSql
 
             Using MyConn As New MySqlConnection(My_Builder.ToString())
                 MyConn.Open()

@@ -62,7 +62,7 @@ Partial Public Class RepHistoric
                 .Database = DBGlobal,
                 .UserID = UserD3xDRoot,
                 .Password = PassD3xDRoot,
-                .ConnectionTimeout = 240
+                .ConnectionTimeout = TimeOutMainSql
             }
 
             Using cnx As New MySqlConnection(MyConexionStringBuilder.ToString)

@@ -296,7 +296,7 @@ Partial Public Class Clientes
             .Database = DBGlobal
             .UserID = UserD3xDRoot
             .Password = PassD3xDRoot
-            .ConnectionTimeout = 240UI
+            .ConnectionTimeout = TimeOutMainSql
         End With
 
         With ConstrByPostgres
@@ -353,7 +353,7 @@ Partial Public Class Clientes
             .Database = DBGlobal
             .UserID = UserD3xDRoot
             .Password = PassD3xDRoot
-            .ConnectionTimeout = 240UI
+            .ConnectionTimeout = TimeOutMainSql
         End With
 
         With ConstrByPostgres

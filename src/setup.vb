@@ -105,7 +105,7 @@ Partial Class setup
     End Function
 
     Private Function NuevaConexion() As MySqlConnection
-        Dim s As New MySqlConnectionStringBuilder With {.Server = Ser_localHost, .Database = DBGlobal, .UserID = UserD3xDRoot, .Password = PassD3xDRoot, .ConnectionTimeout = 240}
+        Dim s As New MySqlConnectionStringBuilder With {.Server = Ser_localHost, .Database = DBGlobal, .UserID = UserD3xDRoot, .Password = PassD3xDRoot, .ConnectionTimeout = TimeOutMainSql}
         Return New MySqlConnection(s.ToString)
     End Function
 
