@@ -290,8 +290,8 @@ Partial Public Class Clientes
 
 
     Friend Function ObtieneNumerodePedido(ByVal ndoc As String, ByVal eltipo As String, ByVal FechaSearch As String) As Double
-        Dim ConstrByPostgres As New MySqlConnectionStringBuilder
-        With ConstrByPostgres
+        Dim MyConnectStringBuilder As New MySqlConnectionStringBuilder
+        With MyConnectStringBuilder
             .Server = Ser_localHost
             .Database = DBGlobal
             .UserID = UserD3xDRoot
@@ -299,10 +299,10 @@ Partial Public Class Clientes
             .ConnectionTimeout = TimeOutMainSql
         End With
 
-        With ConstrByPostgres
+        With MyConnectStringBuilder
             Dim rIdDcabecera As Integer = 0
             Try
-                Using MyConnNueva As New MySqlConnection(ConstrByPostgres.ToString)
+                Using MyConnNueva As New MySqlConnection(MyConnectStringBuilder.ToString)
                     MyConnNueva.Open()
                     Dim Inserccion As String = ""
                     ' Inserccion is still empty at this point, so the number condition is always
@@ -347,8 +347,8 @@ Partial Public Class Clientes
     End Function
 
     Friend Function ObtieneTasaCambioDocumentoOriginal(ByVal npedido As String, ByVal ndoc As String, ByVal eltipo As String, ByVal FechaSearch As String) As Double()
-        Dim ConstrByPostgres As New MySqlConnectionStringBuilder
-        With ConstrByPostgres
+        Dim MyConnectStringBuilder As New MySqlConnectionStringBuilder
+        With MyConnectStringBuilder
             .Server = Ser_localHost
             .Database = DBGlobal
             .UserID = UserD3xDRoot
@@ -356,11 +356,11 @@ Partial Public Class Clientes
             .ConnectionTimeout = TimeOutMainSql
         End With
 
-        With ConstrByPostgres
+        With MyConnectStringBuilder
             ' Index 0 holds ftotal and index 1 holds fameri. Index 2 is never filled and stays 0.
             Dim rIdDcabecera As Double() = New Double(2) {0.0, 0.0, 0.0}
             Try
-                Using MyConnNueva As New MySqlConnection(ConstrByPostgres.ToString)
+                Using MyConnNueva As New MySqlConnection(MyConnectStringBuilder.ToString)
                     MyConnNueva.Open()
                     Dim Inserccion As String = ""
                     ' A positive order number takes priority, and the document number is then
