@@ -149,7 +149,7 @@ Public Class cryptomonedas
             ' The error is shaped like a service reply so the same parsers accept it. Its status
             ' "ErrCom" is not "true", and its field 3 is numSeq 0, which leads to the "Error no
             ' documentado" box.
-            Return PreparaErrorJasonA(1, " // Get PR-" & Err.Number & " " & ex.Message)
+            Return PreparaErrorJsonA(1, " // Get PR-" & Err.Number & " " & ex.Message)
 
         End Try
 
@@ -191,11 +191,11 @@ Public Class cryptomonedas
 
                     Case 102 'ERR_CONNECTION_REFUSED
 
-                        PreparaErrorJasonA(1, " // Post " & CType(response, HttpWebResponse).StatusCode & " ERR_CONNECTION_REFUSED")
+                        PreparaErrorJsonA(1, " // Post " & CType(response, HttpWebResponse).StatusCode & " ERR_CONNECTION_REFUSED")
 
                     Case 403 'datos invalidos
 
-                        PreparaErrorJasonA(1, " // Post " & CType(response, HttpWebResponse).StatusCode & " Datos Invalidos")
+                        PreparaErrorJsonA(1, " // Post " & CType(response, HttpWebResponse).StatusCode & " Datos Invalidos")
 
                 End Select
 
@@ -205,7 +205,7 @@ Public Class cryptomonedas
 
         Catch ex As Exception
 
-            Return PreparaErrorJasonA(Err.Number, Err.Description)
+            Return PreparaErrorJsonA(Err.Number, Err.Description)
 
         End Try
 
@@ -246,11 +246,11 @@ Public Class cryptomonedas
 
                     Case 102 'ERR_CONNECTION_REFUSED
 
-                        PreparaErrorJasonA(1, " // Delete " & CType(response, HttpWebResponse).StatusCode & " ERR_CONNECTION_REFUSED")
+                        PreparaErrorJsonA(1, " // Delete " & CType(response, HttpWebResponse).StatusCode & " ERR_CONNECTION_REFUSED")
 
                     Case 403 'datos invalidos
 
-                        PreparaErrorJasonA(1, " // Post " & CType(response, HttpWebResponse).StatusCode & " Datos Invalidos")
+                        PreparaErrorJsonA(1, " // Post " & CType(response, HttpWebResponse).StatusCode & " Datos Invalidos")
 
                 End Select
 
@@ -259,7 +259,7 @@ Public Class cryptomonedas
 
         Catch ex As Exception
 
-            Return PreparaErrorJasonA(Err.Number, Err.Description)
+            Return PreparaErrorJsonA(Err.Number, Err.Description)
 
         End Try
 
@@ -270,7 +270,7 @@ Public Class cryptomonedas
     ''' is written as-is. The message is not escaped, so a quote or comma in it shifts fields for
     ''' the comma-splitting parsers.
     ''' </summary>
-    Friend Function PreparaErrorJasonA(ulo As Integer, nmensaje As String) As String
+    Friend Function PreparaErrorJsonA(ulo As Integer, nmensaje As String) As String
         Dim elvalor As String = "MNotCont"
         Dim elvnmsg As String = "nmensaje"
 
