@@ -2,7 +2,7 @@
 ''' Every member is a String with no logic, so nothing here parses or checks values, and an
 ''' unassigned property stays Nothing. Without an access modifier the class is Friend.
 ''' </summary>
-Class MyMegaSoftJason
+Class MyMegaSoftJson
     Public Property codRespuesta As String
     Public Property mensajeRespuesta As String
     Public Property nombreVoucher As String
