@@ -164,6 +164,7 @@ Partial Module ModMain
             Return Nothing
         End Try
     End Function
+    ' The last balloon of TopText or MensajeEmergenteTopText, disposed when the next one is shown.
     Private TopTextTip As ToolTip
     Friend Sub TopText(ByVal msg As String, ByVal lug As Object, Optional ByVal als As Integer = 0)
         If TopTextTip IsNot Nothing Then TopTextTip.Dispose()

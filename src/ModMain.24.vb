@@ -334,15 +334,11 @@ Partial Module ModMain
     ''' <summary>
     ''' Ntime is in milliseconds. Any error while showing the balloon is swallowed.
     ''' </summary>
-    Private HintEmergente As ToolTip
-
     Friend Sub MensajeEmergenteTopText(ByVal Lmsg As String, ByVal Nobjet As Object, ByVal Ntime As Integer)
         Dim Objet As Object = Nobjet
         Dim itemHint As New ToolTip
-        If HintEmergente IsNot Nothing Then
-            HintEmergente.Dispose()
-        End If
-        HintEmergente = itemHint
+        If TopTextTip IsNot Nothing Then TopTextTip.Dispose()
+        TopTextTip = itemHint
         Try
             itemHint.IsBalloon = True
             itemHint.ToolTipIcon = ToolTipIcon.Info

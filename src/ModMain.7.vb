@@ -87,7 +87,7 @@ Partial Module ModMain
         MyCommand.Connection = CoN
         Try
             ' Runs from 0 to tcls inclusive, reusing q, so the extra slot is visited too.
-            ' Accumulators are reset only after a group is printed; groups with no sold rows print
+            ' Accumulators are reset after a group is printed or fails; groups with no sold rows print
             ' nothing.
             For q = 0 To tcls
                 If HP1 = 1 Then

@@ -287,7 +287,7 @@ Partial Module ModMain
                         ' Per group: code, name, quantity (3 decimals), sales, cost and tax
                         ' (DecTot decimals).
                         PrintLine(1, EMatrix(J, 0) + vbTab + EMatrix(J, 1) + vbTab + My_Formati(Cn, 3, 0) + vbTab + My_Formati(Vm, DecTot, 0) + vbTab + My_Formati(Gs, DecTot, 0) + vbTab + My_Formati(iVA, DecTot, 0))
-                        ' The accumulators reset only after a line is printed. iVA is only added
+                        ' The accumulators reset after a line is printed, or after a failed group. iVA is only added
                         ' to inside this branch, so it is already zero after the loop.
                         Cn = 0 : Vm = 0 : Gs = 0 : iVA = 0
                     End If

@@ -1020,9 +1020,8 @@ Partial Module Module1
                 updates += 1
             End If
         End If
-        ' From here the version is compared without Val. localver is first replaced by its Val
-        ' reading, so VB converts that plain number back to Double for each comparison, and an
-        ' empty or non-numeric string counts as 0 here too.
+        ' From here the version is compared without Val, so localver first takes its Val reading:
+        ' an empty or non-numeric string counts as 0 here too.
         localver = Val(localver).ToString()
         If localver < 17 Then
             'Tabla de cuentas por cobrar

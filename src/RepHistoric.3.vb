@@ -84,12 +84,9 @@ Partial Public Class RepHistoric
                 cmd.Parameters.AddWithValue("@Fecha2", Fecha2)
                 Using readerp = cmd.ExecuteReader()
                     While readerp.Read
+                        ' Items whose net quantity is zero are left out by HAVING, before the
+                        ' SQL LIMIT, so a limited report still shows up to Nlimite rows.
                         Dim cantidades As Decimal = readerp.GetDecimal("Salidas")
-                        ' Items whose net quantity is zero are already excluded by HAVING before
-                        ' the SQL LIMIT, so this check only repeats that filter.
-                        If cantidades = 0D Then
-                            Continue While
-                        End If
 
                         Dim Ventas As Decimal = readerp.GetDecimal("Total_Venta")
                         Dim Costos As Decimal = readerp.GetDecimal("Total_Costo")
