@@ -95,7 +95,7 @@ Partial Module Module1
                     For i = 0 To Num - 1 'ACTUALIZA PASSWORD
                         ' MySQL does the hashing, so the stored value is SHA2's 64-character hex
                         ' string.
-                        Returno = CrearVarios("UPDATE usuarios SET password=SHA2('" & MySqlHelper.EscapeString(UserArray(i, 1)) & "', 256) WHERE user='" & MySqlHelper.EscapeString(UserArray(i, 0)) & "'", 0)
+                        Returno = EjecutaSQL("UPDATE usuarios SET password=SHA2(@p0, 256) WHERE user=@p1", UserArray(i, 1), UserArray(i, 0)) >= 0
                         If Returno Then exito += 1
                     Next
                     ' One successful update is enough to return True, even if others failed.

@@ -189,6 +189,13 @@ Public Class StartTests
             Assert.Equal(37, CInt(TestDb.Sql("select hdbmysqlversion from fijos where hdecov=10")))
             Assert.Equal("14:05:00|14:35:00", TestDb.Sql("select group_concat(fhora order by fpedid separator '|') from ventas"))
             Assert.Equal(1L, TestDb.Sql("select count(*) from information_schema.columns where table_schema='" & TestDb.Db & "' and table_name='fmediospagos' and column_name='mautopago'"))
+            ' Step 02 of the upgrade, at the next start: an encrypted password, quote and backslash too, becomes its hash.
+            TestDb.Sql("update fijos set holddbname='02x' where hdecov=10")
+            TestDb.Sql("replace into usuarios(user,password) values('CAJERO','" & New Gym.Correo().EncriptarCadena("caja'1\") & "')")
+            Using d As New Dialogs
+                Gym.CargarSetupValues()
+            End Using
+            Assert.Equal(1L, TestDb.Sql("select count(*) from usuarios where user='CAJERO' and password=SHA2('caja''1\\',256)"))
         Finally
             TestDb.Prepare(True)
         End Try
