@@ -134,8 +134,11 @@ Public Class StartTests
         File.WriteAllLines(r & "Center/Local.ini", {"claveBeginDay=1", "ImpFact=Impresora Fiscal HKA80", "PFpuerto=COM1"})
         Gym.MakeFoldersVersion(Gym.RutaMain.ToString & Gym.EmpFolder.TrimEnd("\"c))
         TestDb.Sql("update dailydat set destadodia=1, dfecha1=curdate() - interval 1 day where ddecovi=10")
-        TestDb.Sql("update fijos set himprire=1, hinv15=0 where hdecov=10")
+        TestDb.Sql("update fijos set himprire=1, hinv15=0, hinv19=1 where hdecov=10")
         TestDb.Sql("insert into ventas(fnumero,fdate,ftipo,ftotal,fclienten) values('1',curdate(),'FCT',100,'Socio')")
+        ' A returned product with stock in deposits 1 and 10 and its cost of 2 kept in USD, at 40.
+        TestDb.Sql("update otrmoney set vcambiob1=40 where vdecov=10")
+        TestDb.Sql("insert into productos(pcode,pdescribe,pcosto,pexiste,pdeposito1,pdeposito10,pehoy,petotalhoy,pmoneydif) values('P9','CUERDA',2,1,2,3,1,100,1)")
         Gym.CargarSetupValues()
         Gym.Conf_Local_OPEN()
         Gym.Pfiscal = True
@@ -152,6 +155,9 @@ Public Class StartTests
                 m.mnuabrir.PerformClick()
                 Assert.True("0 1" = CStr(TestDb.Sql("select concat(destadodia,' ',dfecha1=curdate()) from dailydat where ddecovi=10")), String.Join(" / ", d.Said))
                 Assert.Equal(1L, CLng(TestDb.Sql("select count(*) from iestainvent where idate=curdate() - interval 1 day")))
+                ' The day's returns report gives the product's cost in Bs. and its stock in every deposit.
+                Dim dev() As String = File.ReadAllText((Gym.RutaMain.ToString & Gym.EmpFolder & "Data/fP-EN" & Today.AddDays(-1).ToString("dd-MM-yyyy") & ".Res").Replace("\", "/")).Split(vbTab)
+                Assert.Equal({"80.00", "6.000"}, {dev(9), dev(11)})
                 m.mnucerrar.PerformClick()
                 Assert.Contains("Dia Finalizado Satisfactoriamente", d.Said)
                 Assert.Contains(d.Said, Function(s) s.Contains("Si Finaliza el día no podrá iniciarlo hasta mañana"))
