@@ -153,7 +153,7 @@ Partial Public Class RepHistoric
                 ' '*** SIN CLASIFICAR ***' group. Rows with dv_freenow = 1 are negated in every
                 ' sum and the others add. For example, 10 units at freenow 0 and 3 at freenow 1
                 ' give 7.
-                Dim sqlCommand As String = "SELECT IFNULL(m.lcodigo, 0) AS ID_Depart, IFNULL(m.llinea, '*** SIN CLASIFICAR ***') AS Departamento, SUM(CASE WHEN d.dv_freenow = 1 THEN -d.dv_qty ELSE d.dv_qty END) AS Salidas, SUM(CASE WHEN d.dv_freenow = 1 THEN -(d.dv_qty * d.dv_priceunit) ELSE (d.dv_qty * d.dv_priceunit) END) AS Total_Venta, SUM(CASE WHEN d.dv_freenow = 1 THEN -(d.dv_qty * d.dv_costo) ELSE (d.dv_qty * d.dv_costo) END) AS Total_Costo, AVG(d.dv_tasac1) AS TasaCambioPromedio FROM docventas d LEFT JOIN mlinea m ON d.dv_iddeparta = m.lcodigo AND m.ltipolinea = @tipolinea WHERE d.dv_freenow IN (0, 1, 2) " & TipoProductos & "AND d.dv_dateseals BETWEEN @fecha1 AND @fecha2 GROUP BY IFNULL(m.lcodigo, 0), IFNULL(m.llinea, '*** SIN CLASIFICAR ***') ORDER BY Departamento ASC"
+                Dim sqlCommand As String = "SELECT IFNULL(m.lcodigo, 0) AS ID_Depart, IFNULL(m.llinea, '*** SIN CLASIFICAR ***') AS Departamento, SUM(CASE WHEN d.dv_freenow = 1 THEN -d.dv_qty ELSE d.dv_qty END) AS Salidas, SUM(CASE WHEN d.dv_freenow = 1 THEN -(d.dv_qty * d.dv_priceunit) ELSE (d.dv_qty * d.dv_priceunit) END) AS Total_Venta, SUM(CASE WHEN d.dv_freenow = 1 THEN -(d.dv_qty * d.dv_costo) ELSE (d.dv_qty * d.dv_costo) END) AS Total_Costo, SUM(CASE WHEN d.dv_freenow = 1 THEN -(d.dv_qty * d.dv_priceunit) ELSE (d.dv_qty * d.dv_priceunit) END / IF(d.dv_tasac1 > 0, d.dv_tasac1, 1)) AS Venta_Tasa, SUM(CASE WHEN d.dv_freenow = 1 THEN -(d.dv_qty * d.dv_costo) ELSE (d.dv_qty * d.dv_costo) END / IF(d.dv_tasac1 > 0, d.dv_tasac1, 1)) AS Costo_Tasa, AVG(d.dv_tasac1) AS TasaCambioPromedio FROM docventas d LEFT JOIN mlinea m ON d.dv_iddeparta = m.lcodigo AND m.ltipolinea = @tipolinea WHERE d.dv_freenow IN (0, 1, 2) " & TipoProductos & "AND d.dv_dateseals BETWEEN @fecha1 AND @fecha2 GROUP BY IFNULL(m.lcodigo, 0), IFNULL(m.llinea, '*** SIN CLASIFICAR ***') ORDER BY Departamento ASC"
 
                 Dim sqlCmdFull As New MySqlCommand(sqlCommand, MyConn)
                 ' The same nlinkSearch value picks the line type here and the title at the top, so
@@ -176,12 +176,11 @@ Partial Public Class RepHistoric
                         Dim nPromVenta As Decimal = 0
                         Dim nPromCosto As Decimal = 0
 
-                        ' Both totals are converted with the group's average stored rate, not the
-                        ' rate of each sale. A group that mixes rates is therefore converted at
-                        ' one blended rate.
-                        If nMoneda > 0 Then
-                            nTotVenta = PriceInDifMoneyDownS(nTotVenta, nTasaCambioVenta)
-                            nTotCosto = PriceInDifMoneyDownS(nTotCosto, nTasaCambioVenta)
+                        ' Both totals are converted line by line, each sale at its own stored
+                        ' rate.
+                        If nMoneda > 0 AndAlso PvpEnOtraMOneda Then
+                            nTotVenta = Math.Round(MyReader.GetDecimal("Venta_Tasa"), DecTot)
+                            nTotCosto = Math.Round(MyReader.GetDecimal("Costo_Tasa"), DecTot)
                         End If
 
                         ' Profit is taken after conversion, so it is in the same currency as the
@@ -294,7 +293,7 @@ Partial Public Class RepHistoric
             Using MyConn As New MySqlConnection(My_Builder.ToString())
                 MyConn.Open()
 
-                Dim sqlCommand As String = "SELECT dv_code, dv_ref, dv_details, SUM(CASE WHEN dv_freenow = 1 THEN -dv_qty ELSE dv_qty END) AS Salidas, SUM(CASE WHEN dv_freenow = 1 THEN -(dv_qty * dv_priceunit) ELSE (dv_qty * dv_priceunit) END) AS Total_Venta, SUM(CASE WHEN dv_freenow = 1 THEN -(dv_qty * dv_costo) ELSE (dv_qty * dv_costo) END) AS Total_Costo, AVG(dv_tasac1) AS TasaCambioPromedio FROM docventas WHERE dv_freenow IN (0, 1, 2) " & TipoProductos & "AND dv_dateseals BETWEEN @fecha1 AND @fecha2 GROUP BY dv_code, dv_ref, dv_details ORDER BY dv_details ASC"
+                Dim sqlCommand As String = "SELECT dv_code, dv_ref, dv_details, SUM(CASE WHEN dv_freenow = 1 THEN -dv_qty ELSE dv_qty END) AS Salidas, SUM(CASE WHEN dv_freenow = 1 THEN -(dv_qty * dv_priceunit) ELSE (dv_qty * dv_priceunit) END) AS Total_Venta, SUM(CASE WHEN dv_freenow = 1 THEN -(dv_qty * dv_costo) ELSE (dv_qty * dv_costo) END) AS Total_Costo, SUM(CASE WHEN dv_freenow = 1 THEN -(dv_qty * dv_priceunit) ELSE (dv_qty * dv_priceunit) END / IF(dv_tasac1 > 0, dv_tasac1, 1)) AS Venta_Tasa, SUM(CASE WHEN dv_freenow = 1 THEN -(dv_qty * dv_costo) ELSE (dv_qty * dv_costo) END / IF(dv_tasac1 > 0, dv_tasac1, 1)) AS Costo_Tasa, AVG(dv_tasac1) AS TasaCambioPromedio FROM docventas WHERE dv_freenow IN (0, 1, 2) " & TipoProductos & "AND dv_dateseals BETWEEN @fecha1 AND @fecha2 GROUP BY dv_code, dv_ref, dv_details ORDER BY dv_details ASC"
 
                 Dim sqlCmdFull As New MySqlCommand(sqlCommand, MyConn)
                 sqlCmdFull.Parameters.AddWithValue("@fecha1", fechaConsu1)
@@ -313,9 +312,9 @@ Partial Public Class RepHistoric
                             Dim nTotCosto As Decimal = MyReader.GetDecimal("Total_Costo")
                             Dim nTasaCambioVenta As Decimal = MyReader.GetDecimal("TasaCambioPromedio")
 
-                            If nMoneda > 0 Then
-                                nTotVenta = PriceInDifMoneyDownS(nTotVenta, nTasaCambioVenta)
-                                nTotCosto = PriceInDifMoneyDownS(nTotCosto, nTasaCambioVenta)
+                            If nMoneda > 0 AndAlso PvpEnOtraMOneda Then
+                                nTotVenta = Math.Round(MyReader.GetDecimal("Venta_Tasa"), DecTot)
+                                nTotCosto = Math.Round(MyReader.GetDecimal("Costo_Tasa"), DecTot)
                             End If
 
                             Dim nUtilidad As Decimal = nTotVenta - nTotCosto

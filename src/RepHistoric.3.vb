@@ -73,6 +73,7 @@ Partial Public Class RepHistoric
                 "SUM(CASE WHEN dv_freenow = 1 THEN -dv_qty ELSE dv_qty END) AS Salidas, " &
                 "SUM(CASE WHEN dv_freenow = 1 THEN -(dv_qty * dv_priceunit) ELSE (dv_qty * dv_priceunit) END) AS Total_Venta, " &
                 "SUM(CASE WHEN dv_freenow = 1 THEN -(dv_qty * dv_costo) ELSE (dv_qty * dv_costo) END) AS Total_Costo, " &
+                "SUM(CASE WHEN dv_freenow = 1 THEN -(dv_qty * dv_priceunit) ELSE (dv_qty * dv_priceunit) END / IF(dv_tasac1 > 0, dv_tasac1, 1)) AS Venta_Tasa, SUM(CASE WHEN dv_freenow = 1 THEN -(dv_qty * dv_costo) ELSE (dv_qty * dv_costo) END / IF(dv_tasac1 > 0, dv_tasac1, 1)) AS Costo_Tasa, " &
                 "AVG(dv_tasac1) AS TasaCambioPromedio " &
                 "FROM docventas " &
                 "WHERE dv_freenow IN (0, 1, 2) " & CondicionProdSERV &
@@ -91,17 +92,17 @@ Partial Public Class RepHistoric
                         Dim Ventas As Decimal = readerp.GetDecimal("Total_Venta")
                         Dim Costos As Decimal = readerp.GetDecimal("Total_Costo")
                         ' These columns must not be NULL, because GetDecimal throws on NULL and
-                        ' the whole report ends in the Catch. The rate is the average over the
-                        ' group's lines, so conversion uses one rate per item.
+                        ' the whole report ends in the Catch. The average rate is only shown;
+                        ' each line is converted at its own rate in Venta_Tasa and Costo_Tasa.
                         Dim tasaCambio As Decimal = readerp.GetDecimal("TasaCambioPromedio")
 
                         ' Conversión de moneda si es necesario
-                        If nMoneda > 0 Then
+                        If nMoneda > 0 AndAlso PvpEnOtraMOneda Then
                             ' Only nMoneda > 0 converts, so 0 leaves the stored amounts untouched.
                             ' Profit, unit prices and totals below are all computed after this
                             ' point, so they share one currency.
-                            Ventas = PriceInDifMoneyDownS(Ventas, tasaCambio)
-                            Costos = PriceInDifMoneyDownS(Costos, tasaCambio)
+                            Ventas = Math.Round(readerp.GetDecimal("Venta_Tasa"), DecTot)
+                            Costos = Math.Round(readerp.GetDecimal("Costo_Tasa"), DecTot)
                         End If
 
                         Dim Utilidad As Decimal = Ventas - Costos
