@@ -104,30 +104,6 @@ Partial Public Class Clientes
         ' Nothing is changed unless HrespA is set after Seguro.
         If Not HrespA Then Exit Sub
 
-        Dim vrpf() As Object = Split(FileTochek, "~")
-        Dim LongPf As Integer = UBound(vrpf)
-        Dim contadordeok As Integer = 0
-        For i As Integer = 0 To LongPf
-
-            Dim vrpf2() As Object = Split(vrpf(i), "|*|")
-            If vrpf(i) <> "" Then
-                Dim NDoc As Integer = Val(vrpf2(0))
-                Dim FEuroDiv As Double = vrpf2(1)
-                Dim CuentasEnDivisasShort As Integer = Val(vrpf2(2))
-                Dim ValorCambioMonEXT As Double = vrpf2(3)
-                Dim HoraMov As Object = vrpf2(4)
-                Dim FechaMov As Object = vrpf2(5)
-                Dim FmontoEnMonedaPago As Double = vrpf2(6)
-                Dim NcREDITOCONTADO As Object = Val(vrpf2(7))
-                ' Each record returns its amount in payment currency to the linked document, dated
-                ' with the cash-register date rather than the original payment date.
-                If Inst_AbonarDevolverDeudaClientexDocs(NDoc, FmontoEnMonedaPago, Main.LblFecaja.Text, False) Then
-                    contadordeok = contadordeok + 1
-                Else
-                End If
-
-            End If
-        Next
         Dim lanport As String = Dbpagohis.Item(2, Slrow2).Value
         Dim NumeroPed As Integer = Val(Dbpagohis.Item(8, Slrow2).Value)
         Dim EuroxDiv As Double = Dbpagohis.Item(3, Slrow2).Value
@@ -145,7 +121,32 @@ Partial Public Class Clientes
         If CuentasEnDivisasShort > 0 Then
             ElmontoUS = PriceInDifMoneyUPS(EuroxDiv, Fcambio)
         End If
+        ' The amounts go back to the linked documents only once the sale row is cancelled.
         If AnularCobro(NumeroPed, "COB", lanport, Dbpagohis.Item(5, Slrow2).Value, Dbpagohis.Item(0, Slrow2).Value, ElmontoUS) Then
+            Dim vrpf() As Object = Split(FileTochek, "~")
+            Dim LongPf As Integer = UBound(vrpf)
+            Dim contadordeok As Integer = 0
+            For i As Integer = 0 To LongPf
+
+                Dim vrpf2() As Object = Split(vrpf(i), "|*|")
+                If vrpf(i) <> "" Then
+                    Dim NDoc As Integer = Val(vrpf2(0))
+                    Dim FEuroDiv As Double = vrpf2(1)
+                    Dim CuentasEnDivisasShort As Integer = Val(vrpf2(2))
+                    Dim ValorCambioMonEXT As Double = vrpf2(3)
+                    Dim HoraMov As Object = vrpf2(4)
+                    Dim FechaMov As Object = vrpf2(5)
+                    Dim FmontoEnMonedaPago As Double = vrpf2(6)
+                    Dim NcREDITOCONTADO As Object = Val(vrpf2(7))
+                    ' Each record returns its amount in payment currency to the linked document, dated
+                    ' with the cash-register date rather than the original payment date.
+                    If Inst_AbonarDevolverDeudaClientexDocs(NDoc, FmontoEnMonedaPago, Main.LblFecaja.Text, False) Then
+                        contadordeok = contadordeok + 1
+                    Else
+                    End If
+
+                End If
+            Next
             Dim Borrado As Boolean = False
             ' Linked payments are deleted only after the sale row was cancelled.
             Inst_Borrar_TodoslosPagosVinculadosPedido(NumeroPed, DevTipoDocumentoSoloPagosByte("COB"))
@@ -172,7 +173,8 @@ Partial Public Class Clientes
         ' after it has been set to zero. Moving fdetallepago before ftotal would change every
         ' stored hash.
         Dim consult As String = "UPDATE VENTAS set fclienten ='Anulado',fclienterif='',fcostot='0',ftotal='0',fpdesc='0',fprec='0',fbase1='0',fbase2=0,fbase3=0,fbase4=0,fbase4t=0,fexento='0',fiva1='0',fiva2='0',fiva3='0',fdescuento='0',frecargo='0',fexentot='0',fche='0',fempty2='0',fncd='0',fpco='0',fcobros='0',fretiva='0',fretpago1='0',fretis='0',ftotalthirds='0',fdetallepago=SHA2(CONCAT(fpedid, '_', ftotal), 256) where fnumero='" & ndoc & "' and ftipo ='" & tipodoc & "' and fdate='" & FechaFormatedYMD(lafecha) & "'" & ADDBNum & ";"
-        If CrearVarios(consult, 0) Then Return True
+        ' False as well when no row matches.
+        If EjecutaSQL(consult) > 0 Then Return True
         Return False
     End Function
 

@@ -142,6 +142,13 @@ Public Class MembersTests
             Assert.Equal(Plain(600), c.lblsaldoinf.Text)
             c.HoyToolStripMenuItem.PerformClick()
             Assert.Equal(1, c.Dbpagohis.Rows.Count)
+            ' A payment whose sale row no longer matches what the list shows is not cancelled, and the debt stays paid.
+            TestDb.Sql("update ventas set fdate=fdate - interval 1 day where ftipo='COB'")
+            Clave(d)
+            c.tlanularpago.PerformClick()
+            Assert.Equal(400.0, Num("select ltotalpagado from deudacustomerlist"))
+            TestDb.Sql("update ventas set fdate=fdate + interval 1 day where ftipo='COB'")
+            c.HoyToolStripMenuItem.PerformClick()
             Clave(d)
             c.tlanularpago.PerformClick()
         End Using
