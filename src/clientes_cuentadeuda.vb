@@ -120,9 +120,6 @@ Partial Public Class Clientes
     End Sub
 
     Private Sub TlCambirTasaDivisa_Click(sender As Object, e As EventArgs) Handles TlCambirTasaDivisa.Click
-        ' This reads HrespA as it stood before this click, and it is checked again after Seguro
-        ' below.
-        If HrespA = False Then Exit Sub
         If Cmdsalvar.Enabled Then Exit Sub
         If DbFact.RowCount = 0 Then Exit Sub
 

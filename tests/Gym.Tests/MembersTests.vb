@@ -222,8 +222,8 @@ Public Class MembersTests
             Assert.Equal(400.0, Num("select ltotalpagado from deudacustomerlist"))
             Assert.Equal(38.0, Num("select ltasacambio from deudacustomerlist"))
             Assert.Equal(Plain(500), c.lblsaldoinf.Text)
-            ' The rate button acts only after an approved check (HrespA), as its first line reads.
-            Gym.HrespA = True
+            ' The rate button asks for its own check, also after a declined one.
+            Gym.HrespA = False
             Clave(d)
             d.OnForm("TdeudaAjuste") = Sub(f)
                                            Dim t = DirectCast(f, Gym.TdeudaAjuste)
