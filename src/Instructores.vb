@@ -90,6 +90,7 @@ Public Class Instructores
     Private Sub Cargar_Instructores()
         Db1.Columns.Clear()
         Db1.Rows.Clear()
+        Slrow = 0
         Db1.Columns.Add(0, "ID")
         Db1.Columns.Add(1, "Instructor")
         Db1.Columns.Add(2, "Cédula")
@@ -131,6 +132,7 @@ Public Class Instructores
 
         Dbclases.Columns.Clear()
         Dbclases.Rows.Clear()
+        Slrow1 = 0
         Dbclases.Columns.Add(0, "ID Clase")
         Dbclases.Columns.Add(1, "Fecha")
         Dbclases.Columns.Add(2, "Detalles")
@@ -245,10 +247,15 @@ Public Class Instructores
     End Sub
 
     ''' <summary>
-    ''' Slrow changes only on a mouse click; moving with the keyboard does not update it, and
-    ''' double-click and Enter use it.
+    ''' Slrow changes on a mouse click or a key release (after the arrow keys), and double-click
+    ''' and Enter use it.
     ''' </summary>
     Private Sub db1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Db1.Click
+        If Db1.RowCount = 0 Then Exit Sub
+        Slrow = Db1.CurrentRow.Index
+    End Sub
+
+    Private Sub db1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Db1.KeyUp
         If Db1.RowCount = 0 Then Exit Sub
         Slrow = Db1.CurrentRow.Index
     End Sub

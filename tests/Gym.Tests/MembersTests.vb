@@ -431,9 +431,10 @@ Public Class MembersTests
         Assert.NotEqual(paginas(0), paginas(1))
     End Sub
 
-    ' Double-clicking a class loads the class's instructor (column 5), not the one whose id is the class id.
+    ' Double-clicking a class loads the class's instructor (column 5), not the one whose id is the class id;
+    ' Enter in the list loads the row reached with the arrow keys, also after the list is reloaded shorter.
     <Fact>
-    Public Sub ClassDoubleClickLoadsItsInstructor()
+    Public Sub ClassDoubleClickAndListEnterLoadTheirInstructor()
         Ficha()
         TestDb.Sql("insert into instructores(insnombre) values('PEDRO RUIZ'),('CARLA ROJAS'),('JUAN SOSA')")
         TestDb.Sql("insert into instclass(icidinstr,icdate,icdetalle) values(3,CURDATE(),'SPINNING'),(3,CURDATE()-INTERVAL 1 DAY,'YOGA')")
@@ -445,6 +446,14 @@ Public Class MembersTests
         Evento(ins.Dbclases, "OnDoubleClick", EventArgs.Empty)
         Assert.Equal("3", ins.LblId.Text)
         Assert.Equal("JUAN SOSA", ins.TxtNombre.Text)
+        ins.Db1.CurrentCell = ins.Db1.Item(0, 2)
+        Evento(ins.Db1, "OnKeyUp", New KeyEventArgs(Keys.Down))
+        Evento(ins.Db1, "OnKeyPress", New KeyPressEventArgs(ChrW(Keys.Enter)))
+        Assert.Equal("PEDRO RUIZ", ins.TxtNombre.Text)
+        TestDb.Sql("delete from instructores where insnombre='PEDRO RUIZ'")
+        ins.Tlcancel.PerformClick()
+        Evento(ins.Db1, "OnKeyPress", New KeyPressEventArgs(ChrW(Keys.Enter)))
+        Assert.Equal("CARLA ROJAS", ins.TxtNombre.Text)
     End Sub
 
     ' An unknown member at the access station keeps the not-found text until the timer clears it.
