@@ -173,7 +173,7 @@ Partial Public Class Clientes
         ' after it has been set to zero. Moving fdetallepago before ftotal would change every
         ' stored hash.
         Dim consult As String = "UPDATE VENTAS set fclienten ='Anulado',fclienterif='',fcostot='0',ftotal='0',fpdesc='0',fprec='0',fbase1='0',fbase2=0,fbase3=0,fbase4=0,fbase4t=0,fexento='0',fiva1='0',fiva2='0',fiva3='0',fdescuento='0',frecargo='0',fexentot='0',fche='0',fempty2='0',fncd='0',fpco='0',fcobros='0',fretiva='0',fretpago1='0',fretis='0',ftotalthirds='0',fdetallepago=SHA2(CONCAT(fpedid, '_', ftotal), 256) where fnumero='" & ndoc & "' and ftipo ='" & tipodoc & "' and fdate='" & FechaFormatedYMD(lafecha) & "'" & ADDBNum & ";"
-        ' False as well when no row matches.
+        ' False when the UPDATE fails or matches no row.
         If EjecutaSQL(consult) > 0 Then Return True
         Return False
     End Function

@@ -131,12 +131,8 @@ Partial Module ModMain
                     imptax = My_Formati(My_Formati(Reemplazardecimales(MyData.Rows(I).Item("petotalhoy").ToString), DecTot, 0) * Format(porcentivat, "00.00") / 100, DecTot, 0)
                     Dim CosteoUni As Double
                     CosteoUni = Reemplazardecimales(MyData.Rows(I).Item("pcosto").ToString)
-                    ' A cost kept in another currency is converted as in the sales report.
-                    If Val(MyData.Rows(I).Item("pmoneydif").ToString) > 0 Then
-                        Dim TasaCambio As Double = DevMonedaValorcambioInternaDBL(DevMonedaSTR(Val(MyData.Rows(I).Item("pmoneydif").ToString)))
-                        If SiTasaCambioxprod AndAlso IsNumeric(MyData.Rows(I).Item("ptasac").ToString) AndAlso MyData.Rows(I).Item("ptasac") > 0 Then TasaCambio = MyData.Rows(I).Item("ptasac")
-                        CosteoUni = PriceInDifMoneyUPS(CosteoUni, TasaCambio)
-                    End If
+                    ' A cost kept in another currency is converted as in the sales report (a rate of 0 leaves it).
+                    CosteoUni = PriceInDifMoneyUPS(CosteoUni, LocB_Tasa(MyData.Rows(I).Item("pmoneydif"), MyData.Rows(I).Item("ptasac")))
                     If Val(MyData.Rows(I).Item("pden").ToString) = 1 Then CosteoUni = 0
                     stmkt.Append(My_Formati(Reemplazardecimales(MyData.Rows(I).Item("pehoy").ToString), 3, 0) + vbTab + My_Formati(Reemplazardecimales(MyData.Rows(I).Item("petotalhoy").ToString), DecTot, 0) + vbTab + My_Formati(Reemplazardecimales(MyData.Rows(I).Item("pehoy").ToString) * CosteoUni, DecTot, 0) + vbTab + MyData.Rows(I).Item("pden").ToString + vbTab + My_Formati(CDbl(Reemplazardecimales(MyData.Rows(I).Item("pexiste").ToString)) + CDbl(Reemplazardecimales(MyData.Rows(I).Item("pdeposito1").ToString)) + CDbl(Reemplazardecimales(MyData.Rows(I).Item("pdeposito2").ToString)) + CDbl(Reemplazardecimales(MyData.Rows(I).Item("pdeposito3").ToString)) + CDbl(Reemplazardecimales(MyData.Rows(I).Item("pdeposito4").ToString)) + CDbl(Reemplazardecimales(MyData.Rows(I).Item("pdeposito5").ToString)) + CDbl(Reemplazardecimales(MyData.Rows(I).Item("pdeposito6").ToString)) + CDbl(Reemplazardecimales(MyData.Rows(I).Item("pdeposito7").ToString)) + CDbl(Reemplazardecimales(MyData.Rows(I).Item("pdeposito8").ToString)) + CDbl(Reemplazardecimales(MyData.Rows(I).Item("pdeposito9").ToString)) + CDbl(Reemplazardecimales(MyData.Rows(I).Item("pdeposito10").ToString)), 3, 0) + vbTab + MyData.Rows(I).Item("plinid").ToString + vbTab + MyData.Rows(I).Item("psublinea").ToString + vbTab + MyData.Rows(I).Item("pmarid").ToString + vbTab + MyData.Rows(I).Item("pmarca").ToString + vbTab + MyData.Rows(I).Item("preferencia").ToString + vbTab + My_Formati(Reemplazardecimales(MyData.Rows(I).Item("pcomision").ToString), DecTot, 0) + vbTab + My_Formati(imptax, DecTot, 0))
                     PrintLine(1, stmkt.ToString)
